@@ -1,0 +1,54 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button1 As Button
+    Friend WithEvents networkNoticePanel As Panel
+    Friend WithEvents networkLink As Label
+    Friend WithEvents Timer4 As Timer
+    Friend WithEvents ContextMenuStrip1 As ContextMenuStrip
+    Friend WithEvents ÖffnenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ÖffnenMitToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ÖffnenUndParameterÜbergebenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As ToolStripSeparator
+    Friend WithEvents ContextMenuStrip2 As ContextMenuStrip
+    Friend WithEvents KopierenToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents LöschenToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents UmbenennenToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As ToolStripSeparator
+    Friend WithEvents NeuToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OrdnerToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DateiMitEditorToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ZIPArchivToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BearbeitenToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents KopierenToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents LöschenToolStripMenuItem3 As ToolStripMenuItem
+    Friend WithEvents ToolStripDropDownButton1 As ToolStripDropDownButton
+    Friend WithEvents NameToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GrößeToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TypToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ZuletztGeändertToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EntpackenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FolderBrowserDialog1 As FolderBrowserDialog
+    Friend WithEvents ContextMenuStrip4 As ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem3 As ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip3 As ContextMenuStrip
+    Friend WithEvents PfadInZwischenablageKopierenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents NameToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents GrößeToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents TypToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ZuletztGeändertToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents KopierenToolStripMenuItem3 As ToolStripMenuItem
+    Friend WithEvents Line1 As PictureBox
+    Friend WithEvents Line2 As PictureBox
+    Friend WithEvents NavCDrv30 As ToolStripButton
+    Friend WithEvents Timer5 As Timer
+    Friend WithEvents PfadAusZwischenablageeinfügenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PfadAusZwischenablageeinfügenToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents Line3container As Panel
+    Friend WithEvents Line4container As Panel
+    Friend WithEvents NavCDrv28 As ToolStripButton
+    Friend WithEvents NavCDrv29 As ToolStripButton
+    Friend WithEvents UmbenennenToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As ToolStripSeparator
+    Friend WithEvents NeuToolStripMenuItem1 As ToolStripMenuItem
+End Class

@@ -1,0 +1,52 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DatenmengenUmrechnenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DownloadManagerToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As ToolStripSeparator
+    Friend WithEvents FarbwertErmittelnToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AudioAufzeichnenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ScreenCaptureToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As ToolStripSeparator
+    Friend WithEvents LaufwerkAusDiesemOrdnerErstellenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents NavCDrv17 As ToolStripButton
+    Friend WithEvents NavCDrv18 As ToolStripButton
+    Friend WithEvents NavCDrv19 As ToolStripButton
+    Friend WithEvents NavCDrv20 As ToolStripButton
+    Friend WithEvents NavCDrv21 As ToolStripButton
+    Friend WithEvents NavCDrv22 As ToolStripButton
+    Friend WithEvents NavCDrv23 As ToolStripButton
+    Friend WithEvents NavCDrv24 As ToolStripButton
+    Friend WithEvents NavCDrv25 As ToolStripButton
+    Friend WithEvents NavCDrv26 As ToolStripButton
+    Friend WithEvents NavCDrv27 As ToolStripButton
+    Friend WithEvents nav1D As Label
+    Friend WithEvents nav2D As Label
+    Friend WithEvents nav1E As Label
+    Friend WithEvents nav2E As Label
+    Friend WithEvents Line5 As PictureBox
+    Friend WithEvents SelbstdiagnoseToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As ToolStripSeparator
+    Friend WithEvents DatenschutzerklärungToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AufAktualisierungenPrüfenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OperationCenterImWebToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FeedbackSendenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents NewsletterAbonnierenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents showMenuBar As Panel
+    Friend WithEvents ToolStripButton2 As ToolStripButton
+    Friend WithEvents SearchMenu As Panel
+    Friend WithEvents ToolStrip4 As ToolStrip
+    Friend WithEvents ToolStripButton12 As ToolStripButton
+    Friend WithEvents ToolStripButton17 As ToolStripButton
+    Friend WithEvents ToolStripButton29 As ToolStripButton
+    Friend WithEvents Timer10 As Timer
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents Line2 As Panel
+    Friend WithEvents Line1 As PictureBox
+    Friend WithEvents Timer11 As Timer
+    Friend WithEvents Timer13 As Timer
+    Friend WithEvents Timer14 As Timer
+    Friend WithEvents Fav20 As ToolStripButton
+    Friend WithEvents Fav21 As ToolStripButton
+    Friend WithEvents Fav22 As ToolStripButton
+End Class

@@ -1,0 +1,57 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents NavCDrv8 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents NavCDrv9 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents NavCDrv10 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents NavCDrv11 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents NavCDrv12 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents NavCDrv13 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents NavCDrv14 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents NavCDrv15 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents NavCDrv16 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Status1 As System.Windows.Forms.Label
+    Friend WithEvents Status2 As System.Windows.Forms.Label
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents Panel11 As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+    Friend WithEvents Timer4 As System.Windows.Forms.Timer
+    Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Panel13 As System.Windows.Forms.Panel
+    Friend WithEvents Panel14 As System.Windows.Forms.Panel
+    Friend WithEvents nav1F As System.Windows.Forms.Label
+    Friend WithEvents nav1B As System.Windows.Forms.Label
+    Friend WithEvents nav1A As System.Windows.Forms.Label
+    Friend WithEvents Panel15 As System.Windows.Forms.Panel
+    Friend WithEvents nav2B As System.Windows.Forms.Label
+    Friend WithEvents nav2A As System.Windows.Forms.Label
+    Friend WithEvents nav2F As System.Windows.Forms.Label
+    Friend WithEvents DragDropMenu As System.Windows.Forms.Panel
+    Friend WithEvents ToolStrip3 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripButton5 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton6 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton7 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Timer5 As System.Windows.Forms.Timer
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents PageSetupDialog1 As System.Windows.Forms.PageSetupDialog
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
+    Friend WithEvents suchContainer As System.Windows.Forms.Panel
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents LinkLabel8 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LinkLabel7 As System.Windows.Forms.LinkLabel
+    Friend WithEvents ToolStripButton8 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents MainMenu As System.Windows.Forms.Panel
+    Friend WithEvents ToolStrip5 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents StatusleisteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TastenbelegungToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripButton14 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton15 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStrip8 As System.Windows.Forms.ToolStrip
+End Class

@@ -1,0 +1,55 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripButton10 As ToolStripButton
+    Friend WithEvents ToolStripButton11 As ToolStripButton
+    Friend WithEvents ToolStripButton18 As ToolStripButton
+    Friend WithEvents ToolStripButton20 As ToolStripButton
+    Friend WithEvents Timer7 As Timer
+    Friend WithEvents ContextMenuStrip2 As ContextMenuStrip
+    Friend WithEvents PfadInZwischenablageKopierenToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ContextMenuStrip3 As ContextMenuStrip
+    Friend WithEvents PfadInZwischenablageKopierenToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents ToolStripLabel1 As ToolStripLabel
+    Friend WithEvents ToolStripTextBox1 As ToolStripTextBox
+    Friend WithEvents nav1C As Label
+    Friend WithEvents nav2C As Label
+    Friend WithEvents Timer8 As Timer
+    Friend WithEvents FavMenu As Panel
+    Friend WithEvents ToolStrip12 As ToolStrip
+    Friend WithEvents LesezeichenHinzufügenToolStripButton As ToolStripButton
+    Friend WithEvents LesezeichenVerwaltenToolStripButton As ToolStripButton
+    Friend WithEvents Fav0 As ToolStripButton
+    Friend WithEvents Fav1 As ToolStripButton
+    Friend WithEvents Fav2 As ToolStripButton
+    Friend WithEvents Fav3 As ToolStripButton
+    Friend WithEvents Fav4 As ToolStripButton
+    Friend WithEvents Fav5 As ToolStripButton
+    Friend WithEvents Fav6 As ToolStripButton
+    Friend WithEvents Fav7 As ToolStripButton
+    Friend WithEvents Fav8 As ToolStripButton
+    Friend WithEvents Fav9 As ToolStripButton
+    Friend WithEvents Fav10 As ToolStripButton
+    Friend WithEvents Fav11 As ToolStripButton
+    Friend WithEvents Fav12 As ToolStripButton
+    Friend WithEvents Fav13 As ToolStripButton
+    Friend WithEvents Fav14 As ToolStripButton
+    Friend WithEvents ToolStripButton21 As ToolStripButton
+    Friend WithEvents Fav15 As ToolStripButton
+    Friend WithEvents Fav16 As ToolStripButton
+    Friend WithEvents Fav17 As ToolStripButton
+    Friend WithEvents Fav18 As ToolStripButton
+    Friend WithEvents Fav19 As ToolStripButton
+    Friend WithEvents windowPanel As Panel
+    Friend WithEvents PictureBox4 As PictureBox
+    Friend WithEvents PictureBox7 As PictureBox
+    Friend WithEvents PictureBox6 As PictureBox
+    Friend WithEvents Panel5 As Panel
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Tastenbelegung As Panel
+    Friend WithEvents Line4 As PictureBox
+    Friend WithEvents Tab1 As Label
+    Friend WithEvents Tab2 As Label
+    Friend WithEvents Tab1b As Label
+End Class
