@@ -1,17 +1,31 @@
-' Shared helpers of the suite's tests: a scratch HOME with its own settings store, and the parts' executables from bin/.
+' Shared helpers of the suite's tests: a scratch HOME with its own settings store, the parts' executables from bin/,
+' and optionally a private X display, so that the windows a test looks for are its own.
 Public Class Scratch
     Implements IDisposable
 
     Public Shared ReadOnly BinDir As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "bin"))
     Public Shared ReadOnly StubBin As String = Path.GetFullPath(Path.Combine(BinDir, "..", "stubs", "bin"))
     Public ReadOnly Home As String
+    Public ReadOnly Display As String = Environment.GetEnvironmentVariable("DISPLAY")
+    ' What the started programs printed: Mono traces every MessageBox.Show and Interaction.Shell call with its arguments.
+    Public ReadOnly Output As New Text.StringBuilder()
+    Private ReadOnly xvfb As Process
+    Private ReadOnly started As New List(Of Process)
 
-    Public Sub New()
+    Public Sub New(Optional ownDisplay As Boolean = False)
         Home = Path.Combine(Path.GetTempPath(), "ocx-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(User, "ZIP"))
+        If ownDisplay Then
+            Dim psi As New ProcessStartInfo("Xvfb", "-displayfd 1 -screen 0 1280x1024x24 -nolisten tcp")
+            psi.UseShellExecute = False
+            psi.RedirectStandardOutput = True
+            psi.RedirectStandardError = True
+            xvfb = Process.Start(psi)
+            Display = ":" & xvfb.StandardOutput.ReadLine().Trim()
+        End If
     End Sub
 
-    ''' <summary>MyDocuments\Operation Center x64 Platform\User (MyDocuments is HOME under Mono).</summary>
+    ' MyDocuments\Operation Center x64 Platform\User (MyDocuments is HOME under Mono).
     Public ReadOnly Property User As String
         Get
             Return Path.Combine(Home, "Operation Center x64 Platform", "User")
@@ -31,7 +45,7 @@ Public Class Scratch
         doc.Save(f)
     End Sub
 
-    ''' <summary>The setting's value, or Nothing where it is not set.</summary>
+    ' The setting's value, or Nothing where it is not set.
     Public Function GetSetting(section As String, key As String) As String
         Dim f As String = SectionFile(section)
         If Not File.Exists(f) Then Return Nothing
@@ -39,29 +53,78 @@ Public Class Scratch
         Return If(v Is Nothing, Nothing, v.Value)
     End Function
 
-    ''' <summary>Starts bin/exe under Mono with this HOME; the caller waits or kills.</summary>
+    ' Starts bin/exe under Mono with this HOME and display; Dispose kills what is still running.
     Public Function Start(exe As String, Optional args As String = "") As Process
-        Dim psi As New ProcessStartInfo("mono", """" & Path.Combine(BinDir, exe) & """ " & args)
+        Dim psi As New ProcessStartInfo("mono", "--trace=M:System.Windows.Forms.MessageBox:Show,M:Microsoft.VisualBasic.Interaction:Shell """ & Path.Combine(BinDir, exe) & """ " & args)
         psi.UseShellExecute = False
         psi.WorkingDirectory = Home
+        psi.RedirectStandardOutput = True
+        psi.RedirectStandardError = True
         psi.EnvironmentVariables("HOME") = Home
+        psi.EnvironmentVariables("DISPLAY") = Display
         psi.EnvironmentVariables("MONO_IOMAP") = "all"
         psi.EnvironmentVariables("PATH") = StubBin & ":" & Environment.GetEnvironmentVariable("PATH")
-        Return Process.Start(psi)
+        Dim p As Process = Process.Start(psi)
+        AddHandler p.OutputDataReceived, AddressOf Collect
+        AddHandler p.ErrorDataReceived, AddressOf Collect
+        p.BeginOutputReadLine()
+        p.BeginErrorReadLine()
+        started.Add(p)
+        Return p
     End Function
 
-    ''' <summary>Runs bin/exe to its end (at most timeoutMs) and returns its exit code.</summary>
+    Private Sub Collect(sender As Object, e As DataReceivedEventArgs)
+        If e.Data Is Nothing Then Return
+        SyncLock Output
+            Output.AppendLine(e.Data)
+        End SyncLock
+    End Sub
+
+    ' Runs bin/exe to its end (at most timeoutMs) and returns its exit code.
     Public Function Run(exe As String, Optional args As String = "", Optional timeoutMs As Integer = 60000) As Integer
-        Using p As Process = Start(exe, args)
-            If Not p.WaitForExit(timeoutMs) Then
-                p.Kill()
-                Throw New TimeoutException(exe & " " & args & " did not end")
-            End If
-            Return p.ExitCode
+        Dim p As Process = Start(exe, args)
+        If Not p.WaitForExit(timeoutMs) Then
+            p.Kill()
+            Throw New TimeoutException(exe & " " & args & " did not end")
+        End If
+        p.WaitForExit()
+        Return p.ExitCode
+    End Function
+
+    ' True once a started program has shown a message box, or made a Shell call, whose arguments contain text.
+    Public Function Shown(text As String, Optional timeoutMs As Integer = 30000) As Boolean
+        Return WaitFor(Function()
+                           SyncLock Output
+                               Return Output.ToString().Contains(text)
+                           End SyncLock
+                       End Function, timeoutMs)
+    End Function
+
+    ' Runs xdotool on this test's display, e.g. Xdo("key Return"), and returns what it printed.
+    Public Function Xdo(args As String) As String
+        Dim psi As New ProcessStartInfo("xdotool", args)
+        psi.UseShellExecute = False
+        psi.RedirectStandardOutput = True
+        psi.RedirectStandardError = True
+        psi.EnvironmentVariables("DISPLAY") = Display
+        Using p As Process = Process.Start(psi)
+            Dim o As String = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return o.Trim()
         End Using
     End Function
 
-    ''' <summary>Waits until cond holds (polled every 200 ms) or timeoutMs passes.</summary>
+    ' Waits for a visible window (form, control, message box) whose name matches the pattern; returns its id or Nothing.
+    Public Function WaitWindow(pattern As String, Optional timeoutMs As Integer = 30000) As String
+        Dim id As String = Nothing
+        WaitFor(Function()
+                    id = Xdo("search --onlyvisible --name """ & pattern & """").Split({CChar(vbLf)}, StringSplitOptions.RemoveEmptyEntries).LastOrDefault()
+                    Return id IsNot Nothing
+                End Function, timeoutMs)
+        Return id
+    End Function
+
+    ' Waits until cond holds (polled every 200 ms) or timeoutMs passes.
     Public Shared Function WaitFor(cond As Func(Of Boolean), Optional timeoutMs As Integer = 30000) As Boolean
         Dim sw = Stopwatch.StartNew()
         Do
@@ -71,13 +134,23 @@ Public Class Scratch
         Return cond()
     End Function
 
-    ''' <summary>The lines that the Windows-program stand-in logged (name and arguments).</summary>
+    ' The lines that the Windows-program stand-in logged (name and arguments).
     Public Function WindowsPrograms() As String
         Dim f As String = Path.Combine(Home, "windows-programs.log")
         Return If(File.Exists(f), File.ReadAllText(f), "")
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        For Each p As Process In started
+            Try
+                If Not p.HasExited Then p.Kill()
+            Catch
+            End Try
+        Next
+        Try
+            If xvfb IsNot Nothing Then xvfb.Kill()
+        Catch
+        End Try
         Try
             Directory.Delete(Home, True)
         Catch

@@ -74,7 +74,7 @@ Public Class Form1
         End If
 
         ' If the source does not end in ".zip", the dialog stays invisible.
-        If LCase(Microsoft.VisualBasic.Strings.Right(GetSetting("Operation Center x64 Platform", "Temporary", "ZIP_Source", ""), 4)) <> ".zip" Then
+        If LCase(Microsoft.VisualBasic.Strings.Right(GetSetting("Operation Center x64 Platform", "Settings", "ZIP_Pfad", ""), 4)) <> ".zip" Then
             Form3.Opacity = 0
         End If
         Form3.Timer1.Enabled = True

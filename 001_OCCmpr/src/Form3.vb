@@ -198,7 +198,10 @@ Public Class Form3
 
                     ' Only this entry's failure should count.
                     Err.Clear()
+                    ' An error here resumes after End Using, so the flag is set before and cleared after.
+                    Result = 1
                     entry.ExtractToFile(pfadWork & "_zip_test")
+                    Result = 0
                     If Err.Number > 0 Then
                         Result = 1
                         Exit For

@@ -12,8 +12,8 @@ Public Class Form1
         End If
 
 
-        If Form15.isOn.Text = "1" Then
-            Me.BackColor = Form15.BackColor
+        If Form60.isOn.Text = "1" Then
+            Me.BackColor = Form60.BackColor
         End If
 
         ' Focus is set on the first tick, after the form is shown; the tick turns the timer off,

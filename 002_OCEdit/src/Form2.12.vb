@@ -158,32 +158,32 @@ weiterC:
 
     End Sub
 
-    Private Sub AusschneidenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AusschneidenToolStripMenuItem.Click
+    Private Sub AusschneidenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AusschneidenToolStripMenuItem.Click, AusschneidenToolStripMenuItem1.Click
         On Error Resume Next
         Ausschneiden()
     End Sub
 
-    Private Sub KopierenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KopierenToolStripMenuItem.Click
+    Private Sub KopierenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KopierenToolStripMenuItem.Click, KopierenToolStripMenuItem1.Click, ToolStripButton1.Click
         On Error Resume Next
         Kopieren()
     End Sub
 
-    Private Sub EinfügenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EinfügenToolStripMenuItem.Click
+    Private Sub EinfügenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EinfügenToolStripMenuItem.Click, EinfügenToolStripMenuItem2.Click, ToolStripButton20.Click
         On Error Resume Next
         Einfügen()
     End Sub
 
-    Private Sub LöschenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LöschenToolStripMenuItem.Click
+    Private Sub LöschenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LöschenToolStripMenuItem.Click, LöschenToolStripMenuItem1.Click, ToolStripButton3.Click
         On Error Resume Next
         Löschen()
     End Sub
 
-    Private Sub RückgängigToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RückgängigToolStripMenuItem.Click
+    Private Sub RückgängigToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RückgängigToolStripMenuItem.Click, RückgängigToolStripMenuItem1.Click
         On Error Resume Next
         Rückgängig()
     End Sub
 
-    Private Sub SuchenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SuchenToolStripMenuItem.Click
+    Private Sub SuchenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SuchenToolStripMenuItem.Click, SuchenToolStripMenuItem2.Click, ToolStripButton2.Click
         On Error Resume Next
         Suchen()
     End Sub
@@ -238,7 +238,7 @@ weiterC:
 
     End Sub
 
-    Private Sub ToolStripButton4_Click(sender As Object, e As EventArgs) Handles ToolStripButton4.Click
+    Private Sub ToolStripButton4_Click(sender As Object, e As EventArgs) Handles ToolStripButton4.Click, SpeichernToolStripMenuItem1.Click
         On Error Resume Next
 
         Speichern()
@@ -257,6 +257,34 @@ weiterC:
     Private Sub CheckBox2_LostFocus(sender As Object, e As EventArgs) Handles CheckBox2.LostFocus
         On Error Resume Next
         AcceptButton = Nothing
+    End Sub
+
+    Private Sub TextBox1_GotFocus(sender As Object, e As EventArgs) Handles TextBox1.GotFocus
+        On Error Resume Next
+        ' Copy, cut, paste and select all act on this field while it has the focus.
+        pasteIn = 1
+        AcceptButton = Button1
+    End Sub
+
+    Private Sub TextBox2_GotFocus(sender As Object, e As EventArgs) Handles TextBox2.GotFocus
+        On Error Resume Next
+        ' Copy, cut, paste and select all act on this field while it has the focus.
+        pasteIn = 2
+        AcceptButton = Button9
+    End Sub
+
+    Private Sub TextBox3_GotFocus(sender As Object, e As EventArgs) Handles TextBox3.GotFocus
+        On Error Resume Next
+        ' Copy, cut, paste and select all act on this field while it has the focus.
+        pasteIn = 3
+        AcceptButton = Button9
+    End Sub
+
+    Private Sub TextBox4_GotFocus(sender As Object, e As EventArgs) Handles TextBox4.GotFocus
+        On Error Resume Next
+        ' Copy, cut, paste and select all act on this field while it has the focus.
+        pasteIn = 4
+        AcceptButton = Button6
     End Sub
 
     Private Sub TextBox2_LostFocus(sender As Object, e As EventArgs) Handles TextBox2.LostFocus

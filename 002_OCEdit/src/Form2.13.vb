@@ -351,6 +351,50 @@ subroutine1:
         Cursor = Cursors.Arrow
     End Sub
 
+    Private Sub Timer2_Tick(sender As Object, e As EventArgs) Handles Timer2.Tick
+        On Error Resume Next
+        ' Started by RichTextBox1_KeyUp, so the colours follow 1.5 s after typing stops.
+        Timer2.Enabled = False
+        syntaxHervorhebung()
+    End Sub
+
+    ''' <summary>
+    ''' Colours keywords, strings and comments of plain text while the button is checked. The
+    ''' colours are not saved, because plain text keeps none. Selection and changed stay as they
+    ''' were.
+    ''' </summary>
+    Sub syntaxHervorhebung()
+        On Error Resume Next
+        If SyntaxHervorhebungToolStripButton.Checked = False Or noSyntaxUpdateNeeded > 0 Or isRichtext = 1 Or isCSV = 1 Then
+            Exit Sub
+        End If
+        Dim changedAlt = changed
+        Dim curStart As Integer = RichTextBox1.SelectionStart
+        Dim curLength As Integer = RichTextBox1.SelectionLength
+        Dim muster(2) As String
+        Dim farbe(2) As Color
+        muster(0) = "\b(If|Then|Else|ElseIf|End|Sub|Function|Dim|As|For|Each|Next|Do|Loop|While|Return|Public|Private|Class|Imports|New|Select|Case|Not|And|Or|void|int|string|bool|class|public|private|static|return|if|else|for|foreach|while|function|var|let|const|import|from|def|include|true|false|null|True|False|Nothing)\b"
+        farbe(0) = Color.Blue
+        muster(1) = "\x22[^\x22\n]*\x22"
+        farbe(1) = Color.Brown
+        muster(2) = "(?m)(//|#|^\s*').*$"
+        farbe(2) = Color.Green
+        Form3.editField.Text = RichTextBox1.Text
+        Form3.editField.SelectAll()
+        Form3.editField.SelectionFont = Form3.fontTemplate.Font
+        Form3.editField.SelectionColor = RichTextBox1.ForeColor
+        For i As Integer = 0 To 2
+            For Each treffer As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(Form3.editField.Text, muster(i))
+                Form3.editField.Select(treffer.Index, treffer.Length)
+                Form3.editField.SelectionColor = farbe(i)
+            Next
+        Next
+        RichTextBox1.Rtf = Form3.editField.Rtf
+        RichTextBox1.SelectionStart = curStart
+        RichTextBox1.SelectionLength = curLength
+        changed = changedAlt
+    End Sub
+
     Private Sub Button10_Click(sender As Object, e As EventArgs) Handles Button10.Click
         On Error Resume Next
         ' While u8Label is shown, the first click only hides it, and a later click closes the
@@ -404,13 +448,43 @@ subroutine1:
         On Error Resume Next
     End Sub
 
-    Private Sub ErsetzenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ErsetzenToolStripMenuItem.Click
+    Private Sub AnomalienKorrigierenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AnomalienKorrigierenToolStripMenuItem.Click
+        On Error Resume Next
+        checkHideMenu()
+        Form1.initForm()
+        Form1.ShowDialog()
+    End Sub
+
+    Private Sub DatumUhrzeitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DatumUhrzeitToolStripMenuItem.Click
+        On Error Resume Next
+        checkHideMenu()
+        Form5.initForm()
+        Form5.ShowDialog()
+    End Sub
+
+    Private Sub ASCIICodeTabelleToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ASCIICodeTabelleToolStripMenuItem.Click
+        On Error Resume Next
+        Cursor = Cursors.WaitCursor
+        checkHideMenu()
+        Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /ascii", AppWinStyle.NormalFocus)
+        Cursor = Cursors.Arrow
+    End Sub
+
+    Private Sub TextbausteineToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TextbausteineToolStripMenuItem.Click
+        On Error Resume Next
+        Cursor = Cursors.WaitCursor
+        checkHideMenu()
+        Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /textbausteine", AppWinStyle.NormalFocus)
+        Cursor = Cursors.Arrow
+    End Sub
+
+    Private Sub ErsetzenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ErsetzenToolStripMenuItem.Click, ErsetzenToolStripMenuItem1.Click
         On Error Resume Next
         Ersetzen()
     End Sub
 
 
-    Private Sub GeheZuToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GeheZuToolStripMenuItem.Click
+    Private Sub GeheZuToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GeheZuToolStripMenuItem.Click, GeheZuToolStripMenuItem1.Click
         On Error Resume Next
         GeheZu()
     End Sub
@@ -453,7 +527,7 @@ subroutine1:
         On Error Resume Next
         ' The hover colour only changes on Windows 11 when Form15.isOn is "0" and the design is
         ' Dunkelgrau, Blau or Schwarz. An unset design counts as Dunkelgrau.
-        If InStr(" " + My.Computer.Info.OSFullName, "Windows 11") > 0 And Form15.isOn.Text = "0" Then
+        If InStr(" " + My.Computer.Info.OSFullName, "Windows 11") > 0 And Form60.isOn.Text = "0" Then
             If GetSetting("Operation Center x64 Platform", "Settings", "Design", "Dunkelgrau") = "Dunkelgrau" Or GetSetting("Operation Center x64 Platform", "Settings", "Design", "Dunkelgrau") = "Blau" Or GetSetting("Operation Center x64 Platform", "Settings", "Design", "Dunkelgrau") = "Schwarz" Then
                 ToolStripButton15.ForeColor = Color.Black
             End If
@@ -467,7 +541,7 @@ subroutine1:
             Exit Sub
         End If
 
-        If InStr(" " + My.Computer.Info.OSFullName, "Windows 11") > 0 And Form15.isOn.Text = "0" Then
+        If InStr(" " + My.Computer.Info.OSFullName, "Windows 11") > 0 And Form60.isOn.Text = "0" Then
             If GetSetting("Operation Center x64 Platform", "Settings", "Design", "Dunkelgrau") = "Dunkelgrau" Or GetSetting("Operation Center x64 Platform", "Settings", "Design", "Dunkelgrau") = "Blau" Or GetSetting("Operation Center x64 Platform", "Settings", "Design", "Dunkelgrau") = "Schwarz" Then
                 ToolStripButton15.ForeColor = Color.White
             End If

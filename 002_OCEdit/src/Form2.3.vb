@@ -97,7 +97,7 @@ Partial Public Class Form2
         Else
             commandCopy = Command()
         End If
-        Form15.checkContrast()
+        Form60.checkContrast()
         loadDesign()
 
         If GetSetting("Operation Center x64 Platform", "Settings", "Editor_Augenschonend", 0) = 1 Then

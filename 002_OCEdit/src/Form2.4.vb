@@ -269,7 +269,7 @@ Partial Public Class Form2
         Timer1.Enabled = True
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click
+    Private Sub Button2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button2.Click, Button8.Click
         On Error Resume Next
         ' This runs Resizing at once rather than through Timer1, after the panel is hidden.
         Me.AcceptButton = Nothing

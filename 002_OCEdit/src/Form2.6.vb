@@ -208,6 +208,31 @@ Partial Public Class Form2
         On Error Resume Next
         ViewMenu.Visible = 0
     End Sub
+    Sub checkHideMenu()
+        On Error Resume Next
+        ' The menu bar shown by Alt is hidden again after a menu command, unless it is kept.
+        If GetSetting("Operation Center x64 Platform", "Settings", "Show_Menu_always", 0) = 0 Then
+            MenuStrip1.Visible = False
+        End If
+        hideMenus()
+    End Sub
+    Private Sub NeuToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles NeuToolStripMenuItem1.Click
+        On Error Resume Next
+        Cursor = Cursors.WaitCursor
+        checkHideMenu()
+        Shell(My.Application.Info.DirectoryPath & "\OCEdit.exe", AppWinStyle.NormalFocus, False)
+        Cursor = Cursors.Arrow
+    End Sub
+    Private Sub ÖffnenToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ÖffnenToolStripMenuItem1.Click
+        On Error Resume Next
+        checkHideMenu()
+        Öffnen()
+    End Sub
+    Private Sub SpeichernunterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SpeichernunterToolStripMenuItem.Click
+        On Error Resume Next
+        checkHideMenu()
+        speichernUnter()
+    End Sub
     Public Sub Öffnen()
         On Error Resume Next
         hideMenus()

@@ -20,11 +20,11 @@ Partial Public Class Form2
         End If
         Dim fehlerBeimLaden As Integer = 0
         ' CSV returns here, so changed, dateiName and the title are left to loadCSV.
-        If LCase(Right(dn, 4)) = ".csv" Then
+        If LCase(Strings.Right(dn, 4)) = ".csv" Then
             loadCSV(dn)
             Exit Sub
         End If
-        If LCase(Right(dn, 5)) = ".docx" Or LCase(Right(dn, 4)) = ".odt" Then
+        If LCase(Strings.Right(dn, 5)) = ".docx" Or LCase(Strings.Right(dn, 4)) = ".odt" Then
             Dim currentUserPath As String = FileIO.SpecialDirectories.MyDocuments + "\Operation Center x64 Platform\User\"
             ' The source path is passed to the converter through this setting, and emptying it is
             ' the completion signal awaited below.
@@ -81,7 +81,7 @@ Partial Public Class Form2
             isDocx = 1
             convertToRichtext()
             My.Computer.FileSystem.DeleteFile(currentUserPath + "~preview.tmp")
-        ElseIf LCase(Right(dn, 4)) = ".rtf" Then
+        ElseIf LCase(Strings.Right(dn, 4)) = ".rtf" Then
             convertToRichtext()
             Err.Clear()
             Form3.ndaField.Clear()
@@ -106,7 +106,7 @@ Partial Public Class Form2
                 ' SelectionLength to 0 afterwards collapses the selection.
                 RichTextBox1.SelectAll()
                 RichTextBox1.Font = New Font(RichTextBox1.Font.Name, SeitenbreiteBegrenzenToolStripMenuItem.Font.Size)
-                If Right(Command(), 2) = "/v" Then
+                If Strings.Right(Command(), 2) = "/v" Then
                     RichTextBox1.SelectionIndent = 76
                     RichTextBox1.SelectionRightIndent = 76
                 End If
@@ -119,36 +119,36 @@ Partial Public Class Form2
                 Dim dateityp2 As Integer = 0
                 ' Each test compares the last n characters of the name, case-insensitively; only
                 ' these extensions get the encoding check.
-                If LCase(Right(dn, 4)) = ".asm" Then dateityp2 = 1
-                If LCase(Right(dn, 4)) = ".asp" Then dateityp2 = 1
-                If LCase(Right(dn, 4)) = ".bas" Then dateityp2 = 1
-                If LCase(Right(dn, 4)) = ".bat" Then dateityp2 = 1
-                If LCase(Right(dn, 2)) = ".c" Then dateityp2 = 1
-                If LCase(Right(dn, 4)) = ".cpp" Then dateityp2 = 1
-                If LCase(Right(dn, 3)) = ".cs" Then dateityp2 = 1
-                If LCase(Right(dn, 4)) = ".css" Then dateityp2 = 1
-                If LCase(Right(dn, 4)) = ".diz" Then dateityp2 = 1
-                If LCase(Right(dn, 5)) = ".html" Then dateityp2 = 1
-                If LCase(Right(dn, 4)) = ".htm" Then dateityp2 = 1
-                If LCase(Right(dn, 4)) = ".inf" Then dateityp2 = 1
-                If LCase(Right(dn, 4)) = ".ini" Then dateityp2 = 1
-                If LCase(Right(dn, 4)) = ".log" Then dateityp2 = 1
-                If LCase(Right(dn, 5)) = ".java" Then dateityp2 = 1
-                If LCase(Right(dn, 4)) = ".jsp" Then dateityp2 = 1
-                If LCase(Right(dn, 3)) = ".js" Then dateityp2 = 1
-                If LCase(Right(dn, 4)) = ".nfo" Then dateityp2 = 1
-                If LCase(Right(dn, 4)) = ".php" Then dateityp2 = 1
-                If LCase(Right(dn, 3)) = ".py" Then dateityp2 = 1
-                If LCase(Right(dn, 4)) = ".pyw" Then dateityp2 = 1
-                If LCase(Right(dn, 4)) = ".reg" Then dateityp2 = 1
-                If LCase(Right(dn, 4)) = ".rtf" Then dateityp2 = 1
-                If LCase(Right(dn, 4)) = ".sql" Then dateityp2 = 1
-                If LCase(Right(dn, 4)) = ".txt" Then dateityp2 = 1
-                If LCase(Right(dn, 4)) = ".url" Then dateityp2 = 1
-                If LCase(Right(dn, 3)) = ".vb" Then dateityp2 = 1
-                If LCase(Right(dn, 4)) = ".vbs" Then dateityp2 = 1
-                If LCase(Right(dn, 4)) = ".yml" Then dateityp2 = 1
-                If LCase(Right(dn, 4)) = ".xml" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 4)) = ".asm" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 4)) = ".asp" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 4)) = ".bas" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 4)) = ".bat" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 2)) = ".c" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 4)) = ".cpp" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 3)) = ".cs" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 4)) = ".css" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 4)) = ".diz" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 5)) = ".html" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 4)) = ".htm" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 4)) = ".inf" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 4)) = ".ini" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 4)) = ".log" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 5)) = ".java" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 4)) = ".jsp" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 3)) = ".js" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 4)) = ".nfo" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 4)) = ".php" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 3)) = ".py" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 4)) = ".pyw" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 4)) = ".reg" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 4)) = ".rtf" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 4)) = ".sql" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 4)) = ".txt" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 4)) = ".url" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 3)) = ".vb" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 4)) = ".vbs" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 4)) = ".yml" Then dateityp2 = 1
+                If LCase(Strings.Right(dn, 4)) = ".xml" Then dateityp2 = 1
                 If dateityp2 = 1 Then
                     ' Any one listed sequence is enough to treat the text as wrongly decoded, so
                     ' the order of the tests does not change the result.
@@ -238,8 +238,8 @@ Partial Public Class Form2
         dateiName = dn
         ' With /v at the end of the command line, Word and OpenDocument files keep their path and
         ' get a normal title below.
-        If LCase(Right(Command(), 2)) = "/v" Then
-        ElseIf LCase(Right(dn, 5)) = ".docx" Or LCase(Right(dn, 4)) = ".odt" Then
+        If LCase(Strings.Right(Command(), 2)) = "/v" Then
+        ElseIf LCase(Strings.Right(dn, 5)) = ".docx" Or LCase(Strings.Right(dn, 4)) = ".odt" Then
             ' Without /v, a converted document keeps no file name and is titled as untitled.
             dateiName = ""
             If Form3.lang.Text = "1" Then
@@ -268,8 +268,8 @@ Partial Public Class Form2
         ' Scans backwards for the last backslash, e.g. "C:\a\b.txt" gives "C:\a\". If there is no
         ' backslash, both dialogs keep their current directory.
         For i As Integer = Len(dateiName) To 1 Step -1
-            If Right(Left(dateiName, i), 1) = "\" Then
-                dateiname2 = Left(dateiName, i)
+            If Strings.Right(Strings.Left(dateiName, i), 1) = "\" Then
+                dateiname2 = Strings.Left(dateiName, i)
                 OpenFileDialog1.InitialDirectory = dateiname2
                 SaveFileDialog1.InitialDirectory = dateiname2
                 Exit For

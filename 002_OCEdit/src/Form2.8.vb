@@ -277,7 +277,7 @@ Partial Public Class Form2
             colg0 = 216
             colb0 = 197
 
-            If Form15.isOn.Text = "1" Then
+            If Form60.isOn.Text = "1" Then
                 bg3R = 51
                 bg3G = 46
                 bg3B = 41
@@ -355,18 +355,18 @@ Partial Public Class Form2
 20:
         ' This block must stay after the theme colours, because it overwrites the backgrounds set
         ' above with Form15's colour.
-        If Form15.isOn.Text = "1" Then
-            Me.BackColor = Form15.BackColor
-            Panel1.BackColor = Form15.BackColor
-            MenuStrip1.BackColor = Form15.BackColor
-            RichTextBox1.BackColor = Form15.BackColor
-            ViewMenu.BackColor = Form15.BackColor
-            Abstand_unten.BackColor = Form15.BackColor
-            ToolStrip6.BackColor = Form15.BackColor
-            ToolStrip2.BackColor = Form15.BackColor
-            ToolStripLabel2.BackColor = Form15.BackColor
-            ToolStripLabel3.BackColor = Form15.BackColor
-            PictureBox9.BackColor = Form15.BackColor
+        If Form60.isOn.Text = "1" Then
+            Me.BackColor = Form60.BackColor
+            Panel1.BackColor = Form60.BackColor
+            MenuStrip1.BackColor = Form60.BackColor
+            RichTextBox1.BackColor = Form60.BackColor
+            ViewMenu.BackColor = Form60.BackColor
+            Abstand_unten.BackColor = Form60.BackColor
+            ToolStrip6.BackColor = Form60.BackColor
+            ToolStrip2.BackColor = Form60.BackColor
+            ToolStripLabel2.BackColor = Form60.BackColor
+            ToolStripLabel3.BackColor = Form60.BackColor
+            PictureBox9.BackColor = Form60.BackColor
 
             StatusanzeigeToolStripButton.ForeColor = Color.White
             StatusanzeigeToolStripMenuItem.ForeColor = Color.White
@@ -473,5 +473,55 @@ Partial Public Class Form2
         RichTextBox1.Focus()
     End Sub
 
+
+    Private Sub StatusanzeigeToolStripButton_Click(ByVal sender As System.Object, _
+    ByVal e As System.EventArgs) Handles StatusanzeigeToolStripButton.Click
+        On Error Resume Next
+
+        ViewMenu.Visible = False
+        ' A missing setting counts as 1, so the first click turns the status line off.
+        If GetSetting("Operation Center x64 Platform", _
+       "Settings", "Editor_Statusanzeige", 1) = 1 Then
+            SaveSetting("Operation Center x64 Platform", _
+           "Settings", "Editor_Statusanzeige", 0)
+            StatusanzeigeToolStripButton.Checked = False
+            statusLabel.Visible = False
+        Else
+            SaveSetting("Operation Center x64 Platform", _
+           "Settings", "Editor_Statusanzeige", 1)
+            StatusanzeigeToolStripButton.Checked = True
+            statusLabel.Visible = True
+        End If
+        Resizing()
+        updateStatus()
+    End Sub
+
+    Private Sub SyntaxHervorhebungToolStripButton_Click(ByVal sender As System.Object, _
+    ByVal e As System.EventArgs) Handles SyntaxHervorhebungToolStripButton.Click
+        On Error Resume Next
+
+        ViewMenu.Visible = False
+        Dim changedAlt = changed
+        If GetSetting("Operation Center x64 Platform", _
+       "Settings", "Editor_Syntaxhervorhebung", 0) = 1 Then
+            SaveSetting("Operation Center x64 Platform", _
+           "Settings", "Editor_Syntaxhervorhebung", 0)
+            SyntaxHervorhebungToolStripButton.Checked = False
+            ' Only plain text is coloured, so its colours are cleared again.
+            If isRichtext = 0 And isCSV = 0 Then
+                RichTextBox1.SelectAll()
+                RichTextBox1.SelectionColor = RichTextBox1.ForeColor
+                RichTextBox1.SelectionLength = 0
+            End If
+        Else
+            SaveSetting("Operation Center x64 Platform", _
+           "Settings", "Editor_Syntaxhervorhebung", 1)
+            SyntaxHervorhebungToolStripButton.Checked = True
+            noSyntaxUpdateNeeded = 0
+            syntaxHervorhebung()
+        End If
+        changed = changedAlt
+        RichTextBox1.Focus()
+    End Sub
 
 End Class

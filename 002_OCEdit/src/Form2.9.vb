@@ -154,6 +154,16 @@ Partial Public Class Form2
         updateStatus()
         Cursor = Cursors.Arrow
     End Sub
+    Private Sub ZentriertToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ZentriertToolStripMenuItem.Click
+        On Error Resume Next
+        Cursor = Cursors.WaitCursor
+        checkHideMenu()
+        RichTextBox1.SelectionAlignment = HorizontalAlignment.Center
+        changed = 1
+        isRichtext = 1
+        updateStatus()
+        Cursor = Cursors.Arrow
+    End Sub
     Private Sub ErweiterteZwischenablageToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ErweiterteZwischenablageToolStripMenuItem.Click
         On Error Resume Next
         Cursor = Cursors.WaitCursor

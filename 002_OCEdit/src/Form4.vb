@@ -48,8 +48,8 @@ Public Class Form4
         End If
         ' When Form15.isOn.Text is "1", the form takes Form15's background color instead of the
         ' designer value.
-        If Form15.isOn.Text = "1" Then
-            Me.BackColor = Form15.BackColor
+        If Form60.isOn.Text = "1" Then
+            Me.BackColor = Form60.BackColor
         End If
     End Sub
 

@@ -79,8 +79,8 @@ Public Class Form5
         Else
             ListBox1.Font = New Font(ListBox1.Font.Name, 8)
         End If
-        If Form15.isOn.Text = "1" Then
-            Me.BackColor = Form15.BackColor
+        If Form60.isOn.Text = "1" Then
+            Me.BackColor = Form60.BackColor
         End If
         Timer1.Enabled = True
     End Sub

@@ -114,7 +114,7 @@ Public Class Form6
             ListView1.Font = New Font(ListView1.Font.Name, 8)
         End If
 
-        If Form15.isOn.Text = "1" Then BackColor = Form15.BackColor
+        If Form60.isOn.Text = "1" Then BackColor = Form60.BackColor
     End Sub
 
 End Class

@@ -7,11 +7,11 @@ Partial Public Class Form1
     ''' <summary>
     ''' Any mouse press on the panel closes open menus, whatever way they were opened.
     ''' </summary>
-    Private Sub Panel3_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub Panel3_MouseDown(sender As Object, e As MouseEventArgs) Handles Panel3.MouseDown
         On Error Resume Next
         hideMenus()
     End Sub
-    Private Sub Panel3_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub Panel3_MouseMove(sender As Object, e As MouseEventArgs) Handles Panel3.MouseMove
         On Error Resume Next
         ' Mouse movement over the panel closes the menus only when navOpenedByKey is 0, so a menu
         ' opened from the keyboard stays open while the mouse moves.
@@ -19,7 +19,7 @@ Partial Public Class Form1
             hideMenus()
         End If
     End Sub
-    Private Sub Panel3_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub Panel3_Paint(sender As Object, e As PaintEventArgs) Handles Panel3.Paint
     End Sub
     Private Sub NeuEinlesenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NeuEinlesenToolStripMenuItem.Click
         On Error Resume Next

@@ -112,7 +112,7 @@ Partial Public Class Form1
         Me.Cursor = Cursors.Arrow
 
     End Sub
-    Private Sub HeaderTitle1_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub HeaderTitle1_DoubleClick(sender As Object, e As EventArgs) Handles HeaderTitle1.DoubleClick
         On Error Resume Next
         ' Fenster must be set before the call, because select-all reads it to choose the pane.
         Form3.Fenster.Text = "1"
@@ -120,7 +120,7 @@ Partial Public Class Form1
         ListView1.Focus()
 
     End Sub
-    Private Sub HeaderTitle2_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub HeaderTitle2_DoubleClick(sender As Object, e As EventArgs) Handles HeaderTitle2.DoubleClick
         On Error Resume Next
         ' Fenster must be set before the call, because select-all reads it to choose the pane.
         Form3.Fenster.Text = "2"
@@ -292,21 +292,21 @@ de3:
         Form3.locationLocal.Text = Microsoft.VisualBasic.Left(nav1E.Text, 2) + "\"
         EinlesenLokal()
     End Sub
-    Private Sub nav1F_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub nav1F_MouseDown(sender As Object, e As MouseEventArgs) Handles nav1F.MouseDown
         On Error Resume Next
         If e.Button <> Windows.Forms.MouseButtons.Left Then
             Exit Sub
         End If
         nav1F_MouseMove(Me, e)
     End Sub
-    Private Sub nav2F_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub nav2F_MouseDown(sender As Object, e As MouseEventArgs) Handles nav2F.MouseDown
         On Error Resume Next
         If e.Button <> Windows.Forms.MouseButtons.Left Then
             Exit Sub
         End If
         nav2F_MouseMove(Me, e)
     End Sub
-    Private Sub nav2F_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub nav2F_MouseMove(sender As Object, e As MouseEventArgs) Handles nav2F.MouseMove
         On Error Resume Next
         ' Moving over the opener while the menu is already open for this pane does nothing, so the
         ' menu is not rebuilt on every mouse move.
@@ -485,7 +485,7 @@ de3:
 
     End Sub
 
-    Private Sub nav1F_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub nav1F_MouseMove(sender As Object, e As MouseEventArgs) Handles nav1F.MouseMove
         On Error Resume Next
         ' Moving over the opener while the menu is already open for this pane does nothing, so the
         ' menu is not rebuilt on every mouse move.
@@ -681,7 +681,7 @@ de3:
 
     End Sub
 
-    Private Sub ListView1_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ListView1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListView1.SelectedIndexChanged
         On Error Resume Next
         Timer5.Enabled = False
         ' Disabling and re-enabling Timer5 restarts its interval, so a burst of selection changes
@@ -691,33 +691,33 @@ de3:
 
     End Sub
 
-    Private Sub Panel14_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub Panel14_MouseDown(sender As Object, e As MouseEventArgs) Handles Panel14.MouseDown
         On Error Resume Next
         hideMenus()
         ListView1.Focus()
 
     End Sub
 
-    Private Sub Panel14_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub Panel14_MouseMove(sender As Object, e As MouseEventArgs) Handles Panel14.MouseMove
         On Error Resume Next
         hideMenus()
     End Sub
-    Private Sub Panel15_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub Panel15_MouseDown(sender As Object, e As MouseEventArgs) Handles Panel15.MouseDown
         On Error Resume Next
         hideMenus()
         ListView2.Focus()
 
     End Sub
-    Private Sub Panel15_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub Panel15_MouseMove(sender As Object, e As MouseEventArgs) Handles Panel15.MouseMove
         On Error Resume Next
         hideMenus()
     End Sub
-    Private Sub HeaderTitle1_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub HeaderTitle1_MouseDown(sender As Object, e As MouseEventArgs) Handles HeaderTitle1.MouseDown
         On Error Resume Next
 
         If e.Button = Windows.Forms.MouseButtons.Left Then ListView1.Focus()
     End Sub
-    Private Sub HeaderTitle2_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub HeaderTitle2_MouseDown(sender As Object, e As MouseEventArgs) Handles HeaderTitle2.MouseDown
         On Error Resume Next
         If e.Button = Windows.Forms.MouseButtons.Left Then ListView2.Focus()
 

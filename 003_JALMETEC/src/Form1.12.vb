@@ -379,7 +379,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub nav2F_Click(sender As Object, e As EventArgs)
+    Private Sub nav2F_Click(sender As Object, e As EventArgs) Handles nav2F.Click
 
     End Sub
 

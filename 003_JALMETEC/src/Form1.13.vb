@@ -120,7 +120,7 @@ Partial Public Class Form1
         KopierenToolStripMenuItem_Click(Me, e)
     End Sub
 
-    Private Sub buttonDelete_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub buttonDelete_MouseMove(sender As Object, e As MouseEventArgs) Handles buttonDelete.MouseMove
         On Error Resume Next
 
         ' Menus opened from the keyboard stay open while the mouse moves; only otherwise are they
@@ -130,7 +130,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub buttonDownload_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub buttonDownload_MouseMove(sender As Object, e As MouseEventArgs) Handles buttonDownload.MouseMove
         On Error Resume Next
 
         If navOpenedByKey = 0 Then
@@ -138,7 +138,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub buttonUpload_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub buttonUpload_MouseMove(sender As Object, e As MouseEventArgs) Handles buttonUpload.MouseMove
         On Error Resume Next
 
         If navOpenedByKey = 0 Then
@@ -150,26 +150,26 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub buttonDelete_Click(sender As Object, e As EventArgs)
+    Private Sub buttonDelete_Click(sender As Object, e As EventArgs) Handles buttonDelete.Click
 
     End Sub
 
-    Private Sub buttonDownload_Click(sender As Object, e As EventArgs)
+    Private Sub buttonDownload_Click(sender As Object, e As EventArgs) Handles buttonDownload.Click
 
     End Sub
 
-    Private Sub buttonUpload_Click(sender As Object, e As EventArgs)
+    Private Sub buttonUpload_Click(sender As Object, e As EventArgs) Handles buttonUpload.Click
 
     End Sub
 
-    Private Sub Dateifenster2_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub Dateifenster2_MouseDown(sender As Object, e As MouseEventArgs) Handles Dateifenster2.MouseDown
         On Error Resume Next
 
         hideMenus()
         ListView2.Focus()
     End Sub
 
-    Private Sub Dateifenster2_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub Dateifenster2_MouseMove(sender As Object, e As MouseEventArgs) Handles Dateifenster2.MouseMove
         On Error Resume Next
 
         If navOpenedByKey = 0 Then
@@ -178,14 +178,14 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub Dateifenster1_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub Dateifenster1_MouseDown(sender As Object, e As MouseEventArgs) Handles Dateifenster1.MouseDown
         On Error Resume Next
 
         hideMenus()
         ListView1.Focus()
     End Sub
 
-    Private Sub Dateifenster1_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub Dateifenster1_MouseMove(sender As Object, e As MouseEventArgs) Handles Dateifenster1.MouseMove
         On Error Resume Next
 
         If navOpenedByKey = 0 Then
@@ -193,7 +193,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ListView2_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub ListView2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListView2.SelectedIndexChanged
         On Error Resume Next
 
         ' Timer5 debounces selection changes. Each change restarts it, so objSelected runs once

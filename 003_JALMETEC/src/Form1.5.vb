@@ -385,7 +385,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         On Error Resume Next
         ' The timer is disabled first so this startup work runs once.
         Timer1.Enabled = False

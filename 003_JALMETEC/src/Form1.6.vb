@@ -3,7 +3,7 @@ Imports System.Net
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub buttonUpload_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub buttonUpload_MouseDown(sender As Object, e As MouseEventArgs) Handles buttonUpload.MouseDown
         On Error Resume Next
         If e.Button <> MouseButtons.Left Then Exit Sub
         hideMenus()
@@ -391,7 +391,7 @@ Partial Public Class Form1
         End If
         Application.Exit()
     End Sub
-    Private Sub ListView1_AfterLabelEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.LabelEditEventArgs)
+    Private Sub ListView1_AfterLabelEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.LabelEditEventArgs) Handles ListView1.AfterLabelEdit
         On Error Resume Next
         If labelEditOld = e.Label.ToString Then
             e.CancelEdit = True

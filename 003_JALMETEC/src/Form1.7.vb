@@ -8,7 +8,7 @@ Imports System.Security.Permissions
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub ListView1_BeforeLabelEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.LabelEditEventArgs)
+    Private Sub ListView1_BeforeLabelEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.LabelEditEventArgs) Handles ListView1.BeforeLabelEdit
         On Error Resume Next
         If Timer3.Enabled = True Then
             e.CancelEdit = True
@@ -25,7 +25,7 @@ Partial Public Class Form1
         labelEditOld = ListView1.Items(e.Item).Text
     End Sub
 
-    Private Sub ListView1_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView1_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView1.ColumnClick
         On Error Resume Next
 
         If NavContainer.Visible = True Then
@@ -113,7 +113,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ListView1_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnWidthChangedEventArgs)
+    Private Sub ListView1_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnWidthChangedEventArgs) Handles ListView1.ColumnWidthChanged
         On Error Resume Next
         ' Columns 4 to 6 hold only sort keys. Any width given to one of them is set back to 0
         ' while any of the three is visible.
@@ -133,7 +133,7 @@ Partial Public Class Form1
         SaveSetting("Operation Center x64 Platform", "Settings", "FTP_Window1_Col3", ListView1.Columns(3).Width)
     End Sub
 
-    Private Sub ListView1_ColumnWidthChanging(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnWidthChangingEventArgs)
+    Private Sub ListView1_ColumnWidthChanging(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnWidthChangingEventArgs) Handles ListView1.ColumnWidthChanging
         On Error Resume Next
         If e.ColumnIndex = 4 Or e.ColumnIndex = 5 Or e.ColumnIndex = 6 Then
             If ListView1.Columns(4).Width > 0 Or ListView1.Columns(5).Width > 0 Or ListView1.Columns(6).Width > 0 Then
@@ -142,7 +142,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ListView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ListView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.DoubleClick
         On Error Resume Next
 
         If ListView1.SelectedItems.Count <> 1 Then
@@ -186,7 +186,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ListView1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub ListView1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ListView1.DragDrop
         On Error Resume Next
 
         ' startDragIn is set when a drag starts in this list, so dropping back onto the same list
@@ -209,7 +209,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ListView1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub ListView1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ListView1.DragEnter
         On Error Resume Next
         If e.Data.GetDataPresent("System.Windows.Forms.ListViewItem()") Then
             e.Effect = DragDropEffects.Move
@@ -222,7 +222,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ListView1_DragLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ListView1_DragLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.DragLeave
         On Error Resume Next
         If playDragLeaveSound = 1 Then
 
@@ -235,7 +235,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ListView1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ListView1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.GotFocus
         On Error Resume Next
         If Form3.Fenster.Text = "1" Then
 
@@ -260,7 +260,7 @@ Partial Public Class Form1
         HeaderTitle2.BackColor = Color.FromArgb(180, 188, 196)
     End Sub
 
-    Private Sub ListView1_ItemDrag(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemDragEventArgs)
+    Private Sub ListView1_ItemDrag(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemDragEventArgs) Handles ListView1.ItemDrag
         On Error Resume Next
         startDragIn = 1
 
@@ -269,7 +269,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ListView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ListView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListView1.KeyDown
         On Error Resume Next
 
         Form3.Fenster.Text = "1"
@@ -328,7 +328,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ListView1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ListView1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListView1.KeyUp
         On Error Resume Next
         If e.KeyCode = Keys.ShiftKey Then
             Taste = 0
@@ -366,7 +366,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ListView1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ListView1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView1.MouseDown
         On Error Resume Next
         hideMenus()
 
@@ -389,7 +389,7 @@ Partial Public Class Form1
         Timer6.Enabled = True
     End Sub
 
-    Private Sub ListView1_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub ListView1_MouseMove(sender As Object, e As MouseEventArgs) Handles ListView1.MouseMove
         On Error Resume Next
         ' Menus opened from the keyboard stay open when the mouse moves.
         If navOpenedByKey = 0 Then
@@ -397,7 +397,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub buttonDownload_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub buttonDownload_MouseDown(sender As Object, e As MouseEventArgs) Handles buttonDownload.MouseDown
         On Error Resume Next
         If e.Button <> System.Windows.Forms.MouseButtons.Left Then
             Exit Sub
@@ -456,7 +456,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ListView2_AfterLabelEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.LabelEditEventArgs)
+    Private Sub ListView2_AfterLabelEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.LabelEditEventArgs) Handles ListView2.AfterLabelEdit
         On Error Resume Next
 
         ' Keeping the same name cancels the edit, and no request is sent.
@@ -540,7 +540,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ListView2_BeforeLabelEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.LabelEditEventArgs)
+    Private Sub ListView2_BeforeLabelEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.LabelEditEventArgs) Handles ListView2.BeforeLabelEdit
         On Error Resume Next
         If Timer3.Enabled = True Then
             e.CancelEdit = True
@@ -550,7 +550,7 @@ Partial Public Class Form1
         labelEditOld = ListView2.Items(e.Item).Text
     End Sub
 
-    Private Sub ListView2_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub ListView2_ColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ListView2.ColumnClick
 
         On Error Resume Next
 

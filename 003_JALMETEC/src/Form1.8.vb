@@ -4,7 +4,7 @@ Partial Public Class Form1
     Dim ddStartFenster$
     Dim laufwerksListe$
 
-    Private Sub ListView2_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnWidthChangedEventArgs)
+    Private Sub ListView2_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnWidthChangedEventArgs) Handles ListView2.ColumnWidthChanged
         On Error Resume Next
 
         ' Columns 4 to 6 are kept hidden: once any of them has a width above 0, the column just
@@ -27,14 +27,14 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ListView2_ColumnWidthChanging(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnWidthChangingEventArgs)
+    Private Sub ListView2_ColumnWidthChanging(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnWidthChangingEventArgs) Handles ListView2.ColumnWidthChanging
         On Error Resume Next
         If e.ColumnIndex = 4 Or e.ColumnIndex = 5 Or e.ColumnIndex = 6 Then
             If ListView2.Columns(4).Width > 0 Or ListView2.Columns(5).Width > 0 Or ListView2.Columns(6).Width > 0 Then ListView2.Columns(e.ColumnIndex).Width = 0
         End If
     End Sub
 
-    Private Sub ListView2_DoubleClick(sender As Object, e As EventArgs)
+    Private Sub ListView2_DoubleClick(sender As Object, e As EventArgs) Handles ListView2.DoubleClick
         On Error Resume Next
         If ListView2.SelectedItems.Count <> 1 Then Exit Sub
         Dim selectionText = ListView2.SelectedItems(0).Text
@@ -58,7 +58,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ListView2_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub ListView2_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ListView2.DragDrop
         On Error Resume Next
         ' ItemDrag in this pane sets 2, so a drag that starts here and is dropped here does
         ' nothing. The flag is cleared in either case so it cannot affect the next drop.
@@ -79,7 +79,7 @@ Partial Public Class Form1
         KopierenToolStripMenuItem_Click(Me, e)
     End Sub
 
-    Private Sub ListView2_DragEnter(sender As Object, e As DragEventArgs)
+    Private Sub ListView2_DragEnter(sender As Object, e As DragEventArgs) Handles ListView2.DragEnter
         On Error Resume Next
         ' Only the format name that ItemDrag puts in the data object is accepted. The payload
         ' itself is an empty string.
@@ -97,7 +97,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ListView2_DragLeave(sender As Object, e As EventArgs)
+    Private Sub ListView2_DragLeave(sender As Object, e As EventArgs) Handles ListView2.DragLeave
         On Error Resume Next
         If playDragLeaveSound = 1 Then
             If Form3.Fenster.Text = "1" Then
@@ -110,7 +110,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ListView2_GotFocus(sender As Object, e As EventArgs)
+    Private Sub ListView2_GotFocus(sender As Object, e As EventArgs) Handles ListView2.GotFocus
         On Error Resume Next
 
         ' Timer3 is restarted only when focus comes from the other pane. Disabling and then
@@ -132,14 +132,14 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ListView2_ItemDrag(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemDragEventArgs)
+    Private Sub ListView2_ItemDrag(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemDragEventArgs) Handles ListView2.ItemDrag
         On Error Resume Next
         ' Marks this pane as the drag source so DragDrop can ignore a drop onto itself.
         startDragIn = 2
         sender.DoDragDrop(New DataObject("System.Windows.Forms.ListViewItem()", ""), DragDropEffects.Move)
     End Sub
 
-    Private Sub ListView2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ListView2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListView2.KeyDown
         On Error Resume Next
         Form3.Fenster.Text = "2"
 
@@ -180,7 +180,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub buttonDelete_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub buttonDelete_MouseDown(sender As Object, e As MouseEventArgs) Handles buttonDelete.MouseDown
         On Error Resume Next
         If Not e.Button = MouseButtons.Left Then Exit Sub
         hideMenus()
@@ -348,7 +348,7 @@ Partial Public Class Form1
         Dateifenster2.Width = Fix(totalWidth / 2)
     End Sub
 
-    Private Sub Timer8_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer8_Tick(sender As Object, e As EventArgs) Handles Timer8.Tick
         On Error Resume Next
         Dim laufwerksListe2$
         Dim meinDrive$
@@ -387,7 +387,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub nav1A_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub nav1A_MouseDown(sender As Object, e As MouseEventArgs) Handles nav1A.MouseDown
         On Error Resume Next
         If Not e.Button = MouseButtons.Left Then Exit Sub
         ' Choosing a drive makes the local pane active before it is read.
@@ -397,7 +397,7 @@ Partial Public Class Form1
         Call EinlesenLokal()
     End Sub
 
-    Private Sub nav1B_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub nav1B_MouseDown(sender As Object, e As MouseEventArgs) Handles nav1B.MouseDown
         On Error Resume Next
         If Not e.Button = MouseButtons.Left Then Exit Sub
         Form3.Fenster.Text = "1"
@@ -405,7 +405,7 @@ Partial Public Class Form1
         Call EinlesenLokal()
     End Sub
 
-    Private Sub nav1C_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub nav1C_MouseDown(sender As Object, e As MouseEventArgs) Handles nav1C.MouseDown
         On Error Resume Next
         If Not e.Button = MouseButtons.Left Then Exit Sub
         Form3.Fenster.Text = "1"
@@ -413,7 +413,7 @@ Partial Public Class Form1
         Call EinlesenLokal()
     End Sub
 
-    Private Sub NeuerOrdnerToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub NeuerOrdnerToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NeuerOrdnerToolStripMenuItem.Click
         On Error Resume Next
 
         ' The read-only check applies only to a local new folder. Server folders go straight to
@@ -436,7 +436,7 @@ Partial Public Class Form1
         Form4.ShowDialog()
     End Sub
 
-    Private Sub KopierenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub KopierenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles KopierenToolStripMenuItem.Click
         On Error Resume Next
         Dim i, objCount As Integer
 
@@ -511,17 +511,17 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub LöschenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub LöschenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LöschenToolStripMenuItem.Click
         On Error Resume Next
         Löschen()
     End Sub
 
-    Private Sub LöschenToolStripMenuItem1_Click(sender As Object, e As EventArgs)
+    Private Sub LöschenToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles LöschenToolStripMenuItem1.Click
         On Error Resume Next
         Löschen()
     End Sub
 
-    Private Sub UmbenennenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub UmbenennenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UmbenennenToolStripMenuItem.Click
         On Error Resume Next
         prepareFileOPsMini()
 
@@ -556,14 +556,14 @@ Partial Public Class Form1
             End If
         End If
     End Sub
-    Private Sub ListView2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ListView2_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListView2.KeyUp
         On Error Resume Next
         If e.KeyCode = Keys.ShiftKey Then Taste = 0
         If e.KeyCode = Keys.ControlKey Then Taste = 0
         If e.KeyCode = Keys.Menu Then Taste = 0
     End Sub
 
-    Private Sub ListView2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ListView2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListView2.MouseDown
         On Error Resume Next
         hideMenus()
         ' Marks pane 2 as the start of any drag that follows. DragDrop reads this.

@@ -3,29 +3,29 @@ Imports System.Security.Cryptography
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub ListView2_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub ListView2_MouseMove(sender As Object, e As MouseEventArgs) Handles ListView2.MouseMove
         On Error Resume Next
         If navOpenedByKey = 0 Then hideMenus()
     End Sub
 
-    Private Sub BearbeitenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub BearbeitenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BearbeitenToolStripMenuItem.Click
         On Error Resume Next
         If Form3.Fenster.Text = "2" Then Exit Sub
         If ListView1.SelectedItems(0).Text = "" Then Exit Sub
         If ListView1.SelectedItems.Count > 1 Then Exit Sub
         If My.Computer.FileSystem.FileExists(Form3.locationLocal.Text & ListView1.SelectedItems(0).Text) = False Then Exit Sub
         Dim iseInternalType As Integer = 0
-        If LCase(Right(ListView1.SelectedItems(0).Text, 4)) = ".bmp" Then iseInternalType = 1
-        If LCase(Right(ListView1.SelectedItems(0).Text, 4)) = ".dib" Then iseInternalType = 1
-        If LCase(Right(ListView1.SelectedItems(0).Text, 4)) = ".gif" Then iseInternalType = 1
-        If LCase(Right(ListView1.SelectedItems(0).Text, 4)) = ".jpg" Then iseInternalType = 1
-        If LCase(Right(ListView1.SelectedItems(0).Text, 4)) = ".jpe" Then iseInternalType = 1
-        If LCase(Right(ListView1.SelectedItems(0).Text, 5)) = ".jpeg" Then iseInternalType = 1
-        If LCase(Right(ListView1.SelectedItems(0).Text, 4)) = ".png" Then iseInternalType = 1
-        If LCase(Right(ListView1.SelectedItems(0).Text, 4)) = ".tif" Then iseInternalType = 1
-        If LCase(Right(ListView1.SelectedItems(0).Text, 5)) = ".tiff" Then iseInternalType = 1
-        If LCase(Right(ListView1.SelectedItems(0).Text, 4)) = ".wmf" Then iseInternalType = 1
-        If LCase(Right(ListView1.SelectedItems(0).Text, 4)) = ".rle" Then iseInternalType = 1
+        If LCase(Strings.Right(ListView1.SelectedItems(0).Text, 4)) = ".bmp" Then iseInternalType = 1
+        If LCase(Strings.Right(ListView1.SelectedItems(0).Text, 4)) = ".dib" Then iseInternalType = 1
+        If LCase(Strings.Right(ListView1.SelectedItems(0).Text, 4)) = ".gif" Then iseInternalType = 1
+        If LCase(Strings.Right(ListView1.SelectedItems(0).Text, 4)) = ".jpg" Then iseInternalType = 1
+        If LCase(Strings.Right(ListView1.SelectedItems(0).Text, 4)) = ".jpe" Then iseInternalType = 1
+        If LCase(Strings.Right(ListView1.SelectedItems(0).Text, 5)) = ".jpeg" Then iseInternalType = 1
+        If LCase(Strings.Right(ListView1.SelectedItems(0).Text, 4)) = ".png" Then iseInternalType = 1
+        If LCase(Strings.Right(ListView1.SelectedItems(0).Text, 4)) = ".tif" Then iseInternalType = 1
+        If LCase(Strings.Right(ListView1.SelectedItems(0).Text, 5)) = ".tiff" Then iseInternalType = 1
+        If LCase(Strings.Right(ListView1.SelectedItems(0).Text, 4)) = ".wmf" Then iseInternalType = 1
+        If LCase(Strings.Right(ListView1.SelectedItems(0).Text, 4)) = ".rle" Then iseInternalType = 1
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         If GetSetting("Operation Center x64 Platform", "Settings", "Internal_Editor", 1) = 1 Then
             If iseInternalType = 1 Then
@@ -39,7 +39,7 @@ Partial Public Class Form1
         Me.Cursor = System.Windows.Forms.Cursors.Arrow
     End Sub
 
-    Private Sub BetrachtenToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub BetrachtenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BetrachtenToolStripMenuItem.Click
         On Error Resume Next
         Dim location As String
         If Form3.Fenster.Text = "2" Then
@@ -71,17 +71,17 @@ Partial Public Class Form1
             location = Form3.locationLocal.Text & ListView1.SelectedItems(0).Text
         End If
         Dim iseInternalType As Integer = 0
-        If LCase(Right(location, 4)) = ".bmp" Then iseInternalType = 1
-        If LCase(Right(location, 4)) = ".dib" Then iseInternalType = 1
-        If LCase(Right(location, 4)) = ".gif" Then iseInternalType = 1
-        If LCase(Right(location, 4)) = ".jpg" Then iseInternalType = 1
-        If LCase(Right(location, 4)) = ".jpe" Then iseInternalType = 1
-        If LCase(Right(location, 5)) = ".jpeg" Then iseInternalType = 1
-        If LCase(Right(location, 4)) = ".png" Then iseInternalType = 1
-        If LCase(Right(location, 4)) = ".tif" Then iseInternalType = 1
-        If LCase(Right(location, 5)) = ".tiff" Then iseInternalType = 1
-        If LCase(Right(location, 4)) = ".wmf" Then iseInternalType = 1
-        If LCase(Right(location, 4)) = ".rle" Then iseInternalType = 1
+        If LCase(Strings.Right(location, 4)) = ".bmp" Then iseInternalType = 1
+        If LCase(Strings.Right(location, 4)) = ".dib" Then iseInternalType = 1
+        If LCase(Strings.Right(location, 4)) = ".gif" Then iseInternalType = 1
+        If LCase(Strings.Right(location, 4)) = ".jpg" Then iseInternalType = 1
+        If LCase(Strings.Right(location, 4)) = ".jpe" Then iseInternalType = 1
+        If LCase(Strings.Right(location, 5)) = ".jpeg" Then iseInternalType = 1
+        If LCase(Strings.Right(location, 4)) = ".png" Then iseInternalType = 1
+        If LCase(Strings.Right(location, 4)) = ".tif" Then iseInternalType = 1
+        If LCase(Strings.Right(location, 5)) = ".tiff" Then iseInternalType = 1
+        If LCase(Strings.Right(location, 4)) = ".wmf" Then iseInternalType = 1
+        If LCase(Strings.Right(location, 4)) = ".rle" Then iseInternalType = 1
         If iseInternalType = 1 Then
             Dim tpath As String
             If Form3.Fenster.Text = "2" Then
@@ -91,7 +91,7 @@ Partial Public Class Form1
             End If
             Dim tmFileType As Integer = 0
             Dim t1 As Double
-            If LCase(Right(tpath, 4)) = ".jpg" Or LCase(Right(tpath, 4)) = ".jpe" Or LCase(Right(tpath, 5)) = ".jpeg" Or LCase(Right(tpath, 4)) = ".png" Or LCase(Right(tpath, 4)) = ".tif" Or LCase(Right(tpath, 5)) = ".tiff" Then
+            If LCase(Strings.Right(tpath, 4)) = ".jpg" Or LCase(Strings.Right(tpath, 4)) = ".jpe" Or LCase(Strings.Right(tpath, 5)) = ".jpeg" Or LCase(Strings.Right(tpath, 4)) = ".png" Or LCase(Strings.Right(tpath, 4)) = ".tif" Or LCase(Strings.Right(tpath, 5)) = ".tiff" Then
                 DeleteSetting("Operation Center x64 Platform", "Temporary", "Check_Orientation_res")
                 SaveSetting("Operation Center x64 Platform", "Temporary", "Check_Orientation_of", tpath)
                 Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /chkorientation", AppWinStyle.Hide)
@@ -103,7 +103,7 @@ Partial Public Class Form1
             End If
             Dim fs As FileStream = New FileStream(tpath, FileMode.Open, FileAccess.Read)
             Dim bmp As New Bitmap(Image.FromStream(fs).Width, Image.FromStream(fs).Height)
-            If LCase(Right(tpath, 4)) = ".gif" Then
+            If LCase(Strings.Right(tpath, 4)) = ".gif" Then
                 Using g As Graphics = Graphics.FromImage(bmp)
                     g.DrawImage(Image.FromStream(fs), 0, 0, bmp.Width, bmp.Height)
                 End Using
@@ -168,8 +168,8 @@ Partial Public Class Form1
             ListView2.Focus()
             Form3.Fenster.Text = "2"
             For laenge = Len(Form3.locationServer.Text) - 1 To 1 Step -1
-                If Right(Left(Form3.locationServer.Text, laenge), 1) = "/" Then
-                    Form3.locationServer.Text = Left(Form3.locationServer.Text, laenge)
+                If Strings.Right(Strings.Left(Form3.locationServer.Text, laenge), 1) = "/" Then
+                    Form3.locationServer.Text = Strings.Left(Form3.locationServer.Text, laenge)
                     EinlesenServer()
                     Exit Sub
                 End If
@@ -198,16 +198,16 @@ Partial Public Class Form1
         On Error Resume Next
         If Form3.Fenster.Text = "2" Then
             For laenge = Len(Form3.locationServer.Text) - 1 To 1 Step -1
-                If Right(Left(Form3.locationServer.Text, laenge), 1) = "\" Then
-                    Form3.locationServer.Text = Left(Form3.locationServer.Text, laenge)
+                If Strings.Right(Strings.Left(Form3.locationServer.Text, laenge), 1) = "\" Then
+                    Form3.locationServer.Text = Strings.Left(Form3.locationServer.Text, laenge)
                     EinlesenServer()
                     Exit Sub
                 End If
             Next
         Else
             For laenge = Len(Form3.locationLocal.Text) - 1 To 1 Step -1
-                If Right(Left(Form3.locationLocal.Text, laenge), 1) = "\" Then
-                    Form3.locationLocal.Text = Left(Form3.locationLocal.Text, laenge)
+                If Strings.Right(Strings.Left(Form3.locationLocal.Text, laenge), 1) = "\" Then
+                    Form3.locationLocal.Text = Strings.Left(Form3.locationLocal.Text, laenge)
                     EinlesenLokal()
                     Exit Sub
                 End If
@@ -218,15 +218,15 @@ Partial Public Class Form1
     Sub Stammordner()
         On Error Resume Next
         If Form3.Fenster.Text = "2" Then
-            Form3.locationServer.Text = Left(Form3.locationServer.Text, 2) & "\"
+            Form3.locationServer.Text = Strings.Left(Form3.locationServer.Text, 2) & "\"
         Else
-            If Left(HeaderTitle1.Text, 9) = "OneDrive\" Then
-                Dim UOne As String = Left(FileIO.SpecialDirectories.MyDocuments, Len(FileIO.SpecialDirectories.MyDocuments) - 9)
+            If Strings.Left(HeaderTitle1.Text, 9) = "OneDrive\" Then
+                Dim UOne As String = Strings.Left(FileIO.SpecialDirectories.MyDocuments, Len(FileIO.SpecialDirectories.MyDocuments) - 9)
                 Form3.locationLocal.Text = UOne & "OneDrive" & "\"
                 EinlesenLokal()
                 Exit Sub
             Else
-                Form3.locationLocal.Text = Left(Form3.locationLocal.Text, 2) & "\"
+                Form3.locationLocal.Text = Strings.Left(Form3.locationLocal.Text, 2) & "\"
             End If
         End If
         EinlesenLokal()

@@ -87,7 +87,7 @@ Public Class Form2
         einlesenEntries()
 
         If Len(Command()) > 0 Then
-            ComboBox1.Text = Command()
+            ComboBox1.Text = Replace(Command(), Chr(34), "")
         End If
 
         If GetSetting("Operation Center x64 Platform", "Settings", "Passive_FTP", 9) = 0 Then

@@ -77,9 +77,9 @@ Public Class Form1
       LinkLabel3.Text = "Single image from a URL"
       LinkLabel4.Text = "Cancel"
     End If
-    ' In the dark theme the links get a light colour so they stay readable on Form17's background.
-    If Form17.isOn.Text = "1" Then
-      Me.BackColor = Form17.BackColor
+    ' In the dark theme the links get a light colour so they stay readable on Form60's background.
+    If Form60.isOn.Text = "1" Then
+      Me.BackColor = Form60.BackColor
       Me.LinkLabel1.ActiveLinkColor = Drawing.Color.FromArgb(&HE0, &HE0, &HFF)
       Me.LinkLabel1.VisitedLinkColor = Drawing.Color.FromArgb(&HE0, &HE0, &HFF)
       Me.LinkLabel1.LinkColor = Drawing.Color.FromArgb(&HE0, &HE0, &HFF)

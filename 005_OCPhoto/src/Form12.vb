@@ -12,8 +12,8 @@ Public Class Form12
             Me.Text = "Search Photos"
             Button1.Text = "Cancel"
         End If
-        If Form17.isOn.Text = "1" Then
-            Me.BackColor = Form17.BackColor
+        If Form60.isOn.Text = "1" Then
+            Me.BackColor = Form60.BackColor
         End If
     End Sub
     Public Sub setFehler()

@@ -359,8 +359,8 @@ Public Class Form15
 
         ProgressBar1.Value = 0
         pause = 0
-        If Form17.isOn.Text = "1" Then
-            BackColor = Form17.BackColor
+        If Form60.isOn.Text = "1" Then
+            BackColor = Form60.BackColor
         End If
         Timer3.Enabled = True
         Timer1.Enabled = True

@@ -59,8 +59,8 @@ Public Class Form2
         Me.AcceptButton = Button3
         Button3.Enabled = False
 
-        If Form17.isOn.Text = "1" Then
-            Me.BackColor = Form17.BackColor
+        If Form60.isOn.Text = "1" Then
+            Me.BackColor = Form60.BackColor
             LinkLabel1.ActiveLinkColor = Color.FromArgb(224, 224, 255)
             LinkLabel1.VisitedLinkColor = Color.FromArgb(224, 224, 255)
             LinkLabel1.LinkColor = Color.FromArgb(224, 224, 255)
@@ -89,7 +89,7 @@ Public Class Form2
         Form41.listAll.Items.Clear()
         Form41.listBlocked.Items.Clear()
 
-        If LCase(Left(TextBox1.Text, 6)) = "ftp://" Then
+        If LCase(Strings.Left(TextBox1.Text, 6)) = "ftp://" Then
             If Form4.lang.Text = "1" Then
                 MsgBox("FTP transmission is not allowed here.", MsgBoxStyle.Critical, Me.Text)
             Else
@@ -101,7 +101,7 @@ Public Class Form2
         Cursor = Cursors.WaitCursor
 
         ' An address without a scheme is read over plain HTTP.
-        If LCase(Left(TextBox1.Text, 7)) = "http://" Or LCase(Left(TextBox1.Text, 8)) = "https://" Then
+        If LCase(Strings.Left(TextBox1.Text, 7)) = "http://" Or LCase(Strings.Left(TextBox1.Text, 8)) = "https://" Then
         Else
             TextBox1.Text = "http://" & TextBox1.Text
         End If
@@ -109,7 +109,7 @@ Public Class Form2
         Dim robotsAdr As String
         Dim slashCount As Integer = 0
         For i = 1 To Len(TextBox1.Text)
-            If Right(Left(TextBox1.Text, i), 1) = "/" Then
+            If Strings.Right(Strings.Left(TextBox1.Text, i), 1) = "/" Then
                 slashCount += 1
             End If
         Next
@@ -122,14 +122,14 @@ Public Class Form2
         Dim response As Net.HttpWebResponse = request.GetResponse()
         ' StatusCode converts to its number, so any 30x code (301, 302, 307 ...) counts as a
         ' redirect.
-        If Left(response.StatusCode, 2) = "30" Then
+        If Strings.Left(response.StatusCode, 2) = "30" Then
             Dim redirect As String = ""
             ' Only an absolute http or https Location is taken. A relative one leaves redirect
             ' empty, and the original address stays in use.
             For i = 0 To response.Headers.Keys.Count - 1
                 If LCase(response.Headers.Keys(i).ToString()) = "location" Then
                     redirect = response.Headers(i).ToString
-                    If LCase(Left(redirect, 7)) = "http://" Or LCase(Left(redirect, 8)) = "https://" Then
+                    If LCase(Strings.Left(redirect, 7)) = "http://" Or LCase(Strings.Left(redirect, 8)) = "https://" Then
                     Else
                         redirect = ""
                     End If
@@ -151,12 +151,12 @@ Public Class Form2
 
         slashCount = 0
         For i = 1 To Len(TextBox1.Text)
-            If Right(Left(TextBox1.Text, i), 1) = "/" Then
+            If Strings.Right(Strings.Left(TextBox1.Text, i), 1) = "/" Then
                 slashCount += 1
             End If
             If slashCount = 3 Then
-                robotsAdr = Left(TextBox1.Text, i) & "robots.txt"
-                thisDomain = Left(TextBox1.Text, i)
+                robotsAdr = Strings.Left(TextBox1.Text, i) & "robots.txt"
+                thisDomain = Strings.Left(TextBox1.Text, i)
                 Exit For
             End If
         Next
@@ -237,32 +237,32 @@ Public Class Form2
                     foundUserAgentOCP = 1
                 ElseIf LCase(readln) = "user-agent:          operation center platform" Then
                     foundUserAgentOCP = 1
-                ElseIf Left(LCase(readln), 11) = "user-agent:" Then
+                ElseIf Strings.Left(LCase(readln), 11) = "user-agent:" Then
                     foundUserAgentOCP = 0
                 End If
                 'if we have a "Disallow" but is preceded by a UserAgent spider item for us
 10:             If foundUserAgentOCP = 1 Then
-                    If LCase(Left(readln, 9)) = "disallow:" Then
+                    If LCase(Strings.Left(readln, 9)) = "disallow:" Then
                         begDis = 0
                         endDis = 0
                         For i = 10 To Len(readln)
-                            If Right(Left(readln, i), 1) = " " Then
+                            If Strings.Right(Strings.Left(readln, i), 1) = " " Then
                             Else
                                 begDis = i
                                 Exit For
                             End If
                         Next
                         For i = Len(readln) To 1 Step -1
-                            If Right(Left(readln, i), 1) = " " Then
+                            If Strings.Right(Strings.Left(readln, i), 1) = " " Then
                             Else
                                 endDis = i
                                 Exit For
                             End If
                         Next
                         Dim disallowed As String = ""
-                        disallowed = Right(Left(readln, endDis), endDis - begDis + 1)
-                        If Right(disallowed, 2) = "/*" Then disallowed = Left(disallowed, Len(disallowed) - 1)
-                        If Right(disallowed, 1) = "$" Then disallowed = Left(disallowed, Len(disallowed) - 1)
+                        disallowed = Strings.Right(Strings.Left(readln, endDis), endDis - begDis + 1)
+                        If Strings.Right(disallowed, 2) = "/*" Then disallowed = Strings.Left(disallowed, Len(disallowed) - 1)
+                        If Strings.Right(disallowed, 1) = "$" Then disallowed = Strings.Left(disallowed, Len(disallowed) - 1)
                         Form41.listBlocked.Items.Add(disallowed)
                         ' Only a rule of exactly "/" blocks the whole site at this point. Other
                         ' rules are matched per address below.
@@ -333,18 +333,18 @@ Public Class Form2
     Public Sub checkForRobotsDisallow(adr As String)
         On Error Resume Next
         Dim domainBasis As String
-        If Left(adr, 1) = "/" Then
+        If Strings.Left(adr, 1) = "/" Then
             'ignore
         Else
             domainBasis = ""
             Dim i
             Dim slashCount As Integer = 0
             For i = 1 To Len(adr)
-                If Right(Left(adr, i), 1) = "/" Then
+                If Strings.Right(Strings.Left(adr, i), 1) = "/" Then
                     slashCount += 1
                 End If
                 If slashCount = 3 Then
-                    domainBasis = Left(adr, i)
+                    domainBasis = Strings.Left(adr, i)
                     Exit For
                 End If
             Next
@@ -357,17 +357,17 @@ Public Class Form2
             Dim curDirArr(100) As String
             Dim foundActualDir As Object = 0
             Dim fileNameOfCandidate As String
-            If Left(adr, 1) = "/" Then
+            If Strings.Left(adr, 1) = "/" Then
                 fileNameOfCandidate = adr
             Else
-                fileNameOfCandidate = Right(adr, Len(adr) - Len(domainBasis) + 1)
+                fileNameOfCandidate = Strings.Right(adr, Len(adr) - Len(domainBasis) + 1)
             End If
             Dim foundDisallow As String = Form41.listBlocked.Items(rd).ToString
-            If Left(fileNameOfCandidate, 1) = "/" Then
+            If Strings.Left(fileNameOfCandidate, 1) = "/" Then
             Else
                 fileNameOfCandidate = "/" & fileNameOfCandidate
             End If
-            If Left(foundDisallow, 1) = "/" Then
+            If Strings.Left(foundDisallow, 1) = "/" Then
             Else
                 foundDisallow = "/" & foundDisallow
             End If
@@ -380,15 +380,15 @@ Public Class Form2
                 ' Each piece starts with "/" and keeps its trailing slash, so "/a/b.jpg" becomes
                 ' "/a/" and "/b.jpg". A last piece without a trailing slash is added when the
                 ' final character is reached. The arrays hold at most 101 pieces.
-                If Right(Left(fileNameOfCandidate, j), 1) = "/" Then
-                    associatedDirArr(associatedCount) = "/" & Right(Left(fileNameOfCandidate, j), j - lastJ)
+                If Strings.Right(Strings.Left(fileNameOfCandidate, j), 1) = "/" Then
+                    associatedDirArr(associatedCount) = "/" & Strings.Right(Strings.Left(fileNameOfCandidate, j), j - lastJ)
                     lastJ = j
                     associatedCount += 1
                 End If
                 If j = Len(fileNameOfCandidate) Then
-                    If Right(Left(fileNameOfCandidate, j), 1) = "/" Then
+                    If Strings.Right(Strings.Left(fileNameOfCandidate, j), 1) = "/" Then
                     Else
-                        associatedDirArr(associatedCount) = "/" & Right(Left(fileNameOfCandidate, j), j - lastJ)
+                        associatedDirArr(associatedCount) = "/" & Strings.Right(Strings.Left(fileNameOfCandidate, j), j - lastJ)
                         associatedCount += 1
                     End If
                 End If
@@ -397,15 +397,15 @@ Public Class Form2
             foundActualDir = 0
             lastJ = 1
             For j = 2 To Len(foundDisallow)
-                If Right(Left(foundDisallow, j), 1) = "/" Then
-                    curDirArr(foundActualDir) = "/" & Right(Left(foundDisallow, j), j - lastJ)
+                If Strings.Right(Strings.Left(foundDisallow, j), 1) = "/" Then
+                    curDirArr(foundActualDir) = "/" & Strings.Right(Strings.Left(foundDisallow, j), j - lastJ)
                     lastJ = j
                     foundActualDir += 1
                 End If
                 If j = Len(foundDisallow) Then
-                    If Right(Left(foundDisallow, j), 1) = "/" Then
+                    If Strings.Right(Strings.Left(foundDisallow, j), 1) = "/" Then
                     Else
-                        curDirArr(foundActualDir) = "/" & Right(Left(foundDisallow, j), j - lastJ)
+                        curDirArr(foundActualDir) = "/" & Strings.Right(Strings.Left(foundDisallow, j), j - lastJ)
                         foundActualDir += 1
                     End If
                 End If
@@ -419,16 +419,16 @@ Public Class Form2
             Dim withExtension As Object
             ' A rule ending in "/" names a directory. Only then is withExtension 1, and the part
             ' after the last "*" of each segment must be found as well.
-            If Right(foundDisallow, 1) = "/" Then
+            If Strings.Right(foundDisallow, 1) = "/" Then
                 withExtension = 1
             End If
             For j = 0 To foundActualDir - 1
                 unterstrichLeer = 0
                 For x = 1 To Len(curDirArr(j))
-                    If Right(Left(curDirArr(j), x), 1) = "*" Then
+                    If Strings.Right(Strings.Left(curDirArr(j), x), 1) = "*" Then
                         unterstrichLeer += 1
                     Else
-                        checkArr(unterstrichLeer) = checkArr(unterstrichLeer) & Right(Left(curDirArr(j), x), 1)
+                        checkArr(unterstrichLeer) = checkArr(unterstrichLeer) & Strings.Right(Strings.Left(curDirArr(j), x), 1)
                     End If
                 Next
                 If withExtension = 1 Then
@@ -541,7 +541,7 @@ Public Class Form2
             endPos = InStr(startPosHWS + 1, Form41.RichTextBox1.Text, ">", CompareMethod.Text)
             ' lookString holds the tag from "img" to the first ">" after it, with two spaces in
             ' front.
-            lookString = "  " & Right(Left(Form41.RichTextBox1.Text, endPos), endPos - startPosHWS)
+            lookString = "  " & Strings.Right(Strings.Left(Form41.RichTextBox1.Text, endPos), endPos - startPosHWS)
             startPos = startPosHWS + 1
 
             Dim foundSrc
@@ -557,19 +557,19 @@ Public Class Form2
                 ' first two quotes after src form the file name.
                 For i = foundSrc To Len(lookString)
                     If foundStatus = 1 Then
-                        If Right(Left(lookString, i), 1) = Chr(34) Or Right(Left(lookString, i), 1) = "'" Then
+                        If Strings.Right(Strings.Left(lookString, i), 1) = Chr(34) Or Strings.Right(Strings.Left(lookString, i), 1) = "'" Then
                         Else
-                            gotAfile = gotAfile & Right(Left(lookString, i), 1)
+                            gotAfile = gotAfile & Strings.Right(Strings.Left(lookString, i), 1)
                         End If
                     End If
-                    If Right(Left(lookString, i), 1) = Chr(34) Or Right(Left(lookString, i), 1) = "'" Then
+                    If Strings.Right(Strings.Left(lookString, i), 1) = Chr(34) Or Strings.Right(Strings.Left(lookString, i), 1) = "'" Then
                         If foundStatus = 0 Then
                             foundStatus = 1
                         Else
                             foundStatus = 0
                             ' Empty names and names starting with "#" or "&" are skipped, and the
                             ' next tag is searched.
-                            If gotAfile = "" Or Left(gotAfile, 1) = "#" Or Left(gotAfile, 1) = "&" Then
+                            If gotAfile = "" Or Strings.Left(gotAfile, 1) = "#" Or Strings.Left(gotAfile, 1) = "&" Then
                                 GoTo 20
                             End If
                             'check for "?" in file name and cut everyting behind
@@ -577,106 +577,106 @@ Public Class Form2
                             foundQuest = 0
                             foundQuest = InStr(1, gotAfile, "?", CompareMethod.Text)
                             If foundQuest > 0 Then
-                                gotAfile = Left(gotAfile, foundQuest - 1)
+                                gotAfile = Strings.Left(gotAfile, foundQuest - 1)
                             End If
                             'check for "#" in file name and cut everyting behind
                             foundQuest = 0
                             foundQuest = InStr(1, gotAfile, "#", CompareMethod.Text)
                             If foundQuest > 0 Then
-                                gotAfile = Left(gotAfile, foundQuest - 1)
+                                gotAfile = Strings.Left(gotAfile, foundQuest - 1)
                             End If
 
                             ' Longer "../" prefixes are handled first. Each resolution yields a
                             ' full address, so the shorter checks below no longer match it. Each
                             ' level climbs one more slash from the end of the page address; one
                             ' level keeps the address up to its second-last slash.
-                            If Left(gotAfile, 9) = "../../../" Then
+                            If Strings.Left(gotAfile, 9) = "../../../" Then
                                 Dim countDashs
                                 countDashs = 0
-                                gotAfile = Right(gotAfile, Len(gotAfile) - 9)
+                                gotAfile = Strings.Right(gotAfile, Len(gotAfile) - 9)
                                 Dim removeTail As String
                                 removeTail = ""
                                 For pos = Len(adr) To 1 Step -1
-                                    If Right(Left(adr, pos), 1) = "/" Then
+                                    If Strings.Right(Strings.Left(adr, pos), 1) = "/" Then
                                         countDashs += 1
                                         If countDashs = 4 Then
-                                            removeTail = Left(adr, pos)
+                                            removeTail = Strings.Left(adr, pos)
                                             gotAfile = removeTail & gotAfile & "/"
                                             Exit For
                                         End If
                                     End If
                                 Next
                             End If
-                            If Left(gotAfile, 6) = "../../" Then
+                            If Strings.Left(gotAfile, 6) = "../../" Then
                                 Dim countDashs
                                 countDashs = 0
-                                gotAfile = Right(gotAfile, Len(gotAfile) - 6)
+                                gotAfile = Strings.Right(gotAfile, Len(gotAfile) - 6)
                                 Dim removeTail As String
                                 removeTail = ""
                                 For pos = Len(adr) To 1 Step -1
-                                    If Right(Left(adr, pos), 1) = "/" Then
+                                    If Strings.Right(Strings.Left(adr, pos), 1) = "/" Then
                                         countDashs = countDashs + 1
                                         If countDashs = 3 Then
-                                            removeTail = Left(adr, pos)
+                                            removeTail = Strings.Left(adr, pos)
                                             gotAfile = removeTail & gotAfile & "/"
                                             Exit For
                                         End If
                                     End If
                                 Next
                             End If
-                            If Left(gotAfile, 3) = "../" Then
+                            If Strings.Left(gotAfile, 3) = "../" Then
                                 Dim countDashs
                                 countDashs = 0
-                                gotAfile = Right(gotAfile, Len(gotAfile) - 3)
+                                gotAfile = Strings.Right(gotAfile, Len(gotAfile) - 3)
                                 Dim removeTail As String
                                 removeTail = ""
                                 For pos = Len(adr) To 1 Step -1
-                                    If Right(Left(adr, pos), 1) = "/" Then
+                                    If Strings.Right(Strings.Left(adr, pos), 1) = "/" Then
                                         countDashs = countDashs + 1
                                         If countDashs = 2 Then
-                                            removeTail = Left(adr, pos)
+                                            removeTail = Strings.Left(adr, pos)
                                             gotAfile = removeTail & gotAfile & "/"
                                             Exit For
                                         End If
                                     End If
                                 Next
                             End If
-                            If Left(gotAfile, 2) = "./" Then
-                                gotAfile = Right(gotAfile, Len(gotAfile) - 2)
+                            If Strings.Left(gotAfile, 2) = "./" Then
+                                gotAfile = Strings.Right(gotAfile, Len(gotAfile) - 2)
                             End If
                             ' A protocol-relative name takes the scheme of the page.
-                            If Left(gotAfile, 2) = "//" Then
-                                If LCase(Left(adr, 7)) = "http://" Then gotAfile = "http:" & gotAfile
-                                If LCase(Left(adr, 8)) = "https://" Then gotAfile = "https:" & gotAfile
+                            If Strings.Left(gotAfile, 2) = "//" Then
+                                If LCase(Strings.Left(adr, 7)) = "http://" Then gotAfile = "http:" & gotAfile
+                                If LCase(Strings.Left(adr, 8)) = "https://" Then gotAfile = "https:" & gotAfile
                             End If
-                            If Left(gotAfile, 1) = "/" Then
-                                gotAfile = Left(thisDomain, Len(thisDomain) - 1) & gotAfile
+                            If Strings.Left(gotAfile, 1) = "/" Then
+                                gotAfile = Strings.Left(thisDomain, Len(thisDomain) - 1) & gotAfile
                             End If
-                            If LCase(Left(gotAfile, 7)) = "http://" Or LCase(Left(gotAfile, 8)) = "https://" Or LCase(Left(gotAfile, 6)) = "ftp://" Then
+                            If LCase(Strings.Left(gotAfile, 7)) = "http://" Or LCase(Strings.Left(gotAfile, 8)) = "https://" Or LCase(Strings.Left(gotAfile, 6)) = "ftp://" Then
                             Else
                                 'now let's see if we should add the parent path from the request
                                 Dim adrPar As String = ""
-                                If Right(gotAfile, 1) = "/" Then
+                                If Strings.Right(gotAfile, 1) = "/" Then
                                     'is always a path
-                                    adrPar = Left(adr, Len(adr) - 1)
+                                    adrPar = Strings.Left(adr, Len(adr) - 1)
                                 Else
                                     For pos = Len(adr) To 1 Step -1
-                                        If Right(Left(adr, pos), 1) = "/" Then
-                                            adrPar = Left(adr, pos)
+                                        If Strings.Right(Strings.Left(adr, pos), 1) = "/" Then
+                                            adrPar = Strings.Left(adr, pos)
                                             Exit For
                                         End If
                                     Next
                                 End If
                                 If Len(adrPar) > 0 Then
-                                    If Right(adrPar, 1) = "/" Then
-                                        adrPar = Left(adrPar, Len(adrPar) - 1)
+                                    If Strings.Right(adrPar, 1) = "/" Then
+                                        adrPar = Strings.Left(adrPar, Len(adrPar) - 1)
                                     End If
                                     gotAfile = adrPar & "/" & gotAfile
                                 End If
                             End If
                             ' Only images on the same scheme and host as the page are kept,
                             ' compared without case. Each address is kept once.
-                            If LCase(Left(gotAfile, Len(thisDomain))) = LCase(thisDomain) Then
+                            If LCase(Strings.Left(gotAfile, Len(thisDomain))) = LCase(thisDomain) Then
                                 If Form41.listAll.Items.Contains(gotAfile) Then
                                 Else
                                     Form41.listAll.Items.Add(gotAfile)
@@ -759,7 +759,7 @@ Public Class Form2
         End If
         ' Only the first two characters, drive letter and colon, go to the optical drive check.
         ' Its result comes back in Form4.isOptical.Text.
-        Form3.checkIfOptical(Left(TextBox2.Text, 2))
+        Form3.checkIfOptical(Strings.Left(TextBox2.Text, 2))
         If Form4.isOptical.Text = "1" Then
             If Form4.lang.Text = "1" Then
                 MsgBox("The selected drive is read-only.", MsgBoxStyle.Information, Me.Text)
@@ -828,9 +828,9 @@ Public Class Form2
 
         Dim chosenFolder As String = Form3.FolderBrowserDialog1.SelectedPath
         ' The trailing backslash is needed by the "*.*" test in Button1_Click.
-        If Right(chosenFolder, 1) <> "\" Then chosenFolder = chosenFolder & "\"
+        If Strings.Right(chosenFolder, 1) <> "\" Then chosenFolder = chosenFolder & "\"
         'check again if optical (CD-DVD), if so, then don't accept the folder:
-        Form3.checkIfOptical(Left(chosenFolder, 2))
+        Form3.checkIfOptical(Strings.Left(chosenFolder, 2))
         If Form4.isOptical.Text = "1" Then
             If Form4.lang.Text = "1" Then
                 MsgBox("The selected drive is read-only.", MsgBoxStyle.Information, Me.Text)

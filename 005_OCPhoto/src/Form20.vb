@@ -195,8 +195,8 @@ Public Class Form20
             TextBox1.Font = New Font(TextBox1.Font.Name, 8)
         End If
 
-        If Form17.isOn.Text = "1" Then
-            Me.BackColor = Form17.BackColor
+        If Form60.isOn.Text = "1" Then
+            Me.BackColor = Form60.BackColor
         End If
 
         showPreview()

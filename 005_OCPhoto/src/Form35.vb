@@ -217,8 +217,8 @@ schumm:
             Label2.Text = "ATTENTION: You have selected more than one photo. Existing descriptions will be overwritten or extended!"
             CheckBox1.Text = "&Append to existing descriptions"
         End If
-        If Form17.isOn.Text = "1" Then
-            Me.BackColor = Form17.BackColor
+        If Form60.isOn.Text = "1" Then
+            Me.BackColor = Form60.BackColor
         End If
         ' Focus is set from a one-tick timer so that it happens after the dialog is shown.
         Timer1.Enabled = True

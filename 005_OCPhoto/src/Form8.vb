@@ -366,7 +366,7 @@ Public Class Form8
                     If Form11.CheckBox1.Checked = True Then
                         ' When Form11.CheckBox1 is checked, only files whose last-write date is
                         ' today are reported and copied.
-                        If (Day(FileSystem.FileDateTime(ListBox1.Items.Item(Position).ToString & datei1)) = Day(Today)) And (Month(FileSystem.FileDateTime(ListBox1.Items.Item(Position).ToString & datei1)) = Month(Today)) And (Year(FileSystem.FileDateTime(ListBox1.Items.Item(Position).ToString & datei1)) = Year(Today)) Then
+                        If (DateAndTime.Day(FileSystem.FileDateTime(ListBox1.Items.Item(Position).ToString & datei1)) = DateAndTime.Day(Today)) And (Month(FileSystem.FileDateTime(ListBox1.Items.Item(Position).ToString & datei1)) = Month(Today)) And (Year(FileSystem.FileDateTime(ListBox1.Items.Item(Position).ToString & datei1)) = Year(Today)) Then
                             If Form4.lang.Text = "1" Then
                                 Form12.Label1.Text = "Importing " & ListBox1.Items.Item(Position).ToString & datei1 & "..."
                             Else
@@ -397,7 +397,7 @@ Public Class Form8
                     ' copy succeeded.
                     On Error Resume Next
                     If Form11.CheckBox1.Checked = True Then
-                        If (Day(FileSystem.FileDateTime(ListBox1.Items.Item(Position).ToString & datei1)) = Day(Today)) And (Month(FileSystem.FileDateTime(ListBox1.Items.Item(Position).ToString & datei1)) = Month(Today)) And (Year(FileSystem.FileDateTime(ListBox1.Items.Item(Position).ToString & datei1)) = Year(Today)) Then
+                        If (DateAndTime.Day(FileSystem.FileDateTime(ListBox1.Items.Item(Position).ToString & datei1)) = DateAndTime.Day(Today)) And (Month(FileSystem.FileDateTime(ListBox1.Items.Item(Position).ToString & datei1)) = Month(Today)) And (Year(FileSystem.FileDateTime(ListBox1.Items.Item(Position).ToString & datei1)) = Year(Today)) Then
                             ' The counter goes up before the copy, so numbering continues one
                             ' above the highest number found by cmdSearch.
                             ImportCnt = ImportCnt + 1

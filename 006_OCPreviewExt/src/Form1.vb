@@ -141,6 +141,8 @@ Public Class Form1
 
             If My.Computer.FileSystem.FileExists(AppFolder & sFileDirect) = True Then
             Else
+                ' The quick view (mode 1) waits for "no" when there is nothing to show.
+                If sMode = "1" Then scliptemp = "no"
                 GoTo Skip2
             End If
         End If
@@ -319,7 +321,6 @@ Public Class Form1
 
         ssave = ssave.Replace("<text:p", "[break]<")
         ' A space before each ODT span keeps words of neighboring spans apart.
-        ssave = ssave.Replace("<text:span", " <text:span")
         ssave = ssave.Replace("<text:span", " <text:span")
 
 
@@ -1235,7 +1236,11 @@ Skip2:
         End If
 
         ' Removes the request so a later start finds no leftover input path.
-        DeleteSetting("Operation Center x64 Platform", "Temporary", "xmldoc_preview")
+        If scliptemp = "no" Then
+            SaveSetting("Operation Center x64 Platform", "Temporary", "xmldoc_preview", "no")
+        Else
+            DeleteSetting("Operation Center x64 Platform", "Temporary", "xmldoc_preview")
+        End If
         DeleteSetting("Operation Center x64 Platform", "Temporary", "xmldoc_preview_mode")
 
         End

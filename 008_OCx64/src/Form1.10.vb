@@ -767,4 +767,33 @@ Partial Public Class Form1
 
 #End Region 'Einlesen per System.IO - Default
 
+
+    ''' <summary>
+    ''' The paths noted at the last listing must still be the shown ones, otherwise the
+    ''' application is ended as a precaution.
+    ''' </summary>
+    Public Sub secPathCheck()
+        On Error Resume Next
+        Dim problem As Integer = 0
+        If secPath0 = Form2.Location.Text Then
+            '// noProblem
+        Else
+            problem = 1
+        End If
+        If secPath1 = Form2.Location_b.Text Then
+            '// noProblem
+        Else
+            problem = 1
+        End If
+        If problem = 0 Then
+            Exit Sub
+        End If
+        If Form2.lang.Text = "1" Then
+            MsgBox("An error occurred. Operation Center must be closed as a precaution.", MsgBoxStyle.Critical, Me.Text)
+        Else
+            MsgBox("Es trat ein Fehler auf. Operation Center muss sicherheitshalber beendet werden.", MsgBoxStyle.Critical, Me.Text)
+        End If
+        Application.Exit()
+    End Sub
+
 End Class

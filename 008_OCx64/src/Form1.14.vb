@@ -39,17 +39,17 @@ Partial Public Class Form1
             ' ';' into ':' gives "TEL:TYPE=CELL:0123", so the prefix tests below match, and the
             ' value starts after the next ':'.
             For i = 1 To 6            'replace first ';' within the first 6 characters with ':'
-                If Right(Left(lin, i), 1) = ";" Then
-                    lin = Left(lin, i - 1) & ":" & Right(lin, Len(lin) - i)
+                If Strings.Right(Strings.Left(lin, i), 1) = ";" Then
+                    lin = Strings.Left(lin, i - 1) & ":" & Strings.Right(lin, Len(lin) - i)
                     Exit For
                 End If
             Next i
             ' N and FN both write Name, so whichever comes later in the file is the one shown.
-            If Left(lin, 2) = "N:" Then
-                Name = Right(lin, Len(lin) - 2)
+            If Strings.Left(lin, 2) = "N:" Then
+                Name = Strings.Right(lin, Len(lin) - 2)
                 For ip = 3 To Len(lin) 'search first occurence of ':' in line
-                    If Right(Left(lin, ip), 1) = ":" Then
-                        Name = Right(lin, Len(lin) - ip)
+                    If Strings.Right(Strings.Left(lin, ip), 1) = ":" Then
+                        Name = Strings.Right(lin, Len(lin) - ip)
                         Exit For
                     End If
                 Next ip
@@ -61,39 +61,39 @@ Partial Public Class Form1
                 Name = Name.Replace(";", ", ") 'replace ';'s with ', '
             End If
 
-            If Left(lin, 3) = "FN:" Then
-                Name = Right(lin, Len(lin) - 3)
+            If Strings.Left(lin, 3) = "FN:" Then
+                Name = Strings.Right(lin, Len(lin) - 3)
                 For ip = 4 To Len(lin) 'search first occurence of ':' in line
-                    If Right(Left(lin, ip), 1) = ":" Then
-                        Name = Right(lin, Len(lin) - ip)
+                    If Strings.Right(Strings.Left(lin, ip), 1) = ":" Then
+                        Name = Strings.Right(lin, Len(lin) - ip)
                         Exit For
                     End If
                 Next ip
             End If
 
 
-            If Left(lin, 4) = "ADR:" Then
-                adr = Right(lin, Len(lin) - 4)
+            If Strings.Left(lin, 4) = "ADR:" Then
+                adr = Strings.Right(lin, Len(lin) - 4)
                 iac = ""
                 For ia = 5 To Len(lin) 'search first occurence of ':' in line
-                    If Right(Left(lin, ia), 1) = ":" Then
+                    If Strings.Right(Strings.Left(lin, ia), 1) = ":" Then
                         ' When "home" and "work" both appear before the ':', the later test wins,
                         ' so WORK. The fax tag is appended to either.
-                        If InStr(Left(lin, ia), "home", CompareMethod.Text) > 0 Then
+                        If InStr(Strings.Left(lin, ia), "home", CompareMethod.Text) > 0 Then
                             iac = "#HOME#"
                         End If
-                        If InStr(Left(lin, ia), "work", CompareMethod.Text) > 0 Then
+                        If InStr(Strings.Left(lin, ia), "work", CompareMethod.Text) > 0 Then
                             iac = "#WORK#"
                         End If
-                        If InStr(Left(lin, ia), "fax", CompareMethod.Text) > 0 Then
+                        If InStr(Strings.Left(lin, ia), "fax", CompareMethod.Text) > 0 Then
                             iac = iac & "#FAX#"
                         End If
-                        iac = iac & Right(lin, Len(lin) - ia)
-                        If Left(iac, 1) = ";" Then
-                            iac = Right(iac, Len(iac) - 1)
+                        iac = iac & Strings.Right(lin, Len(lin) - ia)
+                        If Strings.Left(iac, 1) = ";" Then
+                            iac = Strings.Right(iac, Len(iac) - 1)
                         End If
-                        If Right(iac, 1) = ";" Then
-                            iac = Left(iac, Len(iac) - 1)
+                        If Strings.Right(iac, 1) = ";" Then
+                            iac = Strings.Left(iac, Len(iac) - 1)
                         End If
                         ' Addresses build up across ADR lines. adr is rebuilt from all of them
                         ' each time, trimmed, and ends with one newline.
@@ -113,63 +113,63 @@ Partial Public Class Form1
                 adr = adr_temp & vbNewLine
             End If
 
-            If Left(lin, 4) = "ORG:" Then
-                org = Right(lin, Len(lin) - 4)
+            If Strings.Left(lin, 4) = "ORG:" Then
+                org = Strings.Right(lin, Len(lin) - 4)
                 For [is] = 5 To Len(lin) 'search first occurence of ':' in line
-                    If Right(Left(lin, [is]), 1) = ":" Then
-                        org = Right(lin, Len(lin) - [is])
+                    If Strings.Right(Strings.Left(lin, [is]), 1) = ":" Then
+                        org = Strings.Right(lin, Len(lin) - [is])
                         Exit For
                     End If
                 Next [is]
                 For a5 = 1 To 5
                     org = org.Replace(";;", ";") 'delete double ';'s
                 Next
-                If Left(org, 1) = ";" Then
-                    org = Right(org, Len(org) - 1)
+                If Strings.Left(org, 1) = ";" Then
+                    org = Strings.Right(org, Len(org) - 1)
                 End If
-                If Right(org, 1) = ";" Then
-                    org = Left(org, Len(org) - 1)
+                If Strings.Right(org, 1) = ";" Then
+                    org = Strings.Left(org, Len(org) - 1)
                 End If
                 org = org.Replace(";", ", ")
 
                 org = Trim(org)
             End If
 
-            If Left(lin, 6) = "TITLE:" Then
-                title = Right(lin, Len(lin) - 6)
+            If Strings.Left(lin, 6) = "TITLE:" Then
+                title = Strings.Right(lin, Len(lin) - 6)
                 For t5 = 7 To Len(lin) 'search first occurence of ':' in line
-                    If Right(Left(lin, t5), 1) = ":" Then
-                        title = Right(lin, Len(lin) - t5)
+                    If Strings.Right(Strings.Left(lin, t5), 1) = ":" Then
+                        title = Strings.Right(lin, Len(lin) - t5)
                         Exit For
                     End If
                 Next t5
             End If
 
-            If Left(lin, 4) = "TEL:" Then
-                lin = Right(lin, Len(lin) - 4)
+            If Strings.Left(lin, 4) = "TEL:" Then
+                lin = Strings.Right(lin, Len(lin) - 4)
                 iac = ""
                 For ie = 1 To Len(lin) 'search first occurence of ':' in line
-                    If Right(Left(lin, ie), 1) = ":" Then
+                    If Strings.Right(Strings.Left(lin, ie), 1) = ":" Then
                         ' Priority is cell, then home, then work; the last match overwrites. Fax
                         ' is appended after the type tag.
-                        If InStr(Left(lin, ie), "cell", CompareMethod.Text) > 0 Then
+                        If InStr(Strings.Left(lin, ie), "cell", CompareMethod.Text) > 0 Then
                             iac = "#CELL#"
                         End If
-                        If InStr(Left(lin, ie), "home", CompareMethod.Text) > 0 Then
+                        If InStr(Strings.Left(lin, ie), "home", CompareMethod.Text) > 0 Then
                             iac = "#HOME#"
                         End If
-                        If InStr(Left(lin, ie), "work", CompareMethod.Text) > 0 Then
+                        If InStr(Strings.Left(lin, ie), "work", CompareMethod.Text) > 0 Then
                             iac = "#WORK#"
                         End If
-                        If InStr(Left(lin, ie), "fax", CompareMethod.Text) > 0 Then
+                        If InStr(Strings.Left(lin, ie), "fax", CompareMethod.Text) > 0 Then
                             iac = iac & "#FAX#"
                         End If
-                        iac = iac & Right(lin, Len(lin) - ie)
-                        If Left(iac, 1) = ";" Then
-                            iac = Right(iac, Len(iac) - 1)
+                        iac = iac & Strings.Right(lin, Len(lin) - ie)
+                        If Strings.Left(iac, 1) = ";" Then
+                            iac = Strings.Right(iac, Len(iac) - 1)
                         End If
-                        If Right(iac, 1) = ";" Then
-                            iac = Left(iac, Len(iac) - 1)
+                        If Strings.Right(iac, 1) = ";" Then
+                            iac = Strings.Left(iac, Len(iac) - 1)
                         End If
                         tel_temp = tel_temp & iac & vbNewLine
                         Exit For
@@ -187,12 +187,12 @@ Partial Public Class Form1
             ' No colon in the test, because "EMAIL;" has already become "EMAIL:". The first ':'
             ' found is that one, so the parameters stay in eml and are stripped by the Replace
             ' calls below.
-            If Left(lin, 5) = "EMAIL" Then
+            If Strings.Left(lin, 5) = "EMAIL" Then
                 For t3 = 5 To Len(lin)
-                    If Right(Left(lin, t3), 1) = ":" Then
+                    If Strings.Right(Strings.Left(lin, t3), 1) = ":" Then
                         ' eml is overwritten, so only the last EMAIL line is shown. ADR, TEL and
                         ' URL lines build up instead.
-                        eml = Right(lin, Len(lin) - t3)
+                        eml = Strings.Right(lin, Len(lin) - t3)
                         Exit For
                     End If
                 Next t3
@@ -201,11 +201,11 @@ Partial Public Class Form1
                     eml = eml.Replace(";;", ";")
                 Next t5
 
-                If Left(eml, 1) = ";" Then
-                    eml = Right(eml, Len(eml) - 1)
+                If Strings.Left(eml, 1) = ";" Then
+                    eml = Strings.Right(eml, Len(eml) - 1)
                 End If
-                If Right(eml, 1) = ";" Then
-                    eml = Left(eml, Len(eml) - 1)
+                If Strings.Right(eml, 1) = ";" Then
+                    eml = Strings.Left(eml, Len(eml) - 1)
                 End If
 
                 eml = eml.Replace(";", ", ")
@@ -221,18 +221,18 @@ Partial Public Class Form1
                 eml = Trim(eml)
             End If
 
-            If Left(lin, 4) = "URL:" Then
-                lin = Right(lin, Len(lin) - 4)
+            If Strings.Left(lin, 4) = "URL:" Then
+                lin = Strings.Right(lin, Len(lin) - 4)
                 iac = ""
                 For ic = 1 To Len(lin) 'search first occurence of ':' in line
-                    If Right(Left(lin, ic), 1) = ":" Then
-                        If InStr(Left(lin, ic), "home", CompareMethod.Text) > 0 Then
+                    If Strings.Right(Strings.Left(lin, ic), 1) = ":" Then
+                        If InStr(Strings.Left(lin, ic), "home", CompareMethod.Text) > 0 Then
                             iac = "#HOME#"
                         End If
-                        If InStr(Left(lin, ic), "work", CompareMethod.Text) > 0 Then
+                        If InStr(Strings.Left(lin, ic), "work", CompareMethod.Text) > 0 Then
                             iac = "#WORK#"
                         End If
-                        iac = iac & Right(lin, Len(lin) - ic)
+                        iac = iac & Strings.Right(lin, Len(lin) - ic)
                         url_temp = url_temp & iac & vbNewLine
                         Exit For
                     End If
@@ -241,11 +241,11 @@ Partial Public Class Form1
                 For a4 = 1 To 5
                     url_temp = url_temp.Replace(";;", ";") 'delete double ';'s
                 Next
-                If Left(iac, 1) = ";" Then
-                    iac = Right(lin, Len(lin) - 1)
+                If Strings.Left(iac, 1) = ";" Then
+                    iac = Strings.Right(lin, Len(lin) - 1)
                 End If
-                If Right(iac, 1) = ";" Then
-                    iac = Left(lin, Len(lin) - 1)
+                If Strings.Right(iac, 1) = ";" Then
+                    iac = Strings.Left(lin, Len(lin) - 1)
                 End If
 
                 url_temp = url_temp.Replace(";", ", ")

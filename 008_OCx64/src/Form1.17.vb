@@ -66,6 +66,30 @@ Partial Public Class Form1
         End If
     End Sub
 
+    ''' <summary>
+    ''' Writes "1" into Form2.isOptical for a CD-ROM drive, otherwise "0". Only the first two
+    ''' characters count, e.g. "D:" from "D:\Music\".
+    ''' </summary>
+    Public Sub checkIfOptical(drv As String)
+        On Error Resume Next
+        Dim thisBool As Integer = 0
+
+        Dim allDrives() As System.IO.DriveInfo
+        allDrives = System.IO.DriveInfo.GetDrives()
+
+        Dim d As System.IO.DriveInfo
+        For Each d In allDrives
+            If LCase(Strings.Left(d.Name, 2)) = LCase(Strings.Left(drv, 2)) Then
+                If d.DriveType = System.IO.DriveType.CDRom Then
+                    thisBool = 1
+                    Exit For
+                End If
+            End If
+        Next
+
+        Form2.isOptical.Text = thisBool.ToString
+    End Sub
+
 
     Sub Kopieren()
         On Error Resume Next
@@ -281,6 +305,42 @@ Partial Public Class Form1
         Opacity = 1
         Form7.initForm()
         Form7.ShowDialog()
+    End Sub
+
+
+    ''' <summary>
+    ''' One item is renamed in place in the list; several items go to Form42.
+    ''' </summary>
+    Sub Umbenennen()
+        On Error Resume Next
+        prepareFileOPsMini()
+        Dim umbLoc As String
+        If Form2.Fenster.Text = "2" Then
+            If ListView2.SelectedItems.Count = 0 Then Exit Sub
+            umbLoc = Form2.Location_b.Text
+        Else
+            If ListView1.SelectedItems.Count = 0 Then Exit Sub
+            umbLoc = Form2.Location.Text
+        End If
+
+        checkIfOptical(Strings.Left(umbLoc, 2))
+        If Form2.isOptical.Text = "1" Then
+            If Form2.lang.Text = "1" Then
+                MsgBox("This drive is read-only.", MsgBoxStyle.Information, "Rename")
+            Else
+                MsgBox("Dieses Laufwerk kann nicht beschrieben werden.", MsgBoxStyle.Information, "Umbenennen")
+            End If
+            Exit Sub
+        End If
+
+        If Form2.Fenster.Text = "2" Then
+            If ListView2.SelectedItems.Count = 1 Then ListView2.SelectedItems(0).BeginEdit() : Exit Sub
+        Else
+            If ListView1.SelectedItems.Count = 1 Then ListView1.SelectedItems(0).BeginEdit() : Exit Sub
+        End If
+
+        Form42.initForm()
+        Form42.ShowDialog()
     End Sub
 
 End Class

@@ -234,13 +234,13 @@ Partial Public Class Form1
             If v = 107 Then GruppeAuswählen()
             If v = 109 Then GruppenauswahlAufheben()
 
-            If v = 112 Then OperationCenterHilfeToolStripMenuItem_Click(Me, e) 'F1
+            If v = 112 Then OperationCenterHilfeToolStripMenuItem_Click(Me, EventArgs.Empty) 'F1
             If v = 113 Then Umbenennen() 'F2
             If v = 114 Then Betrachten("") 'F3
             If v = 115 Then Bearbeiten() 'F4
             If v = 116 Then Kopieren() 'F5
             If v = 117 Then Verschieben() 'F6
-            If v = 118 Then OrdnerToolStripMenuItem_Click(Me, e) 'F7
+            If v = 118 Then OrdnerToolStripMenuItem_Click(Me, EventArgs.Empty) 'F7
             If v = 119 Then Löschen() 'F8
             If v = 120 Then OCFV() 'F9
 

@@ -498,4 +498,25 @@ Partial Public Class Form1
         End If
     End Sub
 
+
+    Sub Stammordner()
+        On Error Resume Next
+        ' Under the OneDrive header the root is the OneDrive folder, otherwise the drive root.
+        Dim UOne As String = Strings.Left(FileIO.SpecialDirectories.MyDocuments, Len(FileIO.SpecialDirectories.MyDocuments) - 9) & "OneDrive" & "\"
+        If Form2.Fenster.Text = "2" Then
+            If Strings.Left(HeaderTitle2.Text, 9) = "OneDrive\" Then
+                Form2.Location_b.Text = UOne
+            Else
+                Form2.Location_b.Text = Strings.Left(Form2.Location_b.Text, 2) & "\"
+            End If
+        Else
+            If Strings.Left(HeaderTitle1.Text, 9) = "OneDrive\" Then
+                Form2.Location.Text = UOne
+            Else
+                Form2.Location.Text = Strings.Left(Form2.Location.Text, 2) & "\"
+            End If
+        End If
+        EinlesenLokal()
+    End Sub
+
 End Class

@@ -100,7 +100,7 @@ Partial Public Class Form1
         'Ping
         'Net
 
-        If LCase(ToolStripTextBox1.Text) = "dir" Or LCase(Left(ToolStripTextBox1.Text, 4)) = "dir " Or LCase(ToolStripTextBox1.Text) = "attrib" Or LCase(Left(ToolStripTextBox1.Text, 7)) = "attrib " Or LCase(ToolStripTextBox1.Text) = "tree" Or LCase(Left(ToolStripTextBox1.Text, 5)) = "tree " Or LCase(ToolStripTextBox1.Text) = "ping" Or LCase(Left(ToolStripTextBox1.Text, 5)) = "ping " Or LCase(ToolStripTextBox1.Text) = "net" Or LCase(Left(ToolStripTextBox1.Text, 4)) = "net " Then
+        If LCase(ToolStripTextBox1.Text) = "dir" Or LCase(Strings.Left(ToolStripTextBox1.Text, 4)) = "dir " Or LCase(ToolStripTextBox1.Text) = "attrib" Or LCase(Strings.Left(ToolStripTextBox1.Text, 7)) = "attrib " Or LCase(ToolStripTextBox1.Text) = "tree" Or LCase(Strings.Left(ToolStripTextBox1.Text, 5)) = "tree " Or LCase(ToolStripTextBox1.Text) = "ping" Or LCase(Strings.Left(ToolStripTextBox1.Text, 5)) = "ping " Or LCase(ToolStripTextBox1.Text) = "net" Or LCase(Strings.Left(ToolStripTextBox1.Text, 4)) = "net " Then
             ' An existing ~rundir.bat turns the whole console command into a silent no-op; this
             ' handler writes the file but never deletes it.
             If My.Computer.FileSystem.FileExists(Form2.WorkDir.Text & "~rundir.bat") = True Then
@@ -115,10 +115,10 @@ Partial Public Class Form1
             If Form2.Fenster.Text = "2" Then
                 ' chdir alone does not change the drive, so the first two characters switch it
                 ' first, e.g. "D:\Data\" gives the line "@D:".
-                PrintLine(1, "@" & Left(Form2.Location_b.Text, 2))
+                PrintLine(1, "@" & Strings.Left(Form2.Location_b.Text, 2))
                 PrintLine(1, "@chdir " & Form2.Location_b.Text)
             Else
-                PrintLine(1, "@" & Left(Form2.Location.Text, 2))
+                PrintLine(1, "@" & Strings.Left(Form2.Location.Text, 2))
                 PrintLine(1, "@chdir " & Form2.Location.Text)
             End If
 
@@ -245,22 +245,22 @@ Partial Public Class Form1
 
         ' A bare drive like "C:" becomes "C:\", which then passes the relative-path checks below.
         If Len(ToolStripTextBox1.Text) = 2 Then
-            If Right(ToolStripTextBox1.Text, 1) = ":" Then
+            If Strings.Right(ToolStripTextBox1.Text, 1) = ":" Then
                 ToolStripTextBox1.Text = ToolStripTextBox1.Text & "\"
             End If
         End If
 
         If Len(ToolStripTextBox1.Text) > 2 Then
-            If Left(ToolStripTextBox1.Text, 2) = ":\" Then
+            If Strings.Left(ToolStripTextBox1.Text, 2) = ":\" Then
                 SchalterSLASH = 1
             End If
             ' A backslash as the second character, as in "a\b", or a drive without a backslash, as
             ' in "C:foo", counts as relative.
-            If Right(Left(ToolStripTextBox1.Text, 2), 1) = "\" Then
+            If Strings.Right(Strings.Left(ToolStripTextBox1.Text, 2), 1) = "\" Then
                 SchalterSLASH = 1
             End If
-            If Right(Left(ToolStripTextBox1.Text, 2), 1) = ":" Then
-                If Right(Left(ToolStripTextBox1.Text, 3), 1) = "\" Then
+            If Strings.Right(Strings.Left(ToolStripTextBox1.Text, 2), 1) = ":" Then
+                If Strings.Right(Strings.Left(ToolStripTextBox1.Text, 3), 1) = "\" Then
                 Else
                     SchalterSLASH = 1
                 End If
@@ -268,18 +268,18 @@ Partial Public Class Form1
 
 
             For b = 1 To Len(ToolStripTextBox1.Text) Step 1
-                If Right(Left(ToolStripTextBox1.Text, b), 2) = ".." Then
+                If Strings.Right(Strings.Left(ToolStripTextBox1.Text, b), 2) = ".." Then
                     SchalterSLASH = 1
                 End If
 
-                If Right(Left(ToolStripTextBox1.Text, b), 3) = "\.\" Then 'nicht sicher
+                If Strings.Right(Strings.Left(ToolStripTextBox1.Text, b), 3) = "\.\" Then 'nicht sicher
                     SchalterSLASH = 1
                 End If
             Next b
 
         End If
 
-        If Left(ToolStripTextBox1.Text, 2) = ".\" Then
+        If Strings.Left(ToolStripTextBox1.Text, 2) = ".\" Then
             SchalterSLASH = 1
         End If
 
@@ -297,44 +297,44 @@ Partial Public Class Form1
 
         ' 2 marks a host name without a scheme, 1 an address that already has one; "tel:" is
         ' passed on unchanged.
-        If LCase(Left(ToolStripTextBox1.Text, 4)) = "www." Then
+        If LCase(Strings.Left(ToolStripTextBox1.Text, 4)) = "www." Then
             SchalterWEB = 2
         End If
-        If LCase(Left(ToolStripTextBox1.Text, 5)) = "www0." Then
+        If LCase(Strings.Left(ToolStripTextBox1.Text, 5)) = "www0." Then
             SchalterWEB = 2
         End If
-        If LCase(Left(ToolStripTextBox1.Text, 5)) = "www1." Then
+        If LCase(Strings.Left(ToolStripTextBox1.Text, 5)) = "www1." Then
             SchalterWEB = 2
         End If
-        If LCase(Left(ToolStripTextBox1.Text, 5)) = "www2." Then
+        If LCase(Strings.Left(ToolStripTextBox1.Text, 5)) = "www2." Then
             SchalterWEB = 2
         End If
-        If LCase(Left(ToolStripTextBox1.Text, 5)) = "www3." Then
+        If LCase(Strings.Left(ToolStripTextBox1.Text, 5)) = "www3." Then
             SchalterWEB = 2
         End If
-        If LCase(Left(ToolStripTextBox1.Text, 2)) = "m." Then
+        If LCase(Strings.Left(ToolStripTextBox1.Text, 2)) = "m." Then
             SchalterWEB = 2
         End If
-        If LCase(Left(ToolStripTextBox1.Text, 6)) = "mobil." Then
+        If LCase(Strings.Left(ToolStripTextBox1.Text, 6)) = "mobil." Then
             SchalterWEB = 2
         End If
-        If LCase(Left(ToolStripTextBox1.Text, 7)) = "mobile." Then
+        If LCase(Strings.Left(ToolStripTextBox1.Text, 7)) = "mobile." Then
             SchalterWEB = 2
         End If
-        If LCase(Left(ToolStripTextBox1.Text, 7)) = "http://" Then
+        If LCase(Strings.Left(ToolStripTextBox1.Text, 7)) = "http://" Then
             SchalterWEB = 1
         End If
-        If LCase(Left(ToolStripTextBox1.Text, 8)) = "https://" Then
+        If LCase(Strings.Left(ToolStripTextBox1.Text, 8)) = "https://" Then
             SchalterWEB = 1
         End If
-        If LCase(Left(ToolStripTextBox1.Text, 4)) = "tel:" Then
+        If LCase(Strings.Left(ToolStripTextBox1.Text, 4)) = "tel:" Then
             SchalterWEB = 1
         End If
 
         'JALMETEC//-------------------------------------------------------------------------------------
         'JALMETEC
 
-        If LCase(Left(ToolStripTextBox1.Text, 6)) = "ftp://" Then
+        If LCase(Strings.Left(ToolStripTextBox1.Text, 6)) = "ftp://" Then
 
             Me.Cursor = Cursors.WaitCursor
 
@@ -387,16 +387,16 @@ Partial Public Class Form1
 
             ' Only an absolute "x:\" path gets its drive letter raised, e.g. "c:\temp" to
             ' "C:\temp".
-            If Right(Left(ToolStripTextBox1.Text, 3), 2) = ":\" Then
-                Pfadangabe = UCase(Left(Pfadangabe, 1)) & Right(Pfadangabe, Len(Pfadangabe) - 1)
+            If Strings.Right(Strings.Left(ToolStripTextBox1.Text, 3), 2) = ":\" Then
+                Pfadangabe = UCase(Strings.Left(Pfadangabe, 1)) & Strings.Right(Pfadangabe, Len(Pfadangabe) - 1)
             Else
 
                 If Form2.Fenster.Text = "2" Then
 
                     ' A leading backslash means the root of the pane's drive: "D:\Data\" and
                     ' "\Tools" give "D:\Tools".
-                    If Left(ToolStripTextBox1.Text, 1) = "\" Then
-                        Pfadangabe = Left(Form2.Location_b.Text, 2) & ToolStripTextBox1.Text
+                    If Strings.Left(ToolStripTextBox1.Text, 1) = "\" Then
+                        Pfadangabe = Strings.Left(Form2.Location_b.Text, 2) & ToolStripTextBox1.Text
                     Else
                         ' Relative names are appended directly, so Location_b must end in a
                         ' backslash: "D:\Data\" and "Tools" give "D:\Data\Tools".
@@ -405,8 +405,8 @@ Partial Public Class Form1
 
                 Else
 
-                    If Left(ToolStripTextBox1.Text, 1) = "\" Then
-                        Pfadangabe = Left(Form2.Location.Text, 2) & ToolStripTextBox1.Text
+                    If Strings.Left(ToolStripTextBox1.Text, 1) = "\" Then
+                        Pfadangabe = Strings.Left(Form2.Location.Text, 2) & ToolStripTextBox1.Text
                     Else
                         Pfadangabe = Form2.Location.Text & ToolStripTextBox1.Text
                     End If
@@ -442,7 +442,7 @@ Partial Public Class Form1
             ' is still refused.
             For b = 1 To Len(Pfadangabe) Step 1
 
-                If Right(Left(Pfadangabe, b), 1) = "/" Then
+                If Strings.Right(Strings.Left(Pfadangabe, b), 1) = "/" Then
                     Me.Cursor = Cursors.Arrow
                     If Form2.lang.Text = "1" Then
                         MsgBox("Slashes are not allowed in local path data. Use a backslash (\) to sign path data.", vbCritical, "Open")
@@ -460,7 +460,7 @@ Partial Public Class Form1
 
             ' The trailing backslash keeps later relative input, joined at 379 and 387, a valid
             ' path.
-            If Right(Pfadangabe, 1) = "\" Then
+            If Strings.Right(Pfadangabe, 1) = "\" Then
                 'nothing
             Else
                 Pfadangabe = Pfadangabe & "\"

@@ -363,4 +363,52 @@ Partial Public Class Form1
         If e.Button <> MouseButtons.Left Then Exit Sub
         showFavMenu()
     End Sub
+
+    ''' <summary>
+    ''' dn = "" views the selected file of the active pane. Pictures open in Form35 through
+    ''' Timer5, every other file read-only in OCEdit.
+    ''' </summary>
+    Public Sub Betrachten(ByVal dn As String)
+        On Error Resume Next
+        If dn = "" Then
+            If Form2.Fenster.Text = "2" Then
+                If ListView2.SelectedItems.Count <> 1 Then Exit Sub
+                dn = Form2.Location_b.Text & ListView2.SelectedItems(0).Text
+            Else
+                If ListView1.SelectedItems.Count <> 1 Then Exit Sub
+                dn = Form2.Location.Text & ListView1.SelectedItems(0).Text
+            End If
+        End If
+        If My.Computer.FileSystem.FileExists(dn) = False Then Exit Sub
+
+        Dim istBild As Integer = 0
+        If LCase(Strings.Right(dn, 4)) = ".bmp" Then istBild = 1
+        If LCase(Strings.Right(dn, 4)) = ".dib" Then istBild = 1
+        If LCase(Strings.Right(dn, 4)) = ".gif" Then istBild = 1
+        If LCase(Strings.Right(dn, 4)) = ".jpg" Then istBild = 1
+        If LCase(Strings.Right(dn, 4)) = ".jpe" Then istBild = 1
+        If LCase(Strings.Right(dn, 5)) = ".jpeg" Then istBild = 1
+        If LCase(Strings.Right(dn, 4)) = ".png" Then istBild = 1
+        If LCase(Strings.Right(dn, 4)) = ".tif" Then istBild = 1
+        If LCase(Strings.Right(dn, 5)) = ".tiff" Then istBild = 1
+        If LCase(Strings.Right(dn, 4)) = ".wmf" Then istBild = 1
+        If LCase(Strings.Right(dn, 4)) = ".rle" Then istBild = 1
+        If LCase(Strings.Right(dn, 4)) = ".ico" Then istBild = 1
+
+        If istBild = 1 Then
+            ' The picture is copied, so the file is not kept open while it is shown.
+            Dim fs As New System.IO.FileStream(dn, System.IO.FileMode.Open, System.IO.FileAccess.Read)
+            Form35.PictureBox1.Image = New Bitmap(Image.FromStream(fs))
+            fs.Close()
+            If Form2.lang.Text = "1" Then
+                Form35.Text = Dir(dn, vbReadOnly Or vbHidden Or vbSystem) & " - View"
+            Else
+                Form35.Text = Dir(dn, vbReadOnly Or vbHidden Or vbSystem) & " - Betrachten"
+            End If
+            Timer5.Enabled = True
+        Else
+            Shell(My.Application.Info.DirectoryPath & "\OCEdit.exe " & dn & "/v", AppWinStyle.NormalFocus)
+        End If
+    End Sub
+
 End Class

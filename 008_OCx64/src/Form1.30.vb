@@ -239,13 +239,8 @@ Partial Public Class Form1
                 Dim destinationPoints() As Point = {New Point(Form2.TempField.Image.Width, Form2.TempField.Image.Height), New Point(0, Form2.TempField.Image.Height), New Point(Form2.TempField.Image.Width, -1)}
                 rotateImage = New Bitmap(Form2.TempField.Image.Width, Form2.TempField.Image.Height)
                 g = Graphics.FromImage(rotateImage)
-                Try
-                    g.DrawImage(Form2.TempField.Image, destinationPoints)
-                Finally
-                    If Not g Is Nothing Then
-                        CType(g, IDisposable).Dispose()
-                    End If
-                End Try
+                g.DrawImage(Form2.TempField.Image, destinationPoints)
+                g.Dispose()
                 wallImage = New Bitmap(rotateImage, rotateImage.Width, rotateImage.Height)
                 old = 0
             End If
@@ -258,13 +253,8 @@ Partial Public Class Form1
                 Dim destinationPoints() As Point = {New Point(Form2.TempField.Image.Height, 0), New Point(Form2.TempField.Image.Height, Form2.TempField.Image.Width), New Point(0, 0)}
                 rotateImage = New Bitmap(Form2.TempField.Image.Height, Form2.TempField.Image.Width)
                 g = Graphics.FromImage(rotateImage)
-                Try
-                    g.DrawImage(Form2.TempField.Image, destinationPoints)
-                Finally
-                    If Not g Is Nothing Then
-                        CType(g, IDisposable).Dispose()
-                    End If
-                End Try
+                g.DrawImage(Form2.TempField.Image, destinationPoints)
+                g.Dispose()
                 wallImage = New Bitmap(rotateImage, rotateImage.Width, rotateImage.Height)
                 old = 0
             End If
@@ -277,13 +267,8 @@ Partial Public Class Form1
                 Dim destinationPoints() As Point = {New Point(0, Form2.TempField.Image.Width), New Point(0, 0), New Point(Form2.TempField.Image.Height, Form2.TempField.Image.Width)}
                 rotateImage = New Bitmap(Form2.TempField.Image.Height, Form2.TempField.Image.Width)
                 g = Graphics.FromImage(rotateImage)
-                Try
-                    g.DrawImage(Form2.TempField.Image, destinationPoints)
-                Finally
-                    If Not g Is Nothing Then
-                        CType(g, IDisposable).Dispose()
-                    End If
-                End Try
+                g.DrawImage(Form2.TempField.Image, destinationPoints)
+                g.Dispose()
                 wallImage = New Bitmap(rotateImage, rotateImage.Width, rotateImage.Height)
                 old = 0
             End If

@@ -141,6 +141,18 @@ Partial Public Class Form1
         Timer11.Enabled = False
     End Sub
 
+    ''' <summary>
+    ''' Both timers start the command stored in execStr. Each runs once; an empty command only
+    ''' restores the cursor. Shell does not wait for the program.
+    ''' </summary>
+    Private Sub Timer3_Tick(sender As Object, e As EventArgs) Handles Timer3.Tick, Timer4.Tick
+        On Error Resume Next
+        sender.Enabled = False
+        If execStr = "" Then Me.Cursor = Cursors.Arrow : Exit Sub
+        Shell(execStr, AppWinStyle.NormalFocus, False)
+        Me.Cursor = Cursors.Arrow
+    End Sub
+
     Private Sub Timer13_Tick(sender As Object, e As EventArgs) Handles Timer13.Tick
         On Error Resume Next
         If GanzerBildschirmToolStripMenuItem.Checked = False Then Exit Sub

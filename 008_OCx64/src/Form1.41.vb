@@ -17,12 +17,12 @@ Partial Public Class Form1
         ' was active stays the target of this operation.
         FensterTemp = Form2.Fenster.Text
         leaveQuickview = 1
-        Form1.MainMenu.Visible = False
+        Me.MainMenu.Visible = False
         Form2.Fenster.Text = FensterTemp
         If FensterTemp = "2" Then
-            Form1.ListView2.Focus()
+            Me.ListView2.Focus()
         Else
-            Form1.ListView1.Focus()
+            Me.ListView1.Focus()
         End If
         leaveQuickview = 0
         prepareFileOPs()
@@ -32,9 +32,9 @@ Partial Public Class Form1
         If Form2.Fenster.Text = "2" Then
             ' Only the drive part is passed, e.g. "D:" from "D:\Music\". Both Location texts must
             ' end with a backslash, since file names are appended to them directly.
-            checkIfOptical(Left(Form2.Location_b.Text, 2))
+            checkIfOptical(Strings.Left(Form2.Location_b.Text, 2))
         Else
-            checkIfOptical(Left(Form2.Location.Text, 2))
+            checkIfOptical(Strings.Left(Form2.Location.Text, 2))
         End If
 
         If Form2.isOptical.Text = "1" Then
@@ -75,17 +75,17 @@ Partial Public Class Form1
             While EOF(1) = False
                 f = LineInput(1)
                 If Form2.Fenster.Text = "2" Then
-                    If My.Computer.FileSystem.DirectoryExists(Left((Form2.Location_b.Text & f), Len(Form2.Location_b.Text & f) - 1)) Then
+                    If My.Computer.FileSystem.DirectoryExists(Strings.Left((Form2.Location_b.Text & f), Len(Form2.Location_b.Text & f) - 1)) Then
                         Form2.Temp_List.Items.Add(f)
                     End If
-                    If My.Computer.FileSystem.FileExists(Left((Form2.Location_b.Text & f), Len(Form2.Location_b.Text & f) - 1)) Then
+                    If My.Computer.FileSystem.FileExists(Strings.Left((Form2.Location_b.Text & f), Len(Form2.Location_b.Text & f) - 1)) Then
                         Form2.Temp_List.Items.Add(f)
                     End If
                 Else
-                    If My.Computer.FileSystem.DirectoryExists(Left((Form2.Location.Text & f), Len(Form2.Location.Text & f) - 1)) Then
+                    If My.Computer.FileSystem.DirectoryExists(Strings.Left((Form2.Location.Text & f), Len(Form2.Location.Text & f) - 1)) Then
                         Form2.Temp_List.Items.Add(f)
                     End If
-                    If My.Computer.FileSystem.FileExists(Left((Form2.Location.Text & f), Len(Form2.Location.Text & f) - 1)) Then
+                    If My.Computer.FileSystem.FileExists(Strings.Left((Form2.Location.Text & f), Len(Form2.Location.Text & f) - 1)) Then
                         Form2.Temp_List.Items.Add(f)
                     End If
                 End If
@@ -98,11 +98,11 @@ Partial Public Class Form1
         For i = 0 To Form2.DateiOps.Items.Count - 1
             ' The trailing backslash is cut so that Dir matches the folder itself rather than an
             ' entry inside it.
-            If Right(Form2.DateiOps.Items(i).ToString, 1) = "\" Then
-                Form2.Temp_List.Items.Remove(Dir(Left(Form2.DateiOps.Items(i).ToString, Len(Form2.DateiOps.Items(i).ToString) - 1), FileAttribute.ReadOnly Or FileAttribute.Hidden Or FileAttribute.System Or FileAttribute.Directory) & "r")
-                Form2.Temp_List.Items.Remove(Dir(Left(Form2.DateiOps.Items(i).ToString, Len(Form2.DateiOps.Items(i).ToString) - 1), FileAttribute.ReadOnly Or FileAttribute.Hidden Or FileAttribute.System Or FileAttribute.Directory) & "y")
-                Form2.Temp_List.Items.Remove(Dir(Left(Form2.DateiOps.Items(i).ToString, Len(Form2.DateiOps.Items(i).ToString) - 1), FileAttribute.ReadOnly Or FileAttribute.Hidden Or FileAttribute.System Or FileAttribute.Directory) & "g")
-                Form2.Temp_List.Items.Remove(Dir(Left(Form2.DateiOps.Items(i).ToString, Len(Form2.DateiOps.Items(i).ToString) - 1), FileAttribute.ReadOnly Or FileAttribute.Hidden Or FileAttribute.System Or FileAttribute.Directory) & "c")
+            If Strings.Right(Form2.DateiOps.Items(i).ToString, 1) = "\" Then
+                Form2.Temp_List.Items.Remove(Dir(Strings.Left(Form2.DateiOps.Items(i).ToString, Len(Form2.DateiOps.Items(i).ToString) - 1), FileAttribute.ReadOnly Or FileAttribute.Hidden Or FileAttribute.System Or FileAttribute.Directory) & "r")
+                Form2.Temp_List.Items.Remove(Dir(Strings.Left(Form2.DateiOps.Items(i).ToString, Len(Form2.DateiOps.Items(i).ToString) - 1), FileAttribute.ReadOnly Or FileAttribute.Hidden Or FileAttribute.System Or FileAttribute.Directory) & "y")
+                Form2.Temp_List.Items.Remove(Dir(Strings.Left(Form2.DateiOps.Items(i).ToString, Len(Form2.DateiOps.Items(i).ToString) - 1), FileAttribute.ReadOnly Or FileAttribute.Hidden Or FileAttribute.System Or FileAttribute.Directory) & "g")
+                Form2.Temp_List.Items.Remove(Dir(Strings.Left(Form2.DateiOps.Items(i).ToString, Len(Form2.DateiOps.Items(i).ToString) - 1), FileAttribute.ReadOnly Or FileAttribute.Hidden Or FileAttribute.System Or FileAttribute.Directory) & "c")
             Else
                 Form2.Temp_List.Items.Remove(Dir(Form2.DateiOps.Items(i).ToString, FileAttribute.ReadOnly Or FileAttribute.Hidden Or FileAttribute.System Or FileAttribute.Directory) & "r")
                 Form2.Temp_List.Items.Remove(Dir(Form2.DateiOps.Items(i).ToString, FileAttribute.ReadOnly Or FileAttribute.Hidden Or FileAttribute.System Or FileAttribute.Directory) & "y")
@@ -142,9 +142,9 @@ Partial Public Class Form1
         If anzahl = 1 Then
             If anzahl = 1 Then
                 If Form2.lang.Text = "1" Then
-                    MsgBox("The categorisation could not be lifted because the folder is read-only.", MsgBoxStyle.Critical, Form1.Text)
+                    MsgBox("The categorisation could not be lifted because the folder is read-only.", MsgBoxStyle.Critical, Me.Text)
                 Else
-                    MsgBox("Die Kategorisierung konnte nicht aufgehoben werden, weil der Ordner schreibgeschützt ist.", MsgBoxStyle.Critical, Form1.Text)
+                    MsgBox("Die Kategorisierung konnte nicht aufgehoben werden, weil der Ordner schreibgeschützt ist.", MsgBoxStyle.Critical, Me.Text)
                 End If
             End If
 
@@ -198,17 +198,17 @@ Partial Public Class Form1
             While EOF(1) = False
                 f = LineInput(1)
                 If Form2.Fenster.Text = "2" Then
-                    If My.Computer.FileSystem.DirectoryExists(Left((Form2.Location_b.Text & f), Len(Form2.Location_b.Text & f) - 1)) Then
+                    If My.Computer.FileSystem.DirectoryExists(Strings.Left((Form2.Location_b.Text & f), Len(Form2.Location_b.Text & f) - 1)) Then
                         Form2.Temp_List.Items.Add(f)
                     End If
-                    If My.Computer.FileSystem.FileExists(Left((Form2.Location_b.Text & f), Len(Form2.Location_b.Text & f) - 1)) Then
+                    If My.Computer.FileSystem.FileExists(Strings.Left((Form2.Location_b.Text & f), Len(Form2.Location_b.Text & f) - 1)) Then
                         Form2.Temp_List.Items.Add(f)
                     End If
                 Else
-                    If My.Computer.FileSystem.DirectoryExists(Left((Form2.Location.Text & f), Len(Form2.Location.Text & f) - 1)) Then
+                    If My.Computer.FileSystem.DirectoryExists(Strings.Left((Form2.Location.Text & f), Len(Form2.Location.Text & f) - 1)) Then
                         Form2.Temp_List.Items.Add(f)
                     End If
-                    If My.Computer.FileSystem.FileExists(Left((Form2.Location.Text & f), Len(Form2.Location.Text & f) - 1)) Then
+                    If My.Computer.FileSystem.FileExists(Strings.Left((Form2.Location.Text & f), Len(Form2.Location.Text & f) - 1)) Then
                         Form2.Temp_List.Items.Add(f)
                     End If
                 End If
@@ -218,11 +218,11 @@ Partial Public Class Form1
 
         'remove all old colors
         For i = 0 To Form2.DateiOps.Items.Count - 1
-            If Right(Form2.DateiOps.Items(i).ToString, 1) = "\" Then
-                Form2.Temp_List.Items.Remove(Dir(Left(Form2.DateiOps.Items(i).ToString, Len(Form2.DateiOps.Items(i).ToString) - 1), FileAttribute.ReadOnly Or FileAttribute.Hidden Or FileAttribute.System Or FileAttribute.Directory) & "r")
-                Form2.Temp_List.Items.Remove(Dir(Left(Form2.DateiOps.Items(i).ToString, Len(Form2.DateiOps.Items(i).ToString) - 1), FileAttribute.ReadOnly Or FileAttribute.Hidden Or FileAttribute.System Or FileAttribute.Directory) & "y")
-                Form2.Temp_List.Items.Remove(Dir(Left(Form2.DateiOps.Items(i).ToString, Len(Form2.DateiOps.Items(i).ToString) - 1), FileAttribute.ReadOnly Or FileAttribute.Hidden Or FileAttribute.System Or FileAttribute.Directory) & "g")
-                Form2.Temp_List.Items.Remove(Dir(Left(Form2.DateiOps.Items(i).ToString, Len(Form2.DateiOps.Items(i).ToString) - 1), FileAttribute.ReadOnly Or FileAttribute.Hidden Or FileAttribute.System Or FileAttribute.Directory) & "c")
+            If Strings.Right(Form2.DateiOps.Items(i).ToString, 1) = "\" Then
+                Form2.Temp_List.Items.Remove(Dir(Strings.Left(Form2.DateiOps.Items(i).ToString, Len(Form2.DateiOps.Items(i).ToString) - 1), FileAttribute.ReadOnly Or FileAttribute.Hidden Or FileAttribute.System Or FileAttribute.Directory) & "r")
+                Form2.Temp_List.Items.Remove(Dir(Strings.Left(Form2.DateiOps.Items(i).ToString, Len(Form2.DateiOps.Items(i).ToString) - 1), FileAttribute.ReadOnly Or FileAttribute.Hidden Or FileAttribute.System Or FileAttribute.Directory) & "y")
+                Form2.Temp_List.Items.Remove(Dir(Strings.Left(Form2.DateiOps.Items(i).ToString, Len(Form2.DateiOps.Items(i).ToString) - 1), FileAttribute.ReadOnly Or FileAttribute.Hidden Or FileAttribute.System Or FileAttribute.Directory) & "g")
+                Form2.Temp_List.Items.Remove(Dir(Strings.Left(Form2.DateiOps.Items(i).ToString, Len(Form2.DateiOps.Items(i).ToString) - 1), FileAttribute.ReadOnly Or FileAttribute.Hidden Or FileAttribute.System Or FileAttribute.Directory) & "c")
             Else
                 Form2.Temp_List.Items.Remove(Dir(Form2.DateiOps.Items(i).ToString, FileAttribute.ReadOnly Or FileAttribute.Hidden Or FileAttribute.System Or FileAttribute.Directory) & "r")
                 Form2.Temp_List.Items.Remove(Dir(Form2.DateiOps.Items(i).ToString, FileAttribute.ReadOnly Or FileAttribute.Hidden Or FileAttribute.System Or FileAttribute.Directory) & "y")
@@ -268,9 +268,9 @@ Partial Public Class Form1
 
         If x = 1 Then
             If Form2.lang.Text = "1" Then
-                MsgBox("The categorisation could not be allocated because the folder is read-only.", MsgBoxStyle.Critical, Form1.Text)
+                MsgBox("The categorisation could not be allocated because the folder is read-only.", MsgBoxStyle.Critical, Me.Text)
             Else
-                MsgBox("Die Kategorisierung konnte nicht zugewiesen werden, weil der Ordner schreibgeschützt ist.", MsgBoxStyle.Critical, Form1.Text)
+                MsgBox("Die Kategorisierung konnte nicht zugewiesen werden, weil der Ordner schreibgeschützt ist.", MsgBoxStyle.Critical, Me.Text)
             End If
         End If
 
@@ -285,14 +285,14 @@ Partial Public Class Form1
         'reload and get all new codes for each file
         FensterTemp = Form2.Fenster.Text
         leaveQuickview = 1
-        Form1.MainMenu.Visible = False
+        Me.MainMenu.Visible = False
         leaveQuickview = 0
 
         Form2.Fenster.Text = FensterTemp
         If FensterTemp = "2" Then
-            Form1.ListView2.Focus()
+            Me.ListView2.Focus()
         Else
-            Form1.ListView1.Focus()
+            Me.ListView1.Focus()
         End If
         EinlesenLokal()
     End Sub
