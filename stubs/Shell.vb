@@ -13,6 +13,7 @@ Module ShellStandIn
             Do While i > 0 AndAlso FindProgram(PathName.Substring(0, i)) = ""
                 i = PathName.IndexOf(" ", i + 1)
             Loop
+            If i < 0 AndAlso FindProgram(PathName) = "" Then i = PathName.IndexOf(" ")
             If i > 0 Then
                 prog = PathName.Substring(0, i)
                 rest = PathName.Substring(i)

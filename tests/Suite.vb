@@ -10,7 +10,6 @@ Public Class Scratch
     ' What the started programs printed: Mono traces every MessageBox.Show and Interaction.Shell call with its arguments.
     Public ReadOnly Output As New Text.StringBuilder()
     Private ReadOnly xvfb As Process
-    Private ReadOnly started As New List(Of Process)
 
     Public Sub New(Optional ownDisplay As Boolean = False)
         Home = Path.Combine(Path.GetTempPath(), "ocx-" & Guid.NewGuid().ToString("N"))
@@ -53,7 +52,7 @@ Public Class Scratch
         Return If(v Is Nothing, Nothing, v.Value)
     End Function
 
-    ' Starts bin/exe under Mono with this HOME and display; Dispose kills what is still running.
+    ' Starts bin/exe under Mono with this HOME and display; Dispose ends what still runs with this HOME.
     Public Function Start(exe As String, Optional args As String = "") As Process
         Dim psi As New ProcessStartInfo("mono", "--trace=M:System.Windows.Forms.MessageBox:Show,M:Microsoft.VisualBasic.Interaction:Shell """ & Path.Combine(BinDir, exe) & """ " & args)
         psi.UseShellExecute = False
@@ -69,7 +68,6 @@ Public Class Scratch
         AddHandler p.ErrorDataReceived, AddressOf Collect
         p.BeginOutputReadLine()
         p.BeginErrorReadLine()
-        started.Add(p)
         Return p
     End Function
 
@@ -141,9 +139,10 @@ Public Class Scratch
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each p As Process In started
+        ' Every process that runs with this HOME (the started ones and what they started in turn) is ended.
+        For Each d As String In Directory.GetDirectories("/proc")
             Try
-                If Not p.HasExited Then p.Kill()
+                If File.ReadAllText(d & "/environ").Contains("HOME=" & Home & vbNullChar) Then Process.GetProcessById(CInt(Path.GetFileName(d))).Kill()
             Catch
             End Try
         Next

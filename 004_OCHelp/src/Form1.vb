@@ -30,6 +30,8 @@ Public Class Form1
         End If
 
 2:
+        ' Mono keeps the formatting below only once the box has its window handle.
+        Dim rtbHandle = RichTextBox1.Handle
         ' Re-enabled on every call because the FAQ branch turns it off.
         RichTextBox1.DetectUrls = True
         currID = ""

@@ -31,11 +31,12 @@ Public Class Form1
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         On Error Resume Next
         ' Only one quick access window: Temporary\OCSZ_PID holds the process id of the running
-        ' copy, and a second copy ends at once.
+        ' copy, and a second copy ends at once (its name is the own one: "ocsz", under Mono the
+        ' runtime's).
         Dim altPID As Integer = GetSetting("Operation Center x64 Platform", "Temporary", "OCSZ_PID", 0)
         Dim altName As String = ""
         If altPID <> 0 And altPID <> Process.GetCurrentProcess.Id Then altName = LCase(Process.GetProcessById(altPID).ProcessName)
-        If altName = "ocsz" Then
+        If altName = LCase(Process.GetCurrentProcess.ProcessName) Then
             DeleteSetting("Operation Center x64 Platform", "Temporary", "OCSZ_Quick")
             End
         End If

@@ -375,12 +375,15 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ListView1_AfterLabelEdit(sender As Object, e As LabelEditEventArgs) Handles ListView1.AfterLabelEdit
+    Private Sub ListView1_AfterLabelEdit(sender As Object, e As LabelEditEventArgs) Handles ListView1.AfterLabelEdit, ListView2.AfterLabelEdit
 
         'updates label
         On Error Resume Next
 
         Dim labelExist, labelExistSeperateWindow As Integer
+        ' The pane that sent the edit gives the folder of the renamed entry.
+        Dim labelLoc As String = Form2.Location.Text
+        If sender Is ListView2 Then labelLoc = Form2.Location_b.Text
 
         If labelEditOld = e.Label.ToString Then
             e.CancelEdit = True
@@ -392,36 +395,36 @@ Partial Public Class Form1
 
         ' Form2.Location.Text is joined straight to the name, so it must end with a path
         ' separator. The old entry's type decides which failure message is shown.
-        If My.Computer.FileSystem.DirectoryExists(Form2.Location.Text & labelEditOld) Then
+        If My.Computer.FileSystem.DirectoryExists(labelLoc & labelEditOld) Then
             labelExistSeperateWindow = 1
         End If
-        If My.Computer.FileSystem.DirectoryExists(Form2.Location.Text & e.Label.ToString) Then
+        If My.Computer.FileSystem.DirectoryExists(labelLoc & e.Label.ToString) Then
             labelExist = 1
         End If
-        If My.Computer.FileSystem.FileExists(Form2.Location.Text & e.Label.ToString) Then
+        If My.Computer.FileSystem.FileExists(labelLoc & e.Label.ToString) Then
             labelExist = 1
         End If
 
         ' A change of case only is allowed even though the target "exists", since a Windows file
         ' name compare ignores case.
-        If LCase(Form2.Location.Text & labelEditOld) = LCase(Form2.Location.Text & e.Label.ToString) Then
+        If LCase(labelLoc & labelEditOld) = LCase(labelLoc & e.Label.ToString) Then
             labelExist = 0
         End If
 
         ' Err is cleared so that the check below sees only the result of Rename.
         Err.Clear()
         If labelExist = 0 Then
-            Rename(Form2.Location.Text & labelEditOld, Form2.Location.Text & e.Label.ToString)
+            Rename(labelLoc & labelEditOld, labelLoc & e.Label.ToString)
         End If
         ' A case-only rename that raised no error is done. Any other outcome falls through, and if
         ' the old entry still exists the edit is cancelled and reported.
         If Err.Number <= 0 Then
-            If LCase(Form2.Location.Text & labelEditOld) = LCase(Form2.Location.Text & e.Label.ToString) Then Exit Sub
+            If LCase(labelLoc & labelEditOld) = LCase(labelLoc & e.Label.ToString) Then Exit Sub
         End If
 
 
         If labelExistSeperateWindow = 1 Then
-            If My.Computer.FileSystem.DirectoryExists(Form2.Location.Text & labelEditOld) Then
+            If My.Computer.FileSystem.DirectoryExists(labelLoc & labelEditOld) Then
                 e.CancelEdit = True
                 If Form2.lang.Text = "1" Then
                     MsgBox("The folder could not be renamed.", MsgBoxStyle.Critical, "Rename")
@@ -430,7 +433,7 @@ Partial Public Class Form1
                 End If
             End If
         Else
-            If My.Computer.FileSystem.FileExists(Form2.Location.Text & labelEditOld) Then
+            If My.Computer.FileSystem.FileExists(labelLoc & labelEditOld) Then
                 e.CancelEdit = True
                 If Form2.lang.Text = "1" Then
                     MsgBox("The file could not be renamed.", MsgBoxStyle.Critical, "Rename")
@@ -441,7 +444,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub ListView1_BeforeLabelEdit(sender As Object, e As LabelEditEventArgs) Handles ListView1.BeforeLabelEdit
+    Private Sub ListView1_BeforeLabelEdit(sender As Object, e As LabelEditEventArgs) Handles ListView1.BeforeLabelEdit, ListView2.BeforeLabelEdit
 
         'stores current label and disables edit mode for ".." label
         On Error Resume Next
@@ -450,9 +453,9 @@ Partial Public Class Form1
         If Timer11.Enabled Then e.CancelEdit = True : Exit Sub
 
         ' The ".." parent entry cannot be renamed.
-        If ListView1.Items(e.Item).Text = ".." Then e.CancelEdit = True : Exit Sub
+        If sender.Items(e.Item).Text = ".." Then e.CancelEdit = True : Exit Sub
 
-        labelEditOld = ListView1.Items(e.Item).Text
+        labelEditOld = sender.Items(e.Item).Text
 
     End Sub
 

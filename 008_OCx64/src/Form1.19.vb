@@ -22,6 +22,77 @@ Partial Public Class Form1
             End If
         End If
     End Sub
+
+    Private Sub ListView2_ColumnClick(sender As Object, e As ColumnClickEventArgs) Handles ListView2.ColumnClick
+        'click on columns to sort entries, as ListView1_ColumnClick with the keys of pane 2
+        On Error Resume Next
+
+        If NavContainer.Visible = True Then NavContainer.Visible = False : ListView2.Focus()
+
+        Form2.Fenster.Text = "2"
+
+        If e.Column = 0 Then
+            If LastColumn2 = 0 Then
+                If ListView2.Sorting = SortOrder.Descending Then
+                    ListView2.Sorting = SortOrder.None
+                    EinlesenLokal()
+                    SaveSetting("Operation Center x64 Platform", "Settings", "Sort2", 0)
+                    LastColumnSO2 = 2
+                Else
+                    ListView2.Sorting = SortOrder.Descending
+                    SaveSetting("Operation Center x64 Platform", "Settings", "Sort2", 5)
+                    LastColumnSO2 = 1
+                End If
+            Else
+                LastColumn2 = 0
+                LastColumnSO2 = 0
+                ListView2.Sorting = SortOrder.None
+                SaveSetting("Operation Center x64 Platform", "Settings", "Sort2", 0)
+                EinlesenLokal()
+            End If
+            Exit Sub
+        End If
+
+        ' A second click on the sort column reverses the current order (see ListView1_ColumnClick).
+        If e.Column = LastColumn2 Then
+            For i As Integer = 0 To ListView2.Items.Count - 1
+                ListView2.Items.Item(i).SubItems(8).Text = (ListView2.Items.Count - 1 - i).ToString("D20")
+            Next
+            ListView2.ListViewItemSorter = New ListViewItemComparer(8)
+            If LastColumnSO2 = 99 Then LastColumnSO2 = 0 Else LastColumnSO2 = 99
+            Exit Sub
+        End If
+        LastColumnSO2 = 0
+
+        ' Column 1 sorts by subitem 5, 2 by 2, 3 by 6, 4 by 4.
+        Dim sortKey() As Integer = {0, 5, 2, 6, 4}
+        If e.Column >= 1 And e.Column <= 4 Then
+            LastColumn2 = e.Column
+            ListView2.ListViewItemSorter = New ListViewItemComparer(sortKey(e.Column))
+            SaveSetting("Operation Center x64 Platform", "Settings", "Sort2", e.Column)
+        End If
+    End Sub
+
+    Private Sub ListView2_ColumnWidthChanged(sender As Object, e As ColumnWidthChangedEventArgs) Handles ListView2.ColumnWidthChanged
+        'store new column width settings
+        On Error Resume Next
+
+        If e.ColumnIndex = 5 Or e.ColumnIndex = 6 Or e.ColumnIndex = 7 Or e.ColumnIndex = 8 Then
+            If ListView2.Columns(5).Width > 0 Or ListView2.Columns(6).Width > 0 Or ListView2.Columns(7).Width > 0 Or ListView2.Columns(8).Width > 0 Then
+                ListView2.Columns(e.ColumnIndex).Width = 0
+            End If
+        End If
+
+        If startUpCompleted = 0 Then Exit Sub
+        If e.ColumnIndex >= 4 Then Exit Sub
+
+        For c As Integer = 0 To 3
+            SaveSetting("Operation Center x64 Platform", "Settings", "Window2_Col" & c, ListView2.Columns(c).Width)
+        Next
+        If ListView2.Columns(4).Width > 0 Then
+            SaveSetting("Operation Center x64 Platform", "Settings", "Window2_Col4", ListView2.Columns(4).Width)
+        End If
+    End Sub
     Private Sub ListView2_DoubleClick(sender As Object, e As System.EventArgs) Handles ListView2.DoubleClick
         On Error Resume Next
         Dim i, i2 As Object

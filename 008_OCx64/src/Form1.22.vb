@@ -18,6 +18,17 @@ Partial Public Class Form1
 
     End Sub
 
+    Private Sub nav1A_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles nav1A.MouseDown
+        On Error Resume Next
+        If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub
+
+        hideMenus()
+        Me.Refresh()
+        Form2.Fenster.Text = "1"
+        Form2.Location.Text = Microsoft.VisualBasic.Left(nav1A.Text, 2) & "\"
+        EinlesenLokal()
+    End Sub
+
     Private Sub Label7_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles nav2A.MouseDown
         On Error Resume Next
         If e.Button <> Windows.Forms.MouseButtons.Left Then Exit Sub

@@ -45,6 +45,59 @@ Partial Public Class Form1
         NavCDrv2cl()
     End Sub
 
+    Private Sub NavCDrv0_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NavCDrv0.MouseDown
+        On Error Resume Next
+        If navOpenedByKey = 0 Then If e.Button <> MouseButtons.Left Then Exit Sub
+        NavCDrv0cl()
+    End Sub
+
+    ''' <summary>
+    ''' Opens the Desktop folder in the pane the navigation panel was opened for.
+    ''' </summary>
+    Sub NavCDrv0cl()
+        On Error Resume Next
+        If navContainerFenster = 2 Then
+            Form2.Fenster.Text = "2"
+            Form2.Location_b.Text = FileIO.SpecialDirectories.Desktop
+            If Microsoft.VisualBasic.Right(Form2.Location_b.Text, 1) <> "\" Then Form2.Location_b.Text = Form2.Location_b.Text & "\"
+        Else
+            Form2.Fenster.Text = "1"
+            Form2.Location.Text = FileIO.SpecialDirectories.Desktop
+            If Microsoft.VisualBasic.Right(Form2.Location.Text, 1) <> "\" Then Form2.Location.Text = Form2.Location.Text & "\"
+        End If
+        EinlesenLokal()
+        Me.NavContainer.Visible = 0
+    End Sub
+
+    Private Sub NavCDrv1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NavCDrv1.Click
+        On Error Resume Next
+        If navOpenedByKey = 1 Then NavCDrv1cl()
+    End Sub
+
+    Private Sub NavCDrv1_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NavCDrv1.MouseDown
+        On Error Resume Next
+        If navOpenedByKey = 0 Then If e.Button <> MouseButtons.Left Then Exit Sub
+        NavCDrv1cl()
+    End Sub
+
+    ''' <summary>
+    ''' Opens the Documents folder in the pane the navigation panel was opened for.
+    ''' </summary>
+    Sub NavCDrv1cl()
+        On Error Resume Next
+        If navContainerFenster = 2 Then
+            Form2.Fenster.Text = "2"
+            Form2.Location_b.Text = FileIO.SpecialDirectories.MyDocuments
+            If Microsoft.VisualBasic.Right(Form2.Location_b.Text, 1) <> "\" Then Form2.Location_b.Text = Form2.Location_b.Text & "\"
+        Else
+            Form2.Fenster.Text = "1"
+            Form2.Location.Text = FileIO.SpecialDirectories.MyDocuments
+            If Microsoft.VisualBasic.Right(Form2.Location.Text, 1) <> "\" Then Form2.Location.Text = Form2.Location.Text & "\"
+        End If
+        EinlesenLokal()
+        Me.NavContainer.Visible = 0
+    End Sub
+
     ''' <summary>
     ''' Derives Downloads as a sibling of the Documents folder.
     ''' </summary>

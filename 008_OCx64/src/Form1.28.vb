@@ -385,6 +385,37 @@ Partial Public Class Form1
         End If
     End Sub
 
+    Private Sub Panel3_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel3.MouseDown
+        On Error Resume Next
+        Dim netSender3 As String = Form2.Fenster.Text
+        hideMenus()
+        If netSender3 = "2" Then
+            ListView2.Focus()
+        Else
+            ListView1.Focus()
+        End If
+        If e.Button = MouseButtons.Left Then oldX = e.X
+    End Sub
+
+    Private Sub Panel3_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel3.MouseMove
+        On Error Resume Next
+        If e.Button = MouseButtons.Left Then
+            ' The divider between the panes: the horizontal distance since the press is added to
+            ' the second pane, as long as the first keeps a width.
+            If Dateifenster1.Width - (oldX - e.X) < 0 Then Exit Sub
+            Dateifenster2.Width = Dateifenster2.Width + (oldX - e.X)
+        End If
+    End Sub
+
+    Private Sub Panel3_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel3.MouseUp
+        On Error Resume Next
+        If e.Button = MouseButtons.Left Then
+            ' The second pane's share of both widths, as Panel5 stores its share of the heights.
+            Dim p As Double = Dateifenster2.Width / (Dateifenster1.Width + Dateifenster2.Width)
+            SaveSetting("Operation Center x64 Platform", "Settings", "Dateifenster_Breite", p)
+        End If
+    End Sub
+
     ''' <summary>
     ''' Saves pane 1's folder, focused item and selected names into slot 0 or slot 1. The arrays
     ''' must hold at least 30001 entries because indexes 0 to 30000 are cleared first.

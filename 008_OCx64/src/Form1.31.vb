@@ -412,6 +412,43 @@ Partial Public Class Form1
 
     End Sub
 
+    ''' <summary>
+    ''' The drive list is the same for both panes: showNavRight builds and shows it, then it is
+    ''' moved under pane 1's header and serves pane 1.
+    ''' </summary>
+    Sub showNavLeft()
+        On Error Resume Next
+
+        If NavContainer.Visible And navContainerFenster = 1 Then
+            Exit Sub
+        End If
+
+        NavContainer.Visible = False
+        showNavRight()
+        navContainerFenster = 1
+
+        ' Stacked panes: pane 1 lies above pane 2, so the list moves up by pane 1 and Panel5.
+        If DateifensterÜbereinanderToolStripMenuItem.Checked = True Then
+            NavContainer.Top = NavContainer.Top - Dateifenster1.Height - Panel5.Height
+        Else
+            NavContainer.Left = Dateifenster1.Left + nav1F.Left + Dateifenster1.Padding.Left
+        End If
+
+        ToolStripButton10.Enabled = True
+        ToolStripButton11.Enabled = True
+
+        If Len(Form2.Location.Text) = 3 Then
+            ToolStripButton10.Enabled = False
+            ToolStripButton11.Enabled = False
+        End If
+
+        If HeaderTitle1.Text = "OneDrive" & "\" Then
+            ToolStripButton10.Enabled = False
+            ToolStripButton11.Enabled = False
+        End If
+
+    End Sub
+
     Private Sub ToolStripButton23_Click(sender As Object, e As EventArgs) Handles ToolStripButton23.Click
         On Error Resume Next
 

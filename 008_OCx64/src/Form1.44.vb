@@ -524,7 +524,7 @@ Partial Public Class Form1
 
 #Region "Label mit Mouse-Down verschieben"
 
-    Private Sub Panel12_MouseDown(sender As Object, e As MouseEventArgs) Handles Panel12.MouseDown
+    Private Sub Panel12_MouseDown(sender As Object, e As MouseEventArgs) Handles Panel12.MouseDown, Panel2.MouseDown
         On Error Resume Next
 
 
@@ -543,7 +543,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Panel12_MouseMove(sender As Object, e As MouseEventArgs) Handles Panel12.MouseMove
+    Private Sub Panel12_MouseMove(sender As Object, e As MouseEventArgs) Handles Panel12.MouseMove, Panel2.MouseMove
         On Error Resume Next
 
 
@@ -556,6 +556,8 @@ Partial Public Class Form1
             Dim difX = oldX - e.X
             If difX < -4 Then difX = -4
             If difX > 4 Then difX = 4
+            ' Panel2 is the container's left edge, so a move to the left widens it.
+            If sender Is Panel2 Then difX = -difX
 
             ' A difference of -2 to 2 is a dead zone, so after clamping only steps of 3 or 4
             ' pixels resize the panel.
@@ -582,7 +584,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Panel12_MouseUp(sender As Object, e As MouseEventArgs) Handles Panel12.MouseUp
+    Private Sub Panel12_MouseUp(sender As Object, e As MouseEventArgs) Handles Panel12.MouseUp, Panel2.MouseUp
 
         On Error Resume Next
 
@@ -807,4 +809,11 @@ Partial Public Class Form1
 
 #End Region
 
+
+    Private Sub PictureBox1_DoubleClick(sender As Object, e As EventArgs) Handles PictureBox1.DoubleClick
+        On Error Resume Next
+        ' Opens the previewed file with its associated program, as a double-click in the list does.
+        If My.Computer.FileSystem.FileExists(lastQuickviewDn) = False Then Exit Sub
+        Shell("explorer.exe """ & lastQuickviewDn & """", AppWinStyle.NormalFocus)
+    End Sub
 End Class

@@ -69,17 +69,6 @@ Public Class Form3
         End If
 
         ListBox1.Items.Add(tempvar)
-        ' addFilesizes picks the window that counts folders: "1" is Form5, "2" is Form6 and "3" is
-        ' Form21.
-        If addFilesizes.Text = "1" Then
-            Form5.incrDirCnt()
-        End If
-        If addFilesizes.Text = "2" Then
-            Form6.incrDirCnt()
-        End If
-        If addFilesizes.Text = "3" Then
-            Form21.incrDirCnt()
-        End If
     End Sub
     Sub SecondB()
         On Error Resume Next
@@ -138,22 +127,13 @@ Public Class Form3
                             If My.Computer.FileSystem.FileExists(ListBox1.Items.Item(i).ToString & FileName) Then
                                 ' File number 9 must already be open for output.
                                 PrintLine(9, ListBox1.Items.Item(i).ToString & FileName)
-                                If addFilesizes.Text = "2" Then
-                                    Form6.addToFilesizeInsg(FileLen(ListBox1.Items.Item(i).ToString & FileName))
-                                End If
 
                             End If
 
                         End If
-                        If Action.Text = "2" Then
+                        If Action.Text <> "1" Then
                             If My.Computer.FileSystem.FileExists(ListBox1.Items.Item(i).ToString & FileName) Then
-                                PrintLine(9, ListBox1.Items.Item(i).ToString & FileName)
-                                If addFilesizes.Text = "1" Then
-                                    Form5.addToFilesizeInsg(FileLen(ListBox1.Items.Item(i).ToString & FileName))
-                                End If
-                                If addFilesizes.Text = "3" Then
-                                    Form21.addToFilesizeInsg(FileLen(ListBox1.Items.Item(i).ToString & FileName))
-                                End If
+                                Aufnehmen(ListBox1.Items.Item(i).ToString, FileName)
                             End If
                         End If
                     End If
@@ -218,16 +198,6 @@ Public Class Form3
             Exit Sub
         End If
         ListBox1.Items.Add(dirPath.Text)
-        ' The root folder is counted like every subfolder.
-        If addFilesizes.Text = "1" Then
-            Form5.incrDirCnt()
-        End If
-        If addFilesizes.Text = "2" Then
-            Form6.incrDirCnt()
-        End If
-        If addFilesizes.Text = "3" Then
-            Form21.incrDirCnt()
-        End If
         Dim AddPath As String = dirPath.Text
         ScanDir(AddPath)
         Dim i1 = 0
@@ -250,6 +220,79 @@ Public Class Form3
         Loop
 20:     SecondB()
     End Sub
+    ''' <summary>
+    ''' Hands a found file to the caller by Action: 2 and 5 to 7 check it in Form4's cleanup list
+    ''' (5 to 7 only inside SecurityField), 3 writes the path and 10 "name|folder" to file #9, 8 is
+    ''' a row of Form36's name search and 9 reads a Descriptions.oc for Form36's description search.
+    ''' </summary>
+    Sub Aufnehmen(Ordner As String, Datei As String)
+        On Error Resume Next
+        If Action.Text = "2" Or Action.Text = "5" Or Action.Text = "6" Or Action.Text = "7" Then
+            If Action.Text <> "2" And LCase(Strings.Left(Ordner, Len(SecurityField.Text))) <> LCase(SecurityField.Text) Then Exit Sub
+            ' "Only files aged three days or more"
+            If Form4.CheckBox2.Checked = True And FileDateTime(Ordner & Datei) > Now.AddDays(-3) Then Exit Sub
+            Form4.CheckedListBox2.Items.Add(Ordner & Datei, True)
+        ElseIf Action.Text = "3" Then
+            PrintLine(9, Ordner & Datei)
+        ElseIf Action.Text = "10" Then
+            PrintLine(9, Datei & "|" & Ordner)
+        ElseIf Action.Text = "8" Then
+            If Form36.CheckBox2.Checked = False And (IO.File.GetAttributes(Ordner & Datei) And IO.FileAttributes.Hidden) = IO.FileAttributes.Hidden Then Exit Sub
+            Dim Info As New IO.FileInfo(Ordner & Datei)
+            If Len(Form36.TextBox3.Text) > 0 And Len(Form36.TextBox4.Text) > 0 Then
+                If Info.Length < CDbl(Form36.TextBox3.Text) * 1024 Or Info.Length > CDbl(Form36.TextBox4.Text) * 1024 Then Exit Sub
+            End If
+            Dim Tage As Integer = DateDiff(DateInterval.Day, Info.LastWriteTime.Date, Today)
+            If Form36.ComboBox2.SelectedIndex = 1 And Tage <> 0 Then Exit Sub
+            If Form36.ComboBox2.SelectedIndex = 2 And Tage <> 1 Then Exit Sub
+            If Form36.ComboBox2.SelectedIndex = 3 And Tage > 2 Then Exit Sub
+            If Form36.ComboBox2.SelectedIndex = 4 And Tage > 6 Then Exit Sub
+            If Form36.ComboBox2.SelectedIndex = 5 And Tage > 29 Then Exit Sub
+            If Form36.ComboBox2.SelectedIndex = 6 And Info.LastWriteTime.Year <> Today.Year Then Exit Sub
+            If Form36.ComboBox2.SelectedIndex = 7 And Info.LastWriteTime.Year <> Today.Year - 1 Then Exit Sub
+            If Form36.TextBox2.Text <> "" Then
+                If Form36.CheckBox1.Checked = True Then
+                    If InStr(IO.File.ReadAllText(Ordner & Datei), Form36.TextBox2.Text, CompareMethod.Binary) = 0 Then Exit Sub
+                Else
+                    If InStr(IO.File.ReadAllText(Ordner & Datei), Form36.TextBox2.Text, CompareMethod.Text) = 0 Then Exit Sub
+                End If
+            End If
+            Eintragen(Ordner, Datei, "")
+        ElseIf Action.Text = "9" Then
+            FileOpen(8, Ordner & Datei, OpenMode.Input)
+            Do While EOF(8) = False
+                Dim Name As String = LineInput(8)
+                If EOF(8) = True Then Exit Do
+                Dim Beschreibung As String = LineInput(8)
+                If InStr(Beschreibung, Form36.TextBox1.Text, CompareMethod.Text) > 0 And My.Computer.FileSystem.FileExists(Ordner & Name) Then Eintragen(Ordner, Name, Beschreibung)
+            Loop
+            FileClose(8)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Adds a Form36 row {name, folder\, size, type, date, "", size D20, yyyyMMddHHmmss,
+    ''' description} with the icon of its extension.
+    ''' </summary>
+    Sub Eintragen(Ordner As String, Datei As String, Beschreibung As String)
+        On Error Resume Next
+        Dim Info As New IO.FileInfo(Ordner & Datei)
+        Dim Typ As String
+        If Info.Extension = "" Then
+            If Form1.lang.Text = "1" Then Typ = "File" Else Typ = "Datei"
+        Else
+            If Form1.lang.Text = "1" Then
+                Typ = UCase(Strings.Right(Info.Extension, Len(Info.Extension) - 1)) & " file"
+            Else
+                Typ = UCase(Strings.Right(Info.Extension, Len(Info.Extension) - 1)) & "-Datei"
+            End If
+        End If
+        If Form36.ImageList2.Images.ContainsKey(Info.Extension.ToLower) = False Then
+            Form36.ImageList2.Images.Add(Info.Extension.ToLower, Drawing.Icon.ExtractAssociatedIcon(Info.FullName))
+        End If
+        Form36.ListView1.Items.Add(New ListViewItem(New String() {Datei, Ordner, Info.Length.ToString("n0"), Typ, FormatDateTime(Info.LastWriteTime, vbShortDate) & " " & FormatDateTime(Info.LastWriteTime, vbShortTime), "", Info.Length.ToString("D20"), Info.LastWriteTime.ToString("yyyyMMddHHmmss"), Beschreibung}, Info.Extension.ToLower))
+    End Sub
+
     Sub cmdSearch_Click(sender As System.Object, e As System.EventArgs) Handles cmdSearch.Click
         On Error Resume Next
         cmdSearch0()
