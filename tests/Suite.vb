@@ -14,6 +14,8 @@ Public Class Scratch
     Public Sub New(Optional ownDisplay As Boolean = False)
         Home = Path.Combine(Path.GetTempPath(), "ocx-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(User, "ZIP"))
+        ' Mono's SoundPlayer waits for ever without a sound device: the scratch HOME gets ALSA's null device.
+        File.WriteAllText(Path.Combine(Home, ".asoundrc"), "pcm.!default { type null }" & vbLf)
         If ownDisplay Then
             Dim psi As New ProcessStartInfo("Xvfb", "-displayfd 1 -screen 0 1280x1024x24 -nolisten tcp")
             psi.UseShellExecute = False

@@ -30,17 +30,18 @@ Public Class Form1
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         On Error Resume Next
-        ' Only one quick access window: Temporary\OCSZ_PID holds the process id of the running
-        ' copy, and a second copy ends at once (its name is the own one: "ocsz", under Mono the
-        ' runtime's).
-        Dim altPID As Integer = GetSetting("Operation Center x64 Platform", "Temporary", "OCSZ_PID", 0)
-        Dim altName As String = ""
-        If altPID <> 0 And altPID <> Process.GetCurrentProcess.Id Then altName = LCase(Process.GetProcessById(altPID).ProcessName)
-        If altName = LCase(Process.GetCurrentProcess.ProcessName) Then
-            DeleteSetting("Operation Center x64 Platform", "Temporary", "OCSZ_Quick")
-            End
-        End If
-        SaveSetting("Operation Center x64 Platform", "Temporary", "OCSZ_PID", Process.GetCurrentProcess.Id)
+        ' Only one quick access window: Temporary\OCSZ_PID holds the process id and start time of
+        ' the running copy, and a second copy ends at once. A process that has taken over the id
+        ' of an ended copy started at another time.
+        Dim altPID() As String = Split(GetSetting("Operation Center x64 Platform", "Temporary", "OCSZ_PID", "0 0"), " ")
+        Dim abstand As Double = 99
+        abstand = Math.Abs((Process.GetProcessById(CInt(altPID(0))).StartTime.Ticks - CLng(altPID(1))) / 10000000)
+        ' OCSZ_Quick is set by Operation Center before it starts the quick access; a start at logon
+        ' comes without it.
+        Dim schnell As Integer = GetSetting("Operation Center x64 Platform", "Temporary", "OCSZ_Quick", 0)
+        DeleteSetting("Operation Center x64 Platform", "Temporary", "OCSZ_Quick")
+        If abstand < 1 Then End
+        SaveSetting("Operation Center x64 Platform", "Temporary", "OCSZ_PID", Process.GetCurrentProcess.Id & " " & Process.GetCurrentProcess.StartTime.Ticks)
         If GetSetting("Operation Center x64 Platform", "Boot", "Language", "") = "EN" Then
             lang.Text = "1"
         End If
@@ -51,12 +52,11 @@ Public Class Form1
             Button3.Text = "&Settings"
         End If
         quitAlt = GetSetting("Operation Center x64 Platform", "Temporary", "Quit_all", 0)
-        ' OCSZ_Quick is set by Operation Center before it starts the quick access; a start at logon
-        ' comes without it. Only the first registers the start at logon.
-        If GetSetting("Operation Center x64 Platform", "Temporary", "OCSZ_Quick", 0) = 1 Then
-            DeleteSetting("Operation Center x64 Platform", "Temporary", "OCSZ_Quick")
-            autostartEintragen()
-        End If
+        ' Only a start from Operation Center registers the start at logon.
+        If schnell = 1 Then autostartEintragen()
+        ' The file watcher hands its events to Form3, which needs its window handle for that before
+        ' it is first shown.
+        Dim fensterForm3 As IntPtr = Form3.Handle
         Form3.initForm()
         loadSettings()
         If GetSetting("Operation Center x64 Platform", "Settings", "Bereinigung", 1) = 1 Then Timer9.Enabled = True
@@ -88,8 +88,12 @@ Public Class Form1
 
     Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         On Error Resume Next
-        ' Form3 cancels every close until quitForm has been called.
+        ' Form3 cancels every close until quitForm has been called. It is closed with the window,
+        ' as its file watcher would otherwise keep the program running, and so is the note Form7,
+        ' whose fading out must be over before the program ends.
         Form3.quitForm()
+        Form3.Close()
+        Form7.Close()
         DeleteSetting("Operation Center x64 Platform", "Temporary", "OCSZ_PID")
     End Sub
 

@@ -11,8 +11,8 @@ Public Class Form3
         Dim WatchPath As String
         WatchPath = FileIO.SpecialDirectories.MyDocuments
         For i = Len(WatchPath) To 1 Step -1
-            If Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Left(WatchPath, i), 1) = "\" Then
-                WatchPath = Microsoft.VisualBasic.Left(WatchPath, i)
+            If Strings.Right(Strings.Left(WatchPath, i), 1) = "\" Or Strings.Right(Strings.Left(WatchPath, i), 1) = "/" Then
+                WatchPath = Strings.Left(WatchPath, i)
                 GoTo 10
             End If
         Next
@@ -47,30 +47,30 @@ Public Class Form3
     Private Sub FileSystemWatcher1_Changed(ByVal sender As Object, ByVal e As System.IO.FileSystemEventArgs) Handles FileSystemWatcher1.Changed
         On Error Resume Next
         Dim include = 0
-        If LCase(Microsoft.VisualBasic.Right(e.FullPath, 4)) = ".doc" Then include = 1
-        If LCase(Microsoft.VisualBasic.Right(e.FullPath, 4)) = ".xls" Then include = 1
-        If LCase(Microsoft.VisualBasic.Right(e.FullPath, 4)) = ".ppt" Then include = 1
-        If LCase(Microsoft.VisualBasic.Right(e.FullPath, 4)) = ".mdb" Then include = 1
-        If LCase(Microsoft.VisualBasic.Right(e.FullPath, 4)) = ".rtf" Then include = 1
-        If LCase(Microsoft.VisualBasic.Right(e.FullPath, 5)) = ".docx" Then include = 1
-        If LCase(Microsoft.VisualBasic.Right(e.FullPath, 5)) = ".xlsx" Then include = 1
-        If LCase(Microsoft.VisualBasic.Right(e.FullPath, 5)) = ".pptx" Then include = 1
-        If LCase(Microsoft.VisualBasic.Right(e.FullPath, 6)) = ".accdb" Then include = 1
-        If LCase(Microsoft.VisualBasic.Right(e.FullPath, 4)) = ".csv" Then include = 1
-        If LCase(Microsoft.VisualBasic.Right(e.FullPath, 4)) = ".txt" Then include = 1
-        If LCase(Microsoft.VisualBasic.Right(e.FullPath, 4)) = ".bmp" Then include = 1
-        If LCase(Microsoft.VisualBasic.Right(e.FullPath, 4)) = ".dib" Then include = 1
-        If LCase(Microsoft.VisualBasic.Right(e.FullPath, 4)) = ".jpg" Then include = 1
-        If LCase(Microsoft.VisualBasic.Right(e.FullPath, 4)) = ".jpe" Then include = 1
-        If LCase(Microsoft.VisualBasic.Right(e.FullPath, 5)) = ".jpeg" Then include = 1
-        If LCase(Microsoft.VisualBasic.Right(e.FullPath, 4)) = ".png" Then include = 1
-        If LCase(Microsoft.VisualBasic.Right(e.FullPath, 4)) = ".gif" Then include = 1
-        If LCase(Microsoft.VisualBasic.Right(e.FullPath, 4)) = ".tif" Then include = 1
-        If LCase(Microsoft.VisualBasic.Right(e.FullPath, 5)) = ".tiff" Then include = 1
+        If LCase(Strings.Right(e.FullPath, 4)) = ".doc" Then include = 1
+        If LCase(Strings.Right(e.FullPath, 4)) = ".xls" Then include = 1
+        If LCase(Strings.Right(e.FullPath, 4)) = ".ppt" Then include = 1
+        If LCase(Strings.Right(e.FullPath, 4)) = ".mdb" Then include = 1
+        If LCase(Strings.Right(e.FullPath, 4)) = ".rtf" Then include = 1
+        If LCase(Strings.Right(e.FullPath, 5)) = ".docx" Then include = 1
+        If LCase(Strings.Right(e.FullPath, 5)) = ".xlsx" Then include = 1
+        If LCase(Strings.Right(e.FullPath, 5)) = ".pptx" Then include = 1
+        If LCase(Strings.Right(e.FullPath, 6)) = ".accdb" Then include = 1
+        If LCase(Strings.Right(e.FullPath, 4)) = ".csv" Then include = 1
+        If LCase(Strings.Right(e.FullPath, 4)) = ".txt" Then include = 1
+        If LCase(Strings.Right(e.FullPath, 4)) = ".bmp" Then include = 1
+        If LCase(Strings.Right(e.FullPath, 4)) = ".dib" Then include = 1
+        If LCase(Strings.Right(e.FullPath, 4)) = ".jpg" Then include = 1
+        If LCase(Strings.Right(e.FullPath, 4)) = ".jpe" Then include = 1
+        If LCase(Strings.Right(e.FullPath, 5)) = ".jpeg" Then include = 1
+        If LCase(Strings.Right(e.FullPath, 4)) = ".png" Then include = 1
+        If LCase(Strings.Right(e.FullPath, 4)) = ".gif" Then include = 1
+        If LCase(Strings.Right(e.FullPath, 4)) = ".tif" Then include = 1
+        If LCase(Strings.Right(e.FullPath, 5)) = ".tiff" Then include = 1
         If lastFile = e.FullPath Then Exit Sub
         lastFile = e.FullPath
         If include = 0 Then Exit Sub
-        If LCase(Microsoft.VisualBasic.Left(e.FullPath, Len(FileSystemWatcher1.Path & "appdata\"))) = LCase(FileSystemWatcher1.Path & "appdata\") Then Exit Sub
+        If LCase(Strings.Left(e.FullPath, Len(FileSystemWatcher1.Path & "appdata\"))) = LCase(FileSystemWatcher1.Path & "appdata\") Then Exit Sub
 
         Dim j As Integer
         For j = 0 To ListView2.Items.Count - 1
@@ -98,17 +98,17 @@ Public Class Form3
         Dim k As Integer, m As Integer
         For k = 0 To ListView2.Items.Count - 1
             m = 0
-            If LCase(Microsoft.VisualBasic.Right(ListView2.Items(k).SubItems(1).Text, 4)) = ".doc" Then m = 1
-            If LCase(Microsoft.VisualBasic.Right(ListView2.Items(k).SubItems(1).Text, 4)) = ".xls" Then m = 1
-            If LCase(Microsoft.VisualBasic.Right(ListView2.Items(k).SubItems(1).Text, 4)) = ".ppt" Then m = 1
-            If LCase(Microsoft.VisualBasic.Right(ListView2.Items(k).SubItems(1).Text, 4)) = ".mdb" Then m = 1
-            If LCase(Microsoft.VisualBasic.Right(ListView2.Items(k).SubItems(1).Text, 4)) = ".rtf" Then m = 1
-            If LCase(Microsoft.VisualBasic.Right(ListView2.Items(k).SubItems(1).Text, 5)) = ".docx" Then m = 1
-            If LCase(Microsoft.VisualBasic.Right(ListView2.Items(k).SubItems(1).Text, 5)) = ".xlsx" Then m = 1
-            If LCase(Microsoft.VisualBasic.Right(ListView2.Items(k).SubItems(1).Text, 5)) = ".pptx" Then m = 1
-            If LCase(Microsoft.VisualBasic.Right(ListView2.Items(k).SubItems(1).Text, 6)) = ".accdb" Then m = 1
-            If LCase(Microsoft.VisualBasic.Right(ListView2.Items(k).SubItems(1).Text, 4)) = ".csv" Then m = 1
-            If LCase(Microsoft.VisualBasic.Right(ListView2.Items(k).SubItems(1).Text, 4)) = ".txt" Then m = 1
+            If LCase(Strings.Right(ListView2.Items(k).SubItems(1).Text, 4)) = ".doc" Then m = 1
+            If LCase(Strings.Right(ListView2.Items(k).SubItems(1).Text, 4)) = ".xls" Then m = 1
+            If LCase(Strings.Right(ListView2.Items(k).SubItems(1).Text, 4)) = ".ppt" Then m = 1
+            If LCase(Strings.Right(ListView2.Items(k).SubItems(1).Text, 4)) = ".mdb" Then m = 1
+            If LCase(Strings.Right(ListView2.Items(k).SubItems(1).Text, 4)) = ".rtf" Then m = 1
+            If LCase(Strings.Right(ListView2.Items(k).SubItems(1).Text, 5)) = ".docx" Then m = 1
+            If LCase(Strings.Right(ListView2.Items(k).SubItems(1).Text, 5)) = ".xlsx" Then m = 1
+            If LCase(Strings.Right(ListView2.Items(k).SubItems(1).Text, 5)) = ".pptx" Then m = 1
+            If LCase(Strings.Right(ListView2.Items(k).SubItems(1).Text, 6)) = ".accdb" Then m = 1
+            If LCase(Strings.Right(ListView2.Items(k).SubItems(1).Text, 4)) = ".csv" Then m = 1
+            If LCase(Strings.Right(ListView2.Items(k).SubItems(1).Text, 4)) = ".txt" Then m = 1
             If m = 1 Then
                 If File.Exists(ListView2.Items(k).SubItems(1).Text) Then
                     Dim File1 As System.IO.FileInfo = My.Computer.FileSystem.GetFileInfo(ListView2.Items(k).SubItems(1).Text)
@@ -148,7 +148,7 @@ Public Class Form3
         datei = Dir(WorkDir & "*.Bookmark")
         Do Until datei = ""
             i = i + 1
-            ListView1.Items.Add(Microsoft.VisualBasic.Left(datei, Len(datei) - 9))
+            ListView1.Items.Add(Strings.Left(datei, Len(datei) - 9))
             If i >= 35 Then Exit Do
             datei = Dir()
         Loop
@@ -185,11 +185,11 @@ Public Class Form3
             Dim i1, icheck2 As Integer, tmp As String
 
             FileClose(1)
-            tmp = "000080300000005760000932j" & ipath & Microsoft.VisualBasic.Left(ipath, 11) & "604339000" & itm & "0400021700800"
+            tmp = "000080300000005760000932j" & ipath & Strings.Left(ipath, 11) & "604339000" & itm & "0400021700800"
 
             icheck2 = 12
             For i1 = 1 To Len(tmp)
-                icheck2 = icheck2 + Asc(Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Left(tmp, i1), 1))
+                icheck2 = icheck2 + Asc(Strings.Right(Strings.Left(tmp, i1), 1))
             Next
 
             If icheck2.ToString = icheck Then
@@ -202,7 +202,7 @@ Public Class Form3
                 End If
                 Exit Sub
             End If
-            If LCase(Microsoft.VisualBasic.Left(ipath, 6)) = "ftp://" Then
+            If LCase(Strings.Left(ipath, 6)) = "ftp://" Then
                 'Ist das Programm bereits offen?
                 If GetSetting("Operation Center x64 Platform", "Settings", "Individual_FTP") = "" Then
 
@@ -237,14 +237,14 @@ Public Class Form3
 
                 Shell(My.Application.Info.DirectoryPath & "\JALMETEC.exe """ & Replace(ipath, """", "") & """", vbNormalFocus)
             Else
-                If LCase(Microsoft.VisualBasic.Left(ipath, 7)) = "http://" Or LCase(Microsoft.VisualBasic.Left(ipath, 8)) = "https://" Then
+                If LCase(Strings.Left(ipath, 7)) = "http://" Or LCase(Strings.Left(ipath, 8)) = "https://" Then
                     Shell("explorer """ & Replace(ipath, """", "") & """", vbNormalFocus)
                 Else
-                    If LCase(Microsoft.VisualBasic.Left(ipath, 6)) = "ftp://" Then
+                    If LCase(Strings.Left(ipath, 6)) = "ftp://" Then
                     Else
                         If FileIO.FileSystem.DirectoryExists(ipath) Then
 
-                            If Microsoft.VisualBasic.Right(ipath, 1) = "\" Then
+                            If Strings.Right(ipath, 1) = "\" Then
                             Else
                                 ipath = ipath & "\"
                             End If
