@@ -62,6 +62,7 @@ Public Class Scratch
         psi.RedirectStandardOutput = True
         psi.RedirectStandardError = True
         psi.EnvironmentVariables("HOME") = Home
+        psi.EnvironmentVariables("TMPDIR") = Home ' the single-instance pipe of 008 lies in the temp folder
         psi.EnvironmentVariables("DISPLAY") = Display
         psi.EnvironmentVariables("MONO_IOMAP") = "all"
         psi.EnvironmentVariables("PATH") = StubBin & ":" & Environment.GetEnvironmentVariable("PATH")

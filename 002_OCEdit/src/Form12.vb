@@ -3,6 +3,7 @@ Public Class Form12
         On Error Resume Next
         Dim i As Integer
         Dim modus As Integer
+        Dim auswahl As String
         ' The caller sets the caption; it tells which of the three jobs is wanted.
         If InStr(Me.Text, "Zeilenumbrüche") > 0 Or InStr(Me.Text, "Line Breaks") > 0 Then
             modus = 3
@@ -16,16 +17,18 @@ Public Class Form12
             ' With no selection the whole text is processed.
             Form2.RichTextBox1.SelectAll()
         End If
+        auswahl = Form2.RichTextBox1.SelectedText
         Form3.editField.Clear()
         Form3.editField.Rtf = Form2.RichTextBox1.SelectedRtf
-        ' Runs from the end, so the positions still ahead are not moved by the insertions.
-        If modus = 2 And Strings.Right(Form3.editField.Text, 1) <> vbLf Then
-            Form3.editField.Select(Len(Form3.editField.Text), 0)
+        ' Positions are taken from the selected text, as the RTF copy may end with one more line
+        ' break. Runs from the end, so the positions still ahead are not moved by the insertions.
+        If modus = 2 And Strings.Right(auswahl, 1) <> vbLf Then
+            Form3.editField.Select(Len(auswahl), 0)
             Form3.editField.SelectedText = TextBox1.Text
         End If
-        For i = Len(Form3.editField.Text) - 1 To 0 Step -1
-            If Mid(Form3.editField.Text, i + 1, 1) = vbLf Then
-                If modus = 1 And i + 1 < Len(Form3.editField.Text) Then
+        For i = Len(auswahl) - 1 To 0 Step -1
+            If Mid(auswahl, i + 1, 1) = vbLf Then
+                If modus = 1 And i + 1 < Len(auswahl) Then
                     Form3.editField.Select(i + 1, 0)
                     Form3.editField.SelectedText = TextBox1.Text
                 End If

@@ -379,19 +379,15 @@ subroutine1:
         farbe(1) = Color.Brown
         muster(2) = "(?m)(//|#|^\s*').*$"
         farbe(2) = Color.Green
-        Form3.editField.Text = RichTextBox1.Text
-        Form3.editField.SelectAll()
-        Form3.editField.SelectionFont = Form3.fontTemplate.Font
-        Form3.editField.SelectionColor = RichTextBox1.ForeColor
+        RichTextBox1.SelectAll()
+        RichTextBox1.SelectionColor = RichTextBox1.ForeColor
         For i As Integer = 0 To 2
-            For Each treffer As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(Form3.editField.Text, muster(i))
-                Form3.editField.Select(treffer.Index, treffer.Length)
-                Form3.editField.SelectionColor = farbe(i)
+            For Each treffer As System.Text.RegularExpressions.Match In System.Text.RegularExpressions.Regex.Matches(RichTextBox1.Text, muster(i))
+                RichTextBox1.Select(treffer.Index, treffer.Length)
+                RichTextBox1.SelectionColor = farbe(i)
             Next
         Next
-        RichTextBox1.Rtf = Form3.editField.Rtf
-        RichTextBox1.SelectionStart = curStart
-        RichTextBox1.SelectionLength = curLength
+        RichTextBox1.Select(curStart, curLength)
         changed = changedAlt
     End Sub
 

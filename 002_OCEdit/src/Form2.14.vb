@@ -186,7 +186,6 @@ Partial Public Class Form2
         ' and "cd\n" goes.
         For n = RichTextBox1.SelectionStart To Len(RichTextBox1.Text)
             If RichTextBox1.GetLineFromCharIndex(n) > line2 Then
-                RichTextBox1.SelectionLength = n - start1a
                 Exit For
             End If
         Next

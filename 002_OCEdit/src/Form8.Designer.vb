@@ -90,7 +90,7 @@ Partial Class Form8
         Me.MinimizeBox = False
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-        Me.Text = "Häufige Rechtschreibfehler suchen"
+        Me.Text = "Rechtschreibfehler gefunden"
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button3)
         Me.Controls.Add(Me.Button1)

@@ -2,7 +2,7 @@ Public Class Form8
     Sub initForm()
         On Error Resume Next
         If Form3.lang.Text = "1" Then
-            Me.Text = "Find Frequent Spelling Mistakes"
+            Me.Text = "Spelling Mistake Found"
             Label1.Text = "Possible spelling mistake. Replace with:"
             Button1.Text = "Replace"
             Button3.Text = "Skip"
