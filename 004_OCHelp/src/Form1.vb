@@ -683,9 +683,10 @@ Public Class Form1
         Me.AcceptButton = Button2
         TextBox1.SelectAll()
     End Sub
-    Private Sub TextBox1_LostFocus(sender As Object, e As EventArgs) Handles TextBox1.LostFocus
+    Private Sub TextBox1_LostFocus(sender As Object, e As EventArgs) Handles TextBox1.LostFocus, Button2.LostFocus
         On Error Resume Next
-        Me.AcceptButton = Nothing
+        ' Mono makes the accept button active on Enter before it clicks it, so it stays until Button2 loses focus.
+        If Me.ActiveControl IsNot Button2 Then Me.AcceptButton = Nothing
     End Sub
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
         On Error Resume Next
