@@ -555,7 +555,7 @@ Partial Class Form1
         Me.Mover_Tb.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.Mover_Tb.Location = New System.Drawing.Point(0, 0)
         Me.Mover_Tb.Name = "Mover_Tb"
-        Me.Mover_Tb.Size = New System.Drawing.Size(30000, 2)
+        Me.Mover_Tb.Size = New System.Drawing.Size(20000, 2)
         Me.Mover_Tb.TabIndex = 4
         Me.Mover_Tb.TabStop = False
         '
@@ -744,7 +744,7 @@ Partial Class Form1
         Me.Mover_Bb.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
         Me.Mover_Bb.Location = New System.Drawing.Point(0, 0)
         Me.Mover_Bb.Name = "Mover_Bb"
-        Me.Mover_Bb.Size = New System.Drawing.Size(30000, 2)
+        Me.Mover_Bb.Size = New System.Drawing.Size(20000, 2)
         Me.Mover_Bb.TabIndex = 5
         Me.Mover_Bb.TabStop = False
         '
