@@ -88,7 +88,6 @@ Public Class Scratch
             p.Kill()
             Throw New TimeoutException(exe & " " & args & " did not end")
         End If
-        p.WaitForExit()
         Return p.ExitCode
     End Function
 

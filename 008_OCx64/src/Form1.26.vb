@@ -256,6 +256,8 @@ Partial Public Class Form1
         If e.KeyCode = Keys.ControlKey Then
             MenuStrip1.Enabled = False
         End If
+        ' Under Mono the tool strip keeps Enter from the form's AcceptButton.
+        If e.KeyCode = Keys.Enter Then Button1.PerformClick()
         hotkey(e.KeyCode)
     End Sub
     Private Sub ToolStripTextBox1_KeyUp(sender As Object, e As KeyEventArgs) Handles ToolStripTextBox1.KeyUp

@@ -49,6 +49,10 @@ Partial Public Class Form1
     Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Errors in Ende are skipped, so they cannot stop the window from closing.
         On Error Resume Next
+        ' Ende ends with Application.Exit, which under Mono closes this window again.
+        Static inEnde As Integer
+        If inEnde = 1 Then Exit Sub
+        inEnde = 1
         Ende()
     End Sub
 

@@ -42,7 +42,7 @@ Public Class Form11
             End If
         Next
         If abbruch = 1 Then Form1.setFolderSizesCancel()
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Function ordnerGroesse(p As String) As Long

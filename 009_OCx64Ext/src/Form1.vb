@@ -72,7 +72,7 @@ Public Class Form1
     Sub checkOrientation()
         On Error Resume Next
         Dim orientation As Integer = 1
-        Dim bild As Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(GetSetting("Operation Center x64 Platform", "Temporary", "Check_Orientation_of", ""))))
+        Dim bild As Image = Image.FromFile(GetSetting("Operation Center x64 Platform", "Temporary", "Check_Orientation_of", ""))
         If Array.IndexOf(bild.PropertyIdList, &H112) >= 0 Then orientation = bild.GetPropertyItem(&H112).Value(0)
         SaveSetting("Operation Center x64 Platform", "Temporary", "Check_Orientation_res", orientation)
     End Sub
@@ -97,6 +97,10 @@ Public Class Form1
             Else
                 My.Computer.Audio.Play(My.Application.Info.DirectoryPath & "\Sound_Error", AudioPlayMode.WaitToComplete)
             End If
+            End
+        End If
+        If LCase(Command()) = "/restart" Or LCase(Command()) = "/power" Or LCase(Command()) = "/wallpaper" Or Strings.Left(LCase(Command()), 11) = "/checkdrive" Then
+            zusatzJob(LCase(Command()))
             End
         End If
         If LCase(Command()) = "/sysclean0" Then
@@ -143,6 +147,29 @@ Public Class Form1
             Form17.Show()
         ElseIf Parameter = "/audiorec" Then
             Form37.Show()
+        ElseIf Parameter = "/textbausteine" Then
+            Form13.Show()
+        ElseIf Parameter = "/slideshow" Then
+            Form75.initForm()
+            Form75.Show()
+        ElseIf Parameter = "/ascii" Then
+            Form66.Show()
+        ElseIf Parameter = "/eclp" Then
+            Form67.Show()
+        ElseIf Parameter = "/pc" Then
+            Form68.Show()
+        ElseIf Strings.Left(Parameter, 17) = "/speicherbelegung" Then
+            Form69.Show()
+        ElseIf Parameter = "/notizzettel" Then
+            Form70.Show()
+        ElseIf Parameter = "/color" Then
+            Form71.Show()
+        ElseIf Parameter = "/feedback" Then
+            Form72.Show()
+        ElseIf Parameter = "/download" Then
+            Form73.Show()
+        ElseIf Parameter = "/symbole" Then
+            Form74.Show()
         Else
             Application.Exit()
         End If
@@ -158,6 +185,7 @@ Public Class Form1
         Dim bild As Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Datei)))
         Form29.PictureBox1.Image = New Bitmap(bild)
         Form29.PictureBox2.Image = New Bitmap(bild)
+        Form29.PictureBox3.Image = New Bitmap(bild)
         Form29.updateInfo()
         Form29.Show()
     End Sub

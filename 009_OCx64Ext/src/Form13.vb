@@ -1,4 +1,5 @@
 Public Class Form13
+    Dim quitNow
     Dim doNotSave = 0
     Dim lastFontArt
     Dim lastTS0
@@ -28,6 +29,8 @@ Public Class Form13
 
     Private Sub Form13_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         On Error Resume Next
+        ' Under Mono, Application.Exit raises this event again; the second pass ends here.
+        If quitNow = 1 Then Exit Sub
 
         If doNotSave = 1 Then
             GoTo 10
@@ -65,6 +68,7 @@ Public Class Form13
 
 20:
         ' Closing this window ends the whole application.
+        quitNow = 1
         Application.Exit()
 
     End Sub

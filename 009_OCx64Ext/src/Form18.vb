@@ -1,4 +1,5 @@
 Public Class Form18
+    Dim quitNow
 
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         'Allgemeine Fehlerbehandlung einschalten
@@ -124,6 +125,9 @@ Public Class Form18
     Private Sub Form18_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         'Allgemeine Fehlerbehandlung einschalten
         On Error Resume Next
+        ' Under Mono, Application.Exit raises this event again; the second pass ends here.
+        If quitNow = 1 Then Exit Sub
+        quitNow = 1
         Application.Exit()
     End Sub
 
@@ -280,7 +284,7 @@ Public Class Form18
         'Allgemeine Fehlerbehandlung einschalten
         On Error Resume Next
         Dim CurrPath As String
-        CurrPath = GetSetting("Operation Center x64 Platform", "boot", "dir", "")
+        CurrPath = GetSetting("Operation Center x64 Platform", "boot", "Dir", "")
         ' The stored directory may lack a trailing backslash; one is added so the program name
         ' joins onto it.
         If Microsoft.VisualBasic.Right(CurrPath, 1) <> "\" Then CurrPath = CurrPath & "\"

@@ -2,6 +2,7 @@ Imports System.Runtime.InteropServices
 
 
 Public Class Form21
+    Dim quitNow
 
     ''' <summary>
     ''' Stays 1 until the end of Load, so restoring a checked box from the settings does not start
@@ -12,7 +13,10 @@ Public Class Form21
 
     Private Sub Form21_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         On Error Resume Next
+        ' Under Mono, Application.Exit raises this event again; the second pass ends here.
+        If quitNow = 1 Then Exit Sub
         ' Closing this form by any route ends the whole application.
+        quitNow = 1
         Application.Exit()
     End Sub
 

@@ -59,6 +59,7 @@ Partial Public Class Form29
     Friend WithEvents Timer6 As System.Windows.Forms.Timer
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents InDieZwischenablageKopierenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Dim quitNow
 
     ''' <summary>
     ''' Runs on every close of this window. Unless quitNow is already 1, it may ask to save, then

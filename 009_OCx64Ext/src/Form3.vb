@@ -29,7 +29,7 @@ Public Class Form3
         Dim dra As IO.DirectoryInfo
         Dim tempString As String
         For Each dra In diar1
-            tempString = dra.FullName
+            tempString = p & dra.Name
             If Microsoft.VisualBasic.Right(tempString, 1) = "\" Then
             Else
                 tempString += "\"
@@ -222,7 +222,7 @@ Public Class Form3
     End Sub
     ''' <summary>
     ''' Hands a found file to the caller by Action: 2 and 5 to 7 check it in Form4's cleanup list
-    ''' (5 to 7 only inside SecurityField), 3 writes the path and 10 "name|folder" to file #9, 8 is
+    ''' (5 to 7 only inside SecurityField), 3 writes the path, 10 "name|folder" and 11 folder and name lines to file #9, 8 is
     ''' a row of Form36's name search and 9 reads a Descriptions.oc for Form36's description search.
     ''' </summary>
     Sub Aufnehmen(Ordner As String, Datei As String)
@@ -236,6 +236,9 @@ Public Class Form3
             PrintLine(9, Ordner & Datei)
         ElseIf Action.Text = "10" Then
             PrintLine(9, Datei & "|" & Ordner)
+        ElseIf Action.Text = "11" Then
+            PrintLine(9, Ordner)
+            PrintLine(9, Datei)
         ElseIf Action.Text = "8" Then
             If Form36.CheckBox2.Checked = False And (IO.File.GetAttributes(Ordner & Datei) And IO.FileAttributes.Hidden) = IO.FileAttributes.Hidden Then Exit Sub
             Dim Info As New IO.FileInfo(Ordner & Datei)

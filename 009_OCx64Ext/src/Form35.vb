@@ -264,6 +264,55 @@ Public Class Form35
         If steps = 1 Then steps = 0 : Button6.Enabled = False : AcceptButton = Nothing
     End Sub
 
+    ''' <summary>
+    ''' Shift+click takes the sample point. A click copies the sample, shaped by the stamp matrix, to
+    ''' the point; while dragging the offset between sample and first point is kept. With U held
+    ''' the area under the stamp is obscured (filled with its mean colour). Each new click keeps an
+    ''' undo snapshot in PictureBox2.
+    ''' </summary>
+    Private Sub PictureBox1_MouseDown(sender As Object, e As MouseEventArgs)
+        On Error Resume Next
+        If e.Button <> MouseButtons.Left Then Exit Sub
+        If shiftPressed = 1 Then
+            baseX = e.X : baseY = e.Y
+            sampleTaken = 1
+            updateStamp()
+            Exit Sub
+        End If
+        If uPressed = 0 And sampleTaken = 0 Then Exit Sub
+        Dim a As Integer = TrackBar1.Value * 5
+        If isMoving = 0 Then
+            PictureBox2.Image = PictureBox1.Image.Clone
+            bitmap0 = New Bitmap(PictureBox1.Image)
+            baseX2 = e.X : baseY2 = e.Y
+            changesOld = changes : changes = 1
+            steps += 1
+            Button6.Enabled = True : AcceptButton = Button6
+        End If
+        Dim bild As New Bitmap(PictureBox1.Image)
+        Dim r, g, b, n As Integer
+        For y0 = -a To a
+            For x0 = -a To a
+                If mxy(x0 + a, y0 + a).A > 0 And mxy(x0 + a, y0 + a).R < 128 Then
+                    Dim farbe As Color = bitmap0.GetPixel(e.X + x0, e.Y + y0)
+                    r += farbe.R : g += farbe.G : b += farbe.B : n += 1
+                End If
+            Next
+        Next
+        For y0 = -a To a
+            For x0 = -a To a
+                If mxy(x0 + a, y0 + a).A > 0 And mxy(x0 + a, y0 + a).R < 128 Then
+                    If uPressed = 1 Then
+                        bild.SetPixel(e.X + x0, e.Y + y0, Color.FromArgb(r / n, g / n, b / n))
+                    Else
+                        bild.SetPixel(e.X + x0, e.Y + y0, bitmap0.GetPixel(baseX + e.X - baseX2 + x0, baseY + e.Y - baseY2 + y0))
+                    End If
+                End If
+            Next
+        Next
+        PictureBox1.Image = bild
+    End Sub
+
     Private Sub PictureBox1_MouseUp(sender As Object, e As MouseEventArgs) Handles PictureBox1.MouseUp
         On Error Resume Next
         isMoving = 0

@@ -2,6 +2,7 @@ Imports System.IO
 Imports Microsoft.VisualBasic.FileIO.FileSystem
 Partial Public Class Form36
     Inherits System.Windows.Forms.Form
+    Dim quitNow
 
     ''' <summary>
     ''' Setting abbruchIndex to 1 comes first so an index run still in progress sees the stop
@@ -10,12 +11,15 @@ Partial Public Class Form36
     ''' </summary>
     Private Sub Form34_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         On Error Resume Next
+        ' Under Mono, Application.Exit raises this event again; the second pass ends here.
+        If quitNow = 1 Then Exit Sub
         abbruchIndex = 1
         If GetSetting("Operation Center x64 Platform", "Settings", "Search_Index_Date", "") = DateString Then Exit Sub
         DeleteSetting("Operation Center x64 Platform", "Settings", "Search_Index_Date")
         ' On Error Resume Next means a missing index file does not stop the Application.Exit that
         ' follows.
         My.Computer.FileSystem.DeleteFile(WorkDir & "~indexedsearch.tmp")
+        quitNow = 1
         Application.Exit()
     End Sub
 

@@ -2,6 +2,7 @@ Imports System.Media
 Imports System.Text
 
 Public Class Form37
+    Dim quitNow
     <System.Runtime.InteropServices.DllImport("winmm.dll")> Private Shared Function mciSendString(ByVal command As String, ByVal buffer As StringBuilder, ByVal bufferSize As Integer, ByVal hwndCallback As IntPtr) As Integer
     End Function
 
@@ -16,6 +17,8 @@ Public Class Form37
 
     Private Sub Form37_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         On Error Resume Next
+        ' Under Mono, Application.Exit raises this event again; the second pass ends here.
+        If quitNow = 1 Then Exit Sub
         If recordingNow = 1 Then
             Dim ans 'Yes/No-Variable initialisieren
             If Form1.lang.Text = "1" Then
@@ -37,6 +40,7 @@ Public Class Form37
             DeleteSetting("Operation Center x64 Platform", "Timestamp", "audiorec")
         End If
         ' Application.Exit ends the whole application, not just this form.
+        quitNow = 1
         Application.Exit()
     End Sub
 

@@ -3,6 +3,7 @@ Imports System.IO
 Imports Microsoft.VisualBasic.FileIO
 
 Public Class Form4
+    Dim quitNow
     ''' <summary>
     ''' Cancel flag: 1 means the user cancelled. It is set by Button4 and FormClosing, reset before
     ''' each scan and read after it.
@@ -61,6 +62,8 @@ Public Class Form4
     ''' </summary>
     Private Sub Form4_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         On Error Resume Next
+        ' Under Mono, Application.Exit raises this event again; the second pass ends here.
+        If quitNow = 1 Then Exit Sub
         abbruch = 1
         Form3.CancelSearch.Text = "1"
         Timer2.Enabled = False
@@ -68,6 +71,7 @@ Public Class Form4
         ' Only an instance that did not give way removes the timestamp, which frees the next
         ' start.
         If lastTS0 = 1 Then Else DeleteSetting("Operation Center x64 Platform", "Timestamp", "bereinigen")
+        quitNow = 1
         Application.Exit()
     End Sub
     ''' <summary>
@@ -111,14 +115,14 @@ Public Class Form4
         ' The home drive defaults to the first two characters of the Temp path. A HOMEDRIVE entry
         ' overrides it: "HOMEDRIVE=C:" gives "C:". Environ returns "" past the last entry, so the
         ' 255 iterations are harmless.
-        Dim HDPath As String = LCase(Strings.Left(My.Computer.FileSystem.SpecialDirectories.Temp, 2))
+        Dim HDPath As String = LCase(Strings.Left(Path.GetPathRoot(My.Computer.FileSystem.SpecialDirectories.Temp), 2))
         Dim x As Integer
         For x = 1 To 255
             If LCase(Strings.Left(Environ(x), 10)) = "homedrive=" Then HDPath = Strings.Right(Environ(x), 2)
         Next
         ' Bereinigen_List0 is written only for the home drive, since only there are those
         ' categories listed. On any other drive it would always be saved empty.
-        If LCase(Strings.Left(ComboBox1.Text, 2)) = LCase(HDPath) Then SaveSetting("Operation Center x64 Platform", "Settings", "Bereinigen_List0", Bereinigen_List0)
+        If LCase(Trim(Strings.Left(ComboBox1.Text, 2))) = LCase(HDPath) Then SaveSetting("Operation Center x64 Platform", "Settings", "Bereinigen_List0", Bereinigen_List0)
         SaveSetting("Operation Center x64 Platform", "Settings", "Bereinigen_List", Bereinigen_List)
     End Sub
 
@@ -167,14 +171,14 @@ Public Class Form4
         End If
         ' /sysclean preselects the home drive.
         If LCase(Command()) = "/sysclean" Then
-            Dim HDPath As String = LCase(Strings.Left(My.Computer.FileSystem.SpecialDirectories.Temp, 2))
+            Dim HDPath As String = LCase(Strings.Left(Path.GetPathRoot(My.Computer.FileSystem.SpecialDirectories.Temp), 2))
             Dim x As Integer
             For x = 1 To 255
                 If LCase(Strings.Left(Environ(x), 10)) = "homedrive=" Then HDPath = Strings.Right(Environ(x), 2)
             Next
             Dim n As Integer
             For n = 0 To ComboBox1.Items.Count - 1
-                If LCase(Strings.Left(ComboBox1.Items.Item(n).ToString, 2)) = LCase(Strings.Left(HDPath, 2)) Then ComboBox1.SelectedIndex = n
+                If LCase(Trim(Strings.Left(ComboBox1.Items.Item(n).ToString, 2))) = LCase(Strings.Left(HDPath, 2)) Then ComboBox1.SelectedIndex = n
             Next n
         End If
 
@@ -476,7 +480,7 @@ Public Class Form4
         If Strings.Right(path2, 1) = "\" Then Else path2 = path2 & "\"
         Dim i3 As Integer
         For i3 = Len(path2) - 1 To 1 Step -1
-            If Strings.Right(Strings.Left(path2, i3), 1) = "\" Then
+            If InStr("\/", Strings.Right(Strings.Left(path2, i3), 1)) > 0 Then
                 Laufwerk1 = Strings.Left(path2, i3)
                 GoTo 20
             End If
@@ -715,14 +719,14 @@ Public Class Form4
     ''' </summary>
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
         On Error Resume Next
-        Dim HDPath As String = LCase(Strings.Left(My.Computer.FileSystem.SpecialDirectories.Temp, 2))
+        Dim HDPath As String = LCase(Strings.Left(Path.GetPathRoot(My.Computer.FileSystem.SpecialDirectories.Temp), 2))
         Dim x As Integer
         For x = 1 To 255
             If LCase(Strings.Left(Environ(x), 10)) = "homedrive=" Then HDPath = Strings.Right(Environ(x), 2)
         Next
         Dim Bereinigen_List0 As String
         Bereinigen_List0 = GetSetting("Operation Center x64 Platform", "Settings", "Bereinigen_List0", "012") & GetSetting("Operation Center x64 Platform", "Settings", "Bereinigen_List", "")
-        If LCase(Strings.Left(ComboBox1.Text, 2)) = LCase(HDPath) Then
+        If LCase(Trim(Strings.Left(ComboBox1.Text, 2))) = LCase(HDPath) Then
             CheckedListBox1.Items.Clear()
             If Form1.lang.Text = "1" Then
                 If InStr(Bereinigen_List0, "0") > 0 Then CheckedListBox1.Items.Add("Browser caches", True) Else CheckedListBox1.Items.Add("Browser caches", False)

@@ -2,6 +2,7 @@ Option Explicit On
 Imports System.IO
 Imports System.Net
 Public Class Form40
+    Dim quitNow
     Dim lastTS0
     Dim lastTS As String
     Dim WorkDir As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Operation Center x64 Platform\User\"
@@ -19,12 +20,15 @@ Public Class Form40
     ''' </summary>
     Private Sub Form40_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         On Error Resume Next
+        ' Under Mono, Application.Exit raises this event again; the second pass ends here.
+        If quitNow = 1 Then Exit Sub
         Timer1.Enabled = False
         File.SetAttributes(WorkDir & "~website.tmp", vbNormal)
         File.SetAttributes(WorkDir & "~website_r.tmp", vbNormal)
         My.Computer.FileSystem.DeleteFile(WorkDir & "~website.tmp")
         My.Computer.FileSystem.DeleteFile(WorkDir & "~website_r.tmp")
         DeleteSetting("Operation Center x64 Platform", "Timestamp", "website")
+        quitNow = 1
         Application.Exit()
     End Sub
 

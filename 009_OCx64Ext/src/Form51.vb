@@ -10,6 +10,7 @@ Imports Microsoft.VisualBasic.FileIO.FileSystem
 ''' carries the F-key and Ctrl+F-key shortcuts.
 ''' </summary>
 Public Class Form51
+    Dim quitNow
     'Create object inheriting IComparere interface 
     Public Class ListViewItemComparer
         Implements IComparer
@@ -624,8 +625,11 @@ Public Class Form51
     ''' </summary>
     Private Sub Form51_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         On Error Resume Next
+        ' Under Mono, Application.Exit raises this event again; the second pass ends here.
+        If quitNow = 1 Then Exit Sub
         Timer1.Enabled = False
         DeleteSetting("Operation Center x64 Platform", "Timestamp", "multiple")
+        quitNow = 1
         System.Windows.Forms.Application.Exit()
     End Sub
 

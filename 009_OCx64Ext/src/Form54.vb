@@ -1,4 +1,5 @@
 Public Class Form54
+  Dim quitNow
   Private lastTS As String
   Private lastTS0
   Private WorkDir As String = FileIO.SpecialDirectories.MyDocuments & "\Operation Center x64 Platform\User\"
@@ -96,6 +97,8 @@ Public Class Form54
   End Sub
   Private Sub Form54_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
     On Error Resume Next
+    ' Under Mono, Application.Exit raises this event again; the second pass ends here.
+    If quitNow = 1 Then Exit Sub
 
     Timer1.Enabled = False
     ' Only the instance that owns the timestamp removes it. Otherwise closing a duplicate would
@@ -105,6 +108,7 @@ Public Class Form54
     Else
       DeleteSetting("Operation Center x64 Platform", "Timestamp", "export")
     End If
+    quitNow = 1
     Application.Exit()
   End Sub
   Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked

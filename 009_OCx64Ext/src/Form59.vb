@@ -1,6 +1,7 @@
 Imports System.Media, System.Drawing.Printing, System.Runtime.InteropServices, System.Drawing.Drawing2D
 
 Partial Public Class Form59
+    Dim quitNow
     Private lastTS0
     Private lastTS, ftTemp As String
     Public Sub loadDesign()
@@ -20,6 +21,8 @@ Partial Public Class Form59
     End Sub
     Private Sub Form59_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         On Error Resume Next
+        ' Under Mono, Application.Exit raises this event again; the second pass ends here.
+        If quitNow = 1 Then Exit Sub
         Timer1.Enabled = False
         ' lastTS0 = 1 only for an instance that quit at start. Such an instance must not delete
         ' the stamp the running calendar still relies on.
@@ -29,6 +32,7 @@ Partial Public Class Form59
             DeleteSetting("Operation Center x64 Platform", "Timestamp", "cal")
         End If
         ' Closing the calendar ends the whole application.
+        quitNow = 1
         Application.Exit()
     End Sub
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load

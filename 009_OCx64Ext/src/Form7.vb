@@ -11,7 +11,7 @@ Public Class Form7
     Private Sub TextBox1_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox1.KeyDown
         On Error Resume Next
         If e.KeyCode = Keys.F1 Then
-            Dim SysPath As String = GetSetting("Operation Center x64 Platform", "boot", "dir")
+            Dim SysPath As String = GetSetting("Operation Center x64 Platform", "boot", "Dir")
             ' Adds the backslash only when missing, so either stored form works.
             If Microsoft.VisualBasic.Right(SysPath, 1) = "\" Then
             Else
@@ -171,7 +171,7 @@ Public Class Form7
     Private Sub Button1_KeyDown(sender As Object, e As KeyEventArgs) Handles Button1.KeyDown
         On Error Resume Next
         If e.KeyCode = Keys.F1 Then
-            Dim SysPath As String = GetSetting("Operation Center x64 Platform", "boot", "dir")
+            Dim SysPath As String = GetSetting("Operation Center x64 Platform", "boot", "Dir")
             If Microsoft.VisualBasic.Right(SysPath, 1) = "\" Then
             Else
                 SysPath = SysPath & "\"

@@ -1,6 +1,7 @@
 Imports System.IO
 
 Public Class Form9
+    Dim quitNow
     Dim CancelSaving = 0
     Dim DriveWatcher As String
     Dim DirLocation As String
@@ -13,6 +14,8 @@ Public Class Form9
 
     Private Sub Form9_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         On Error Resume Next
+        ' Under Mono, Application.Exit raises this event again; the second pass ends here.
+        If quitNow = 1 Then Exit Sub
         ' The timer is stopped before the timestamp is deleted below, so a late tick cannot write
         ' it again.
         Timer3.Enabled = False
@@ -30,6 +33,7 @@ Public Class Form9
             DeleteSetting("Operation Center x64 Platform", "Timestamp", "dguard")
         End If
 
+        quitNow = 1
         Application.Exit()
     End Sub
 

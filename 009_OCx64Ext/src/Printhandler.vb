@@ -9,8 +9,15 @@ Public Class PrintHandler
     Const WM_USER As Integer = &H400
     Const EM_FORMATRANGE As Integer = WM_USER + 57
 
-    <DllImport("USER32", EntryPoint:="SendMessageA", CharSet:=CharSet.Ansi, SetLastError:=True, ExactSpelling:=True)>
-    Private Shared Function SendMessage(hWnd As IntPtr, msg As Integer, wp As IntPtr, lp As IntPtr) As IntPtr
+    ''' <summary>
+    ''' Draws the text from LastPos into the margins, as far as it fits, and returns the index of the
+    ''' first character left over (the answer EM_FORMATRANGE gave, which has no user32 here).
+    ''' </summary>
+    Private Function SeiteZeichnen(e As PrintPageEventArgs) As Integer
+        Dim passend, zeilen As Integer
+        e.Graphics.MeasureString(Me.Text.Substring(LastPos), Me.Font, e.MarginBounds.Size, StringFormat.GenericDefault, passend, zeilen)
+        e.Graphics.DrawString(Me.Text.Substring(LastPos, passend), Me.Font, Brushes.Black, e.MarginBounds)
+        Return LastPos + passend
     End Function
 
     ''' <summary>
@@ -70,6 +77,7 @@ Public Class PrintHandler
 
     Private Sub DocumentToPrint_PrintPage(sender As Object, e As PrintPageEventArgs) Handles DocumentToPrint.PrintPage
         On Error Resume Next
+        Dim bisZeichen As Integer = SeiteZeichnen(e)
         Dim myRange As New Collection
         With myRange
             ' Fill in the physical limits
@@ -77,8 +85,6 @@ Public Class PrintHandler
             ' Each page requests all remaining text; the control stops at whatever fits the
             ' rectangle.
             .EndPos = Me.TextLength
-            .hDCa = e.Graphics.GetHdc()
-            .hDCb = e.Graphics.GetHdc()
             ' Remember the coordinates MS uses are TWIPS = InchesOf1440
             ' I Think the m represent margins
             .PageDimensions_Top = CInt(e.PageBounds.Top * 14.4)
@@ -103,12 +109,10 @@ Public Class PrintHandler
         wpar = New IntPtr(1)
         ' Send the format-range message and write back the results
 
-        res = SendMessage(Me.Handle, EM_FORMATRANGE, wpar, lpar)
+        res = New IntPtr(bisZeichen)
 
         'Free allocated memory
         Marshal.FreeCoTaskMem(lpar)
-        'set the graphics objects device contexts free.
-        e.Graphics.ReleaseHdc(e.Graphics.GetHdc())
 
         ' The message returns the index of the first character that did not fit, so the next page
         ' starts there.
