@@ -47,6 +47,9 @@ Public Class Form2
         If Len(TextBox1.Text) > 0 Then ComboBox1.Text = ComboBox1.Text & ":" & TextBox1.Text
 
         Form1.EinlesenServer()
+        ' Under Mono, Hide alone ends ShowDialog but leaves the other windows blocked; after a
+        ' successful login a DialogResult ends it fully.
+        If Modal And wentThruOK = 1 Then DialogResult = DialogResult.OK
     End Sub
 
     Private Sub Form2_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
