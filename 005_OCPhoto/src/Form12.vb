@@ -68,7 +68,8 @@ Public Class Form12
                     qualitaet = GetSetting("Operation Center x64 Platform", "Temporary", "Check_Orientation_res", 0)
                 End If
 
-                Form4.tempField.Image = Bitmap.FromFile(Form4.Sammelkorb_work.Items(i).ToString)
+                ' Read through a stream: under Mono, FromFile skips the path mapping of "\".
+                Form4.tempField.Image = Bitmap.FromStream(New IO.FileStream(Form4.Sammelkorb_work.Items(i).ToString, IO.FileMode.Open, IO.FileAccess.Read))
 
                 If qualitaet = 3 Then
                     ' DrawImage maps the source's upper-left, upper-right and lower-left corners

@@ -1,0 +1,130 @@
+' OCPhoto driven as a user does: own X display, a folder of small pictures (jpg, two numbered png, gif, bmp) in the
+' scratch HOME, window moved to 0,0. Nav bar at y 20 (Optionen x 67, Layout x 158); the Optionen panel lists its
+' entries from y 53, 24 px apart (see Opt); the first thumbnail is at 137,117, tiles 144 px apart.
+Public Class Part005Photo
+    Implements IDisposable
+    Public ReadOnly S As New Scratch(True)
+    Public ReadOnly Pics As String
+    Public P As Process
+    Public W As String
+    Public Const Dia = 53, Loeschen = 228, Suchen = 77, Importieren = 101, Stapel = 125, Zip = 149, Beschreibung = 387, Desktop = 417, Kamera = 448, Exif = 472, Cache = 504
+
+    Public Sub New()
+        Pics = Path.Combine(S.Home, "pics")
+        Directory.CreateDirectory(Pics)
+        Bild("a1.jpg", "/9j/4AAQSkZJRgABAQAAAQABAAD/2wBDAAMCAgICAgMCAgIDAwMDBAYEBAQEBAgGBgUGCQgKCgkICQkKDA8MCgsOCwkJDRENDg8QEBEQCgwSExIQEw8QEBD/2wBDAQMDAwQDBAgEBAgQCwkLEBAQEBAQEBAQEBAQEBAQEBAQEBAQEBAQEBAQEBAQEBAQEBAQEBAQEBAQEBAQEBAQEBD/wAARCAAGAAgDAREAAhEBAxEB/8QAFAABAAAAAAAAAAAAAAAAAAAACP/EABQQAQAAAAAAAAAAAAAAAAAAAAD/xAAVAQEBAAAAAAAAAAAAAAAAAAAHCf/EABQRAQAAAAAAAAAAAAAAAAAAAAD/2gAMAwEAAhEDEQA/ADoDFU3/2Q==")
+        For Each n In {"b (10).png", "b (2).png"}
+            Bild(n, "iVBORw0KGgoAAAANSUhEUgAAAAYAAAAIAQMAAADgCBx7AAAAA1BMVEUAAP+KeNJXAAAAC0lEQVQI12NgQAUAABAAAaHFIcEAAAAASUVORK5CYII=")
+        Next
+        Bild("c.gif", "R0lGODlhCAAIAPAAAP//AAAAACH5BAAAAAAALAAAAAAIAAgAAAIHhI+py+1dAAA7")
+        Bild("d.bmp", "Qk1GAAAAAAAAADYAAAAoAAAAAgAAAAIAAAABABgAAAAAABAAAAAAAAAAAAAAAAAAAAAAAAAA////////AAD///////8AAA==")
+        File.WriteAllText(Path.Combine(Pics, "notes.txt"), "no photo")
+    End Sub
+
+    Public Sub Bild(name As String, b64 As String)
+        File.WriteAllBytes(Path.Combine(Pics, name), Convert.FromBase64String(b64))
+    End Sub
+
+    ' Starts OCPhoto.exe on a folder (default: the pictures) and waits for its window.
+    Public Function Open(Optional ordner As String = Nothing, Optional title As String = "Fotoverwaltung") As String
+        P = S.Start("OCPhoto.exe", If(ordner, Pics))
+        W = S.WaitWindow(title, 60000)
+        Assert.NotNull(W)
+        S.Xdo("windowmove " & W & " 0 0")
+        Threading.Thread.Sleep(1500)
+        S.Xdo("windowfocus " & W)
+        Click(1200, 700)
+        Return W
+    End Function
+
+    Public Sub Click(x As Integer, y As Integer, Optional button As Integer = 1)
+        S.Xdo("mousemove " & x & " " & y & " click " & button)
+        Threading.Thread.Sleep(700)
+    End Sub
+
+    ' Clicks inside another window (a dialog), relative to its corner.
+    Public Sub ClickIn(win As String, x As Integer, y As Integer)
+        S.Xdo("mousemove --window " & win & " " & x & " " & y & " click 1")
+        Threading.Thread.Sleep(700)
+    End Sub
+
+    ' Presses a button of a dialog or message box by its text (pattern), e.g. "^(Yes|Ja)$".
+    Public Sub Press(pattern As String)
+        Dim b As String = S.WaitWindow(pattern, 15000)
+        Assert.NotNull(b)
+        ClickIn(b, 10, 8)
+        S.Xdo("windowfocus " & W)
+    End Sub
+
+    Public Sub Tile(i As Integer, Optional ctrl As Boolean = False)
+        If ctrl Then S.Xdo("keydown ctrl")
+        Click(137 + 144 * i, 117)
+        If ctrl Then S.Xdo("keyup ctrl")
+    End Sub
+
+    ' An entry of the Optionen panel, by its y.
+    Public Sub Opt(y As Integer)
+        Click(67, 20)
+        ' The panel's strip takes the first click only once the pointer has rested on it.
+        S.Xdo("mousemove 100 " & y)
+        Threading.Thread.Sleep(500)
+        Click(100, y)
+    End Sub
+
+    Public Sub Keys(ParamArray k As String())
+        For Each key As String In k
+            S.Xdo("key --clearmodifiers " & key)
+            Threading.Thread.Sleep(500)
+        Next
+    End Sub
+
+    Public Sub Type(text As String)
+        S.Xdo("type --delay 30 """ & text & """")
+        Threading.Thread.Sleep(500)
+    End Sub
+
+    ' True once a window whose name matches shows; it then gets the keyboard (no window manager gives it).
+    Public Function Sees(pattern As String, Optional ms As Integer = 20000) As Boolean
+        Dim id As String = S.WaitWindow(pattern, ms)
+        If id Is Nothing Then Return False
+        S.Xdo("windowfocus " & id)
+        Threading.Thread.Sleep(300)
+        Return True
+    End Function
+
+    Public Function Datei(name As String) As String
+        Return Path.Combine(Pics, name)
+    End Function
+
+    ' A web server on 127.0.0.1 for a folder of this HOME; returns its address ending in "/".
+    Public Function Web(ordner As String) As String
+        ' A free port, so that tests running at the same time do not share one.
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim port As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        Dim psi As New ProcessStartInfo("python3", "-m http.server " & port & " --bind 127.0.0.1 --directory """ & ordner & """")
+        psi.UseShellExecute = False
+        psi.RedirectStandardError = True
+        psi.RedirectStandardOutput = True
+        psi.EnvironmentVariables("HOME") = S.Home
+        Process.Start(psi)
+        ' Ready once it answers a page request.
+        Assert.True(Scratch.WaitFor(Function()
+                                        Try
+                                            Using c As New Net.WebClient()
+                                                c.Proxy = Nothing
+                                                c.DownloadString("http://127.0.0.1:" & port & "/")
+                                            End Using
+                                            Return True
+                                        Catch
+                                            Return False
+                                        End Try
+                                    End Function, 30000))
+        Return "http://127.0.0.1:" & port & "/"
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        S.Dispose()
+    End Sub
+End Class
