@@ -1,5 +1,6 @@
 ' Stand-in for the Visual Basic runtime's Shell under Mono: Windows paths ("\" and any case of the
-' file name) are turned into the program file that exists here, then Interaction.Shell starts it.
+' file name) are turned into the program file that exists here, then Interaction.Shell starts it;
+' a batch file goes to the command interpreter, cmd.exe.
 Module ShellStandIn
 
     Public Function Shell(ByVal PathName As String, Optional ByVal Style As AppWinStyle = AppWinStyle.MinimizedFocus, Optional ByVal Wait As Boolean = False, Optional ByVal Timeout As Integer = -1) As Integer
@@ -21,6 +22,8 @@ Module ShellStandIn
         End If
         Dim found As String = FindProgram(prog)
         If found = "" Then found = prog.Replace("\", "/")
+        ' As on Windows, a batch file runs through the command interpreter.
+        If found.ToLower().EndsWith(".bat") Or found.ToLower().EndsWith(".cmd") Then Return Interaction.Shell("cmd.exe /c """ & found & """" & rest, Style, Wait, Timeout)
         Return Interaction.Shell("""" & found & """" & rest, Style, Wait, Timeout)
     End Function
 

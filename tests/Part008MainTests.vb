@@ -5,20 +5,20 @@
 Public Class Part008MainTests
 
     ' Pane rows and links on the 1280x1024 screen (Form1 fills it).
-    Private Const RowX As Integer = 69
-    Private Const Row1 As Integer = 218, Row2 As Integer = 238, Row3 As Integer = 257
-    Private Const Pane2X As Integer = 609
+    Friend Const RowX As Integer = 69
+    Friend Const Row1 As Integer = 218, Row2 As Integer = 238, Row3 As Integer = 257
+    Friend Const Pane2X As Integer = 609
 
-    Private Shared Function A(s As Scratch) As String
+    Friend Shared Function A(s As Scratch) As String
         Return Path.Combine(s.Home, "A")
     End Function
 
-    Private Shared Function B(s As Scratch) As String
+    Friend Shared Function B(s As Scratch) As String
         Return Path.Combine(s.Home, "B")
     End Function
 
     ' The store edition's installation: a copy of bin/ with its is_ws marker.
-    Private Shared Function CopyBin(s As Scratch) As String
+    Friend Shared Function CopyBin(s As Scratch) As String
         Dim bin As String = Path.Combine(s.Home, "bin")
         Directory.CreateDirectory(bin)
         For Each f As String In Directory.GetFiles(Scratch.BinDir)
@@ -31,7 +31,7 @@ Public Class Part008MainTests
     End Function
 
     ' backslashes: pane 1's path written with "\" as on Windows, for the jobs that walk the path by its "\".
-    Private Shared Function StartOC(s As Scratch, Optional trial As Boolean = False, Optional backslashes As Boolean = False) As Process
+    Friend Shared Function StartOC(s As Scratch, Optional trial As Boolean = False, Optional backslashes As Boolean = False) As Process
         Dim bin As String = CopyBin(s)
         If trial Then
             s.SetSetting("Settings", "Day", "3")
@@ -63,7 +63,7 @@ Public Class Part008MainTests
 
     Private Shared ReadOnly TempLock As New Object()
 
-    Private Shared Function StartOwnTemp(s As Scratch, exe As String) As Process
+    Friend Shared Function StartOwnTemp(s As Scratch, exe As String) As Process
         SyncLock TempLock
             Dim old As String = Environment.GetEnvironmentVariable("TMPDIR")
             Environment.SetEnvironmentVariable("TMPDIR", s.Home)
@@ -75,14 +75,14 @@ Public Class Part008MainTests
         End SyncLock
     End Function
 
-    Private Shared Sub Click(s As Scratch, x As Integer, y As Integer)
+    Friend Shared Sub Click(s As Scratch, x As Integer, y As Integer)
         s.Xdo("mousemove " & x & " " & y & " click 1")
         Threading.Thread.Sleep(1000)
     End Sub
 
     ' Selects the row and presses the key until the window shows: under Mono the preview may take the
     ' keyboard focus just after a click.
-    Private Shared Function KeyFor(s As Scratch, x As Integer, y As Integer, key As String, pattern As String) As String
+    Friend Shared Function KeyFor(s As Scratch, x As Integer, y As Integer, key As String, pattern As String) As String
         For i As Integer = 1 To 3
             Click(s, x, y)
             Keys(s, key)
@@ -92,7 +92,7 @@ Public Class Part008MainTests
         Return Nothing
     End Function
 
-    Private Shared Sub Keys(s As Scratch, ParamArray k() As String)
+    Friend Shared Sub Keys(s As Scratch, ParamArray k() As String)
         For Each one As String In k
             s.Xdo("key " & one)
             Threading.Thread.Sleep(400)
@@ -345,7 +345,7 @@ Public Class Part008MainTests
     End Sub
 
     ' Extras menu entries that hand over through the Timer3 launcher (execStr); the Extras menu sits at x 185.
-    Private Shared Sub Extras(s As Scratch, y As Integer)
+    Friend Shared Sub Extras(s As Scratch, y As Integer)
         Click(s, 185, 53)
         Click(s, 295, y)
     End Sub
