@@ -293,7 +293,10 @@ Public Class Form18
         Cursor = Cursors.WaitCursor
         ' The image is written under a fixed name, replacing the previous one, before the external
         ' program is started with /peditorsc.
-        PictureBox2.Image.Save(tDir & "~scedit.png", System.Drawing.Imaging.ImageFormat.Png)
+        ' Through a stream, as GDI+ under Mono takes no Windows path.
+        Dim ms As New IO.MemoryStream
+        PictureBox2.Image.Save(ms, System.Drawing.Imaging.ImageFormat.Png)
+        IO.File.WriteAllBytes(tDir & "~scedit.png", ms.ToArray())
         Shell(CurrPath & "OCx64-x86-Ext.exe /peditorsc", vbNormalFocus)
         Cursor = Cursors.Arrow
     End Sub

@@ -71,7 +71,8 @@ Partial Public Class Form29
         On Error Resume Next
         ' quitNow is 1 on a re-entered close, so the prompt and the settings writes are skipped.
         If quitNow = 1 Then
-
+            ' Under Mono, Application.Exit raises this event again; the second pass ends here.
+            Exit Sub
         Else
             If Changes = 1 Then
                 Dim var As Object

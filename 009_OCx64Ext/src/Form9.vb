@@ -227,7 +227,7 @@ Public Class Form9
 
         ' The first two characters of the combo text, for example "D:" from "D: [DVD]", plus "\"
         ' give the root that browsing starts from.
-        DirLocation = Microsoft.VisualBasic.Strings.Left(ComboBox1.Text, 2) + "\"
+        DirLocation = Path.GetPathRoot(Trim(Microsoft.VisualBasic.Strings.Left(ComboBox1.Text, 2)) + "\")
         EinlesenLokal()
 
         ListView1.Focus()
