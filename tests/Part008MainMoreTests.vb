@@ -29,7 +29,7 @@ Public Class Part008MainMoreTests
             Dim k() As String = one.Split({"/"c, "="c}, 3)
             s.SetSetting(k(0), k(1), k(2))
         Next
-        Return Part008MainTests.StartOwnTemp(s, Path.Combine(s.Home, "bin", "OCx64-x86.exe"))
+        Return s.Start(Path.Combine(s.Home, "bin", "OCx64-x86.exe"))
     End Function
 
     ' A control of a dialog, clicked at its place in the dialog.

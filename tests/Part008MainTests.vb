@@ -46,7 +46,7 @@ Public Class Part008MainTests
         s.SetSetting("Settings", "Path_Right", B(s) & "\")
         ' The program is single-instance: Mono finds the first instance by a pipe in the temp folder, so
         ' each start gets the scratch HOME as its temp folder and meets no other test's instance.
-        Dim p As Process = StartOwnTemp(s, Path.Combine(bin, "OCx64-x86.exe"))
+        Dim p As Process = s.Start(Path.Combine(bin, "OCx64-x86.exe"))
         Assert.NotNull(s.WaitWindow("^Operation Center \[64-Bit-Modus\]$", 60000))
         If trial Then
             ' Within the trial the notice (Form39) comes first; "Jetzt nicht" shows after its countdown.
@@ -61,19 +61,6 @@ Public Class Part008MainTests
         Return p
     End Function
 
-    Private Shared ReadOnly TempLock As New Object()
-
-    Friend Shared Function StartOwnTemp(s As Scratch, exe As String) As Process
-        SyncLock TempLock
-            Dim old As String = Environment.GetEnvironmentVariable("TMPDIR")
-            Environment.SetEnvironmentVariable("TMPDIR", s.Home)
-            Try
-                Return s.Start(exe)
-            Finally
-                Environment.SetEnvironmentVariable("TMPDIR", old)
-            End Try
-        End SyncLock
-    End Function
 
     Friend Shared Sub Click(s As Scratch, x As Integer, y As Integer)
         s.Xdo("mousemove " & x & " " & y & " click 1")
@@ -114,7 +101,7 @@ Public Class Part008MainTests
     <Fact>
     Public Sub Start_WithoutInstallation_SaysSoAndEnds()
         Using s As New Scratch(True)
-            StartOwnTemp(s, "OCx64-x86.exe")
+            s.Start("OCx64-x86.exe")
             Assert.True(s.Shown("Diese Installation ist beschädigt", 60000))
             Assert.Equal("1", s.GetSetting("Temporary", "Quit_all"))
         End Using
@@ -125,7 +112,7 @@ Public Class Part008MainTests
     Public Sub Start_EscOnTheSplashEndsTheStart()
         Using s As New Scratch(True)
             s.Xdo("mousemove 640 512")
-            Dim p As Process = StartOwnTemp(s, Path.Combine(CopyBin(s), "OCx64-x86.exe"))
+            Dim p As Process = s.Start(Path.Combine(CopyBin(s), "OCx64-x86.exe"))
             For i As Integer = 1 To 15
                 s.Xdo("key Escape")
                 Threading.Thread.Sleep(200)
