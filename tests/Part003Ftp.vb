@@ -8,6 +8,9 @@ Public Class Part003Ftp
     Public ReadOnly Local As String
     Public ReadOnly Port As Integer
     Private ReadOnly display As String
+    ' What the client printed; with TraceShell set before Start, Mono traces its Interaction.Shell calls with their arguments.
+    Public ReadOnly Output As New Text.StringBuilder()
+    Public TraceShell As Boolean
     Private ReadOnly helpers As New List(Of Process)
     Public App As Process
 
@@ -59,7 +62,7 @@ Public Class Part003Ftp
 
     ''' <summary>Starts JALMETEC.exe on the private display and waits for the login dialog.</summary>
     Public Sub Start(Optional args As String = "")
-        Dim psi As New ProcessStartInfo("mono", """" & Path.Combine(Scratch.BinDir, "JALMETEC.exe") & """ " & args)
+        Dim psi As New ProcessStartInfo("mono", If(TraceShell, "--trace=M:Microsoft.VisualBasic.Interaction:Shell ", "") & """" & Path.Combine(Scratch.BinDir, "JALMETEC.exe") & """ " & args)
         psi.UseShellExecute = False
         psi.WorkingDirectory = S.Home
         psi.EnvironmentVariables("HOME") = S.Home
@@ -70,16 +73,24 @@ Public Class Part003Ftp
         psi.RedirectStandardError = True
         App = Process.Start(psi)
         ' Mono's messages are read away, so a full pipe never blocks the client.
-        AddHandler App.OutputDataReceived, Sub(o, e)
-                                            End Sub
-        AddHandler App.ErrorDataReceived, Sub(o, e)
-                                           End Sub
+        Dim keep As DataReceivedEventHandler = Sub(o, e)
+                                                   SyncLock Output
+                                                       Output.AppendLine(e.Data)
+                                                   End SyncLock
+                                               End Sub
+        AddHandler App.OutputDataReceived, keep
+        AddHandler App.ErrorDataReceived, keep
         App.BeginOutputReadLine()
         App.BeginErrorReadLine()
     End Sub
 
     Public Function Xdo(args As String) As String
-        Dim psi As New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
+        Return Run("xdotool", args)
+    End Function
+
+    ''' <summary>Runs an X tool (xdotool, xprop, convert) on the private display and returns its output.</summary>
+    Public Function Run(tool As String, args As String) As String
+        Dim psi As New ProcessStartInfo(tool, args) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
         psi.EnvironmentVariables("DISPLAY") = display
         Using p As Process = Process.Start(psi)
             Dim o As String = p.StandardOutput.ReadToEnd()

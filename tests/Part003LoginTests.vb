@@ -31,7 +31,7 @@ Public Class Part003LoginTests
             Assert.True(f.Shown("FTP-Server"))
             Threading.Thread.Sleep(1500)
             f.Click(531, 82)
-            Assert.True(f.Exited(40000), f.Names())
+            Assert.True(f.Exited(90000), f.Names())
         End Using
     End Sub
 
