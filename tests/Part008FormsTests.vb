@@ -20,7 +20,7 @@ Public Class Part008FormsTests
         Return fs
     End Function
 
-    Private Shared Function StartOC(s As Scratch, Optional trial As Boolean = False, Optional lastUse As String = Nothing, Optional welcome As Boolean = False) As Process
+    Friend Shared Function StartOC(s As Scratch, Optional trial As Boolean = False, Optional lastUse As String = Nothing, Optional welcome As Boolean = False) As Process
         Dim b As String = Path.Combine(s.Home, "bin")
         Directory.CreateDirectory(b)
         For Each f As String In Directory.GetFiles(Scratch.BinDir)
@@ -48,7 +48,7 @@ Public Class Part008FormsTests
     End Function
 
     ' Closes the trial notice with "Jetzt nicht" once its countdown allows it.
-    Private Shared Sub CloseTrialNotice(s As Scratch)
+    Friend Shared Sub CloseTrialNotice(s As Scratch)
         Assert.NotNull(s.WaitWindow("^Unregistrierte Version$"))
         Threading.Thread.Sleep(6500)
         Click(s, 205, 275)
@@ -57,7 +57,7 @@ Public Class Part008FormsTests
 
     ' Ends, before the scratch HOME goes, the programs that the tried program started itself from the scratch copy
     ' (a restart, OCFix), which Scratch does not know.
-    Private Class Ender
+    Friend Class Ender
         Implements IDisposable
         Private ReadOnly s As Scratch
         Public Sub New(s As Scratch)
@@ -73,18 +73,18 @@ Public Class Part008FormsTests
         End Sub
     End Class
 
-    Private Shared Sub Click(s As Scratch, x As Integer, y As Integer)
+    Friend Shared Sub Click(s As Scratch, x As Integer, y As Integer)
         s.Xdo("mousemove " & x & " " & y & " click 1")
         Threading.Thread.Sleep(800)
     End Sub
 
     ' Opens a main-menu item: the menu title at (x, 53), then the item at height y.
-    Private Shared Sub Menu(s As Scratch, x As Integer, y As Integer)
+    Friend Shared Sub Menu(s As Scratch, x As Integer, y As Integer)
         Click(s, x, 53)
         Click(s, x + 40, y)
     End Sub
 
-    Private Shared Sub Keys(s As Scratch, ParamArray k() As String)
+    Friend Shared Sub Keys(s As Scratch, ParamArray k() As String)
         For Each one As String In k
             s.Xdo("key " & one)
             Threading.Thread.Sleep(300)
@@ -92,7 +92,7 @@ Public Class Part008FormsTests
     End Sub
 
     ' Clicks a point given in a dialog's designer coordinates: Mono scales the 6x13 designer font to 7x14.
-    Private Shared Sub ClickIn(s As Scratch, win As String, x As Integer, y As Integer)
+    Friend Shared Sub ClickIn(s As Scratch, win As String, x As Integer, y As Integer)
         Dim g As String = s.Xdo("getwindowgeometry --shell " & win)
         Dim wx As Integer = CInt(g.Split({CChar(vbLf)}).First(Function(l) l.StartsWith("X=")).Substring(2))
         Dim wy As Integer = CInt(g.Split({CChar(vbLf)}).First(Function(l) l.StartsWith("Y=")).Substring(2))
@@ -100,7 +100,7 @@ Public Class Part008FormsTests
     End Sub
 
     ' Extras > Optionen, then the page whose name starts with the letter; returns the dialog's window.
-    Private Shared Function Options(s As Scratch, page As String) As String
+    Friend Shared Function Options(s As Scratch, page As String) As String
         Menu(s, 185, 368)
         Dim w As String = s.WaitWindow("^Optionen$")
         Assert.NotNull(w)
@@ -189,8 +189,14 @@ Public Class Part008FormsTests
             Assert.NotNull(s.WaitWindow("^Grundeinstellungen wiederherstellen$"))
             s.Xdo("search --onlyvisible --name ""^Grundeinstellungen wiederherstellen$"" mousemove --window %1 30 30")
             Keys(s, "Return")
+            ' While any OCEdit, OCCmpr, JALMETEC, OCPhoto or OCx64-x86-Ext runs on the machine (other tests start
+            ' them), a second box of the same title warns of the restart, and OCFix starts only once it is confirmed.
             ' OCFix rewrites the settings file while this reads it, so a read may meet a half-written file.
             Assert.True(Scratch.WaitFor(Function()
+                                            If s.Xdo("search --onlyvisible --maxdepth 1 --name ""^Grundeinstellungen wiederherstellen$""") <> "" Then
+                                                s.Xdo("search --onlyvisible --maxdepth 1 --name ""^Grundeinstellungen wiederherstellen$"" mousemove --window %1 30 30")
+                                                Keys(s, "Return")
+                                            End If
                                             Try
                                                 Return s.GetSetting("Settings", "Calc_Unit") Is Nothing
                                             Catch ex As Xml.XmlException
@@ -446,7 +452,7 @@ Public Class Part008FormsTests
     End Sub
 
     ' Puts files into the left pane's folder before the start.
-    Private Shared Sub Links(s As Scratch, ParamArray names() As String)
+    Friend Shared Sub Links(s As Scratch, ParamArray names() As String)
         Directory.CreateDirectory(Path.Combine(s.Home, "links"))
         For Each n As String In names
             File.WriteAllText(Path.Combine(s.Home, "links", n), n)

@@ -1,0 +1,175 @@
+' Jobs 008.200-008.255 not covered in Part008FormsTests, driven like a user on a private display with its helpers.
+' Each scratch HOME has its own TMPDIR (the single-instance pipe), so these run beside Part008FormsTests.
+Public Class Part008FormsMoreTests
+    ' 008.201 File hashes: at the first start of a build the self-test values are length + 7 * (3i + the character
+    ' codes of the file's MD5 as upper-case hex), here for OCx64-x86.exe (i = 0).
+    <Fact>
+    Public Sub Hashes_SelfTestValueFromMD5()
+        Using s As New Scratch(True), e As New Part008FormsTests.Ender(s)
+            Part008FormsTests.StartOC(s)
+            Dim f As String = Path.Combine(s.Home, "bin", "OCx64-x86.exe")
+            Dim hex As String
+            Using m = Security.Cryptography.MD5.Create(), st = File.OpenRead(f)
+                hex = BitConverter.ToString(m.ComputeHash(st)).Replace("-", "")
+            End Using
+            Dim expected As Long = New FileInfo(f).Length + 7 * hex.Sum(Function(c) AscW(c))
+            Assert.True(Scratch.WaitFor(Function() s.GetSetting("Selfdiag", "Val_0") = expected.ToString(), 10000))
+        End Using
+    End Sub
+
+    ' 008.217 Remove description: only the selected file's pair leaves Descriptions.oc.
+    <Fact>
+    Public Sub Description_Removed()
+        Using s As New Scratch(True), e As New Part008FormsTests.Ender(s)
+            Part008FormsTests.Links(s, "a.txt", "b.txt")
+            Dim d As String = Path.Combine(s.Home, "links", "Descriptions.oc")
+            File.WriteAllText(d, "a.txt" & vbCrLf & "Rechnung" & vbCrLf & "b.txt" & vbCrLf & "Brief" & vbCrLf)
+            Part008FormsTests.StartOC(s)
+            Part008FormsTests.Click(s, 50, 219)
+            Part008FormsTests.Menu(s, 185, 79)
+            Assert.NotNull(s.WaitWindow("^Beschreibung bearbeiten$"))
+            ' The task link of the same name is a window too: the dialog is the top-level one.
+            Part008FormsTests.ClickIn(s, s.Xdo("search --onlyvisible --maxdepth 1 --name ""^Beschreibung bearbeiten$"""), 55, 135)
+            Assert.True(Scratch.WaitFor(Function() Not File.ReadAllText(d).Contains("Rechnung"), 10000))
+            Assert.Contains("Brief", File.ReadAllText(d))
+        End Using
+    End Sub
+
+    ' Starts with a.txt and b.txt, selects both, F2, picks the rename mode whose option sits at height y, OK.
+    Private Shared Sub RenameSeveral(s As Scratch, y As Integer)
+        Part008FormsTests.Links(s, "a.txt", "b.txt")
+        Part008FormsTests.StartOC(s)
+        Part008FormsTests.Click(s, 50, 219)
+        Part008FormsTests.Keys(s, "ctrl+a", "F2")
+        Dim w As String = s.WaitWindow("^Umbenennen$")
+        Assert.NotNull(w)
+        Part008FormsTests.ClickIn(s, w, 20, y)
+        Part008FormsTests.Keys(s, "Return")
+    End Sub
+
+    ' 008.219 Rename several: case; the stored choice "all upper case" applies to every selected file.
+    <Fact>
+    Public Sub MultiRename_UpperCase()
+        Using s As New Scratch(True), e As New Part008FormsTests.Ender(s)
+            RenameSeveral(s, 146)
+            Assert.True(Scratch.WaitFor(Function() File.Exists(Path.Combine(s.Home, "links", "A.TXT")) And File.Exists(Path.Combine(s.Home, "links", "B.TXT")), 10000))
+            Assert.Equal("1", s.GetSetting("Settings", "Multi_Rename_Option"))
+        End Using
+    End Sub
+
+    ' 008.253 Gesture note: a window pushed far off the left edge snaps back and the note shows, once; its link
+    ' switches the snapping off.
+    <Fact>
+    Public Sub GestureNote_LinkSwitchesSnappingOff()
+        Using s As New Scratch(True), e As New Part008FormsTests.Ender(s)
+            Part008FormsTests.StartOC(s)
+            s.Xdo("windowmove -- " & s.Xdo("search --onlyvisible --maxdepth 1 --name ""^Operation Center$""") & " -500 10")
+            Dim w As String = s.WaitWindow("^Form56$", 10000)
+            Assert.NotNull(w)
+            Assert.Equal("1", s.GetSetting("Settings", "Gesture_Note"))
+            Part008FormsTests.ClickIn(s, w, 60, 105)
+            Assert.True(Scratch.WaitFor(Function() s.GetSetting("Settings", "Move_Resize") = "0", 10000))
+        End Using
+    End Sub
+
+    ' 008.215 Pack into ZIP: a bare archive name lands in the pane's folder; OCCmpr packs the staged file.
+    <Fact>
+    Public Sub Zip_PackedIntoThePanesFolder()
+        Using s As New Scratch(True), e As New Part008FormsTests.Ender(s)
+            Part008FormsTests.Links(s, "a.txt", "b.txt")
+            Part008FormsTests.StartOC(s)
+            Part008FormsTests.Click(s, 50, 219)
+            Part008FormsTests.Menu(s, 46, 194)
+            Assert.NotNull(s.WaitWindow("^In ZIP-Archiv packen$"))
+            s.Xdo("type arch")
+            Part008FormsTests.Keys(s, "Return")
+            Dim z As String = Path.Combine(s.Home, "links", "arch.zip")
+            Assert.True(Scratch.WaitFor(Function()
+                                            Try
+                                                Using a = IO.Compression.ZipFile.OpenRead(z)
+                                                    Return a.Entries.Select(Function(x) x.Name).SequenceEqual({"a.txt"})
+                                                End Using
+                                            Catch ex As Exception
+                                                Return False
+                                            End Try
+                                        End Function, 30000))
+        End Using
+    End Sub
+
+    ' 008.242 External editor: with "use the internal editor" off, the program picked in the file dialog is kept on OK.
+    <Fact>
+    Public Sub Options_ExternalEditorChosen()
+        Using s As New Scratch(True), e As New Part008FormsTests.Ender(s)
+            Part008FormsTests.StartOC(s)
+            Dim w As String = Part008FormsTests.Options(s, "A")
+            Part008FormsTests.ClickIn(s, w, 192, 48)
+            Part008FormsTests.ClickIn(s, w, 600, 110)
+            Assert.NotNull(s.WaitWindow("ffnen$"))
+            Dim exe As String = Path.Combine(s.Home, "bin", "OCEdit.exe")
+            s.Xdo("type " & exe)
+            Part008FormsTests.Keys(s, "Return")
+            Threading.Thread.Sleep(1000)
+            Part008FormsTests.ClickIn(s, w, 442, 405)
+            Assert.True(Scratch.WaitFor(Function() s.GetSetting("Settings", "Individual_Editor") = exe, 10000))
+        End Using
+    End Sub
+
+    ' 008.220 Individual rename: one name edited in the list, the other left, OK renames only that file.
+    <Fact>
+    Public Sub MultiRename_Individual()
+        Using s As New Scratch(True), e As New Part008FormsTests.Ender(s)
+            RenameSeveral(s, 210)
+            Dim w As String = s.WaitWindow("^Individuell umbenennen$")
+            Assert.NotNull(w)
+            Part008FormsTests.ClickIn(s, w, 40, 60)
+            Part008FormsTests.Keys(s, "F2", "ctrl+a")
+            s.Xdo("type c.txt")
+            Part008FormsTests.Keys(s, "Return")
+            Part008FormsTests.ClickIn(s, w, 585, 311)
+            Assert.True(Scratch.WaitFor(Function() File.Exists(Path.Combine(s.Home, "links", "c.txt")), 10000))
+            Assert.False(File.Exists(Path.Combine(s.Home, "links", "a.txt")))
+            Assert.True(File.Exists(Path.Combine(s.Home, "links", "b.txt")))
+        End Using
+    End Sub
+
+    ' A bookmark file for a.txt whose checksum line is wrong; "Lesezeichen verwalten" opened with it selected.
+    Private Shared Function ManageBookmarks(s As Scratch) As String
+        File.WriteAllText(Path.Combine(s.User, "a.txt.Bookmark"), Path.Combine(s.Home, "links", "a.txt") & vbCrLf & "0" & vbCrLf)
+        Part008FormsTests.Links(s, "a.txt")
+        Part008FormsTests.StartOC(s)
+        Part008FormsTests.Click(s, 50, 219)
+        Part008FormsTests.Keys(s, "alt+l")
+        ' The bookmark menu takes a click only on an item the mouse already rests on.
+        s.Xdo("mousemove 1000 138")
+        Threading.Thread.Sleep(1500)
+        Part008FormsTests.Click(s, 1000, 138)
+        Dim w As String = s.WaitWindow("^Lesezeichen verwalten$")
+        Assert.NotNull(w)
+        Part008FormsTests.ClickIn(s, w, 50, 30)
+        Return w
+    End Function
+
+    ' 008.228 List and delete bookmarks: the listed bookmark is deleted after the question (no checksum needed).
+    <Fact>
+    Public Sub Bookmark_Deleted()
+        Using s As New Scratch(True), e As New Part008FormsTests.Ender(s)
+            Dim w As String = ManageBookmarks(s)
+            Part008FormsTests.ClickIn(s, w, 306, 189)
+            Assert.NotNull(s.WaitWindow("^Lesezeichen entfernen$"))
+            Part008FormsTests.Keys(s, "Return")
+            Assert.True(Scratch.WaitFor(Function() Not File.Exists(Path.Combine(s.User, "a.txt.Bookmark")), 10000))
+        End Using
+    End Sub
+
+    ' 008.229 Rename bookmark: a bookmark whose checksum does not hold is called manipulated and not renamed.
+    <Fact>
+    Public Sub Bookmark_RenameRefusedWhenManipulated()
+        Using s As New Scratch(True), e As New Part008FormsTests.Ender(s)
+            Dim w As String = ManageBookmarks(s)
+            Part008FormsTests.ClickIn(s, w, 222, 189)
+            Assert.True(s.Shown("manipulieren", 10000))
+            Assert.Null(s.WaitWindow("^Lesezeichen umbenennen$", 2000))
+        End Using
+    End Sub
+
+End Class
