@@ -35,15 +35,20 @@ Public Class Part008FormsMoreTests
         End Using
     End Sub
 
-    ' Starts with a.txt and b.txt, selects both, F2, picks the rename mode whose option sits at height y, OK.
-    Private Shared Sub RenameSeveral(s As Scratch, y As Integer)
+    ' Starts with a.txt and b.txt, selects both, F2; returns the "Umbenennen" window.
+    Private Shared Function OpenRename(s As Scratch) As String
         Part008FormsTests.Links(s, "a.txt", "b.txt")
         Part008FormsTests.StartOC(s)
         Part008FormsTests.Click(s, 50, 219)
         Part008FormsTests.Keys(s, "ctrl+a", "F2")
         Dim w As String = s.WaitWindow("^Umbenennen$")
         Assert.NotNull(w)
-        Part008FormsTests.ClickIn(s, w, 20, y)
+        Return w
+    End Function
+
+    ' Opens "Umbenennen", picks the rename mode whose option sits at height y, OK.
+    Private Shared Sub RenameSeveral(s As Scratch, y As Integer)
+        Part008FormsTests.ClickIn(s, OpenRename(s), 20, y)
         Part008FormsTests.Keys(s, "Return")
     End Sub
 
@@ -169,6 +174,168 @@ Public Class Part008FormsMoreTests
             Part008FormsTests.ClickIn(s, w, 222, 189)
             Assert.True(s.Shown("manipulieren", 10000))
             Assert.Null(s.WaitWindow("^Lesezeichen umbenennen$", 2000))
+        End Using
+    End Sub
+
+    ' A JPEG of 8x8 pixels whose EXIF block names the camera maker "Testkamera".
+    Private Shared ReadOnly Jpeg As Byte() = Convert.FromBase64String("/9j/4QAtRXhpZgAASUkqAAgAAAABAA8BAgALAAAAGgAAAAAAAABUZXN0a2FtZXJhAP/gABBKRklGAAEBAAABAAEAAP/bAEMAEAsMDgwKEA4NDhIREBMYKBoYFhYYMSMlHSg6Mz08OTM4N0BIXE5ARFdFNzhQbVFXX2JnaGc+TXF5cGR4XGVnY//AAAsIAAgACAEBEQD/xAAUAAEAAAAAAAAAAAAAAAAAAAAH/8QAFBABAAAAAAAAAAAAAAAAAAAAAP/aAAgBAQAAPwBAf//Z")
+
+    ' Starts the store edition as Part008FormsTests.StartOC does (panes on links and rechts, trial over and noticed
+    ' today, or on day 3), with Mono also tracing the given methods, whose arguments then show in s.Output (s.Shown).
+    ' drive: in a private mount namespace with an ext2 image mounted on /e (a Fixed drive "/e"), pane 1 showing it.
+    Private Shared Sub StartTraced(s As Scratch, trace As String, Optional trial As Boolean = False, Optional drive As Boolean = False)
+        Dim bin As String = Part008MainTests.CopyBin(s)
+        Directory.CreateDirectory(Path.Combine(s.Home, "links"))
+        Directory.CreateDirectory(Path.Combine(s.Home, "rechts"))
+        s.SetSetting("Settings", "LastDirectory", If(drive, "/e/", Path.Combine(s.Home, "links")) & "\")
+        s.SetSetting("Settings", "LastDirectory0", Path.Combine(s.Home, "rechts") & "\")
+        If trial Then
+            s.SetSetting("Settings", "Day", "3")
+            s.SetSetting("Settings", "Last_Use", DateString)
+            s.SetSetting("Settings", "Main_Windows_no_Fading", "1")
+        End If
+        s.Start(Path.Combine(bin, "OCx64-x86.exe"), "", trace, If(drive, s.Drive(), Nothing))
+        Assert.NotNull(s.WaitWindow("^Operation Center \[64-Bit-Modus\]$", 60000))
+        Threading.Thread.Sleep(3000)
+    End Sub
+
+    ' Selects the pane's first row and clicks the point until the top-level window shows; returns it. The preview
+    ' and task links follow the selection with a delay, so a click may come too early; it is repeated only after a
+    ' long wait, since a second Show of a shown preview leaves it without the keyboard.
+    Private Shared Function ClickUntil(s As Scratch, x As Integer, y As Integer, pattern As String) As String
+        Dim w As String = ""
+        Scratch.WaitFor(Function()
+                            Part008FormsTests.Click(s, 50, 219)
+                            Threading.Thread.Sleep(1500)
+                            Part008FormsTests.Click(s, x, y)
+                            Scratch.WaitFor(Function()
+                                                w = s.Xdo("search --onlyvisible --maxdepth 1 --name """ & pattern & """")
+                                                Return w <> ""
+                                            End Function, 10000)
+                            Return w <> ""
+                        End Function, 40000)
+        Assert.NotEqual("", w)
+        Return w
+    End Function
+
+    ' 008.202 Recursive search: turning the apps bar on searches the Start Menu folders for *.lnk into ~apps.tmp.
+    ' Under Mono the code's user Start Menu (the folder above Documents + "AppData\...") is the relative
+    ' "AppData\Roaming\Microsoft\Windows\Start Menu\" in the working folder (HOME): Directory.Exists and the hit's
+    ' FileExists take that name literally, while DirectoryInfo.GetFiles walks its "\" as folders; so both are laid out.
+    <Fact>
+    Public Sub RecursiveSearch_StartMenuLinksIntoAppsList()
+        Using s As New Scratch(True), e As New Part008FormsTests.Ender(s)
+            Dim m As String = "AppData\Roaming\Microsoft\Windows\Start Menu\"
+            Dim folders As String = Path.Combine(s.Home, "AppData", "Roaming", "Microsoft", "Windows", "Start Menu")
+            Directory.CreateDirectory(s.Home & "/" & m)
+            Directory.CreateDirectory(folders)
+            For Each n As String In {"Rechner.lnk", "Notiz.txt"}
+                File.WriteAllText(Path.Combine(folders, n), n)
+                File.WriteAllText(s.Home & "/" & m & n, n)
+            Next
+            s.SetSetting("Settings", "Left_Bar", "1")
+            Part008FormsTests.StartOC(s)
+            Dim apps As String = Path.Combine(s.User, "~apps.tmp")
+            Assert.True(Scratch.WaitFor(Function() File.Exists(apps) AndAlso File.ReadAllText(apps) = m & "Rechner.lnk" & vbCrLf, 20000))
+        End Using
+    End Sub
+
+    ' 008.206 EXIF data: the task link of a selected JPEG lists its camera maker. libgdiplus takes "\" literally, so
+    ' Image.FromFile of the pane's "<HOME>/links\foto.jpg" opens a file of that name beside the folder.
+    <Fact>
+    Public Sub Exif_TaskLinkListsTheCameraMaker()
+        Using s As New Scratch(True), e As New Part008FormsTests.Ender(s)
+            Directory.CreateDirectory(Path.Combine(s.Home, "links"))
+            File.WriteAllBytes(Path.Combine(s.Home, "links", "foto.jpg"), Jpeg)
+            File.WriteAllBytes(s.Home & "/links\foto.jpg", Jpeg)
+            StartTraced(s, "M:System.Windows.Forms.ListControl:GetItemText")
+            ClickUntil(s, 1160, 614, "^EXIF-Daten$")
+            Assert.True(s.Shown("Kamerahersteller: Testkamera", 10000))
+        End Using
+    End Sub
+
+    ' 008.207 WAV preview: a click on the wave picture plays the selected file (ALSA's null device here) in the
+    ' preview window; Esc closes it and stops the sound.
+    <Fact>
+    Public Sub WavPreview_PlaysAndStopsOnEsc()
+        Using s As New Scratch(True), e As New Part008FormsTests.Ender(s)
+            Directory.CreateDirectory(Path.Combine(s.Home, "links"))
+            ' 10 s of silence, 8 kHz mono 8 bit.
+            Dim header As Byte() = Convert.FromBase64String("UklGRqQ4AQBXQVZFZm10IBAAAAABAAEAQB8AAEAfAAABAAgAZGF0YYA4AQA=")
+            File.WriteAllBytes(Path.Combine(s.Home, "links", "ton.wav"), header.Concat(Enumerable.Repeat(CByte(128), 80000)).ToArray())
+            StartTraced(s, "M:System.Media.SoundPlayer:Play,M:System.Media.SoundPlayer:Stop")
+            ClickUntil(s, 1181, 352, "^Vorschau$")
+            Assert.True(s.Shown("LEAVE: System.Media.SoundPlayer:Play", 10000))
+            Part008FormsTests.Keys(s, "Escape")
+            Assert.True(Scratch.WaitFor(Function() s.Xdo("search --onlyvisible --maxdepth 1 --name ""^Vorschau$""") = "", 10000))
+            Assert.True(s.Shown("LEAVE: System.Media.SoundPlayer:Stop", 10000))
+        End Using
+    End Sub
+
+    ' 008.221 Individual order: with a base name, the order dialog numbers the files in the pane's order; b.txt
+    ' moved up (Button3) becomes number 1.
+    <Fact>
+    Public Sub MultiRename_IndividualOrder()
+        Using s As New Scratch(True), e As New Part008FormsTests.Ender(s)
+            Dim w As String = OpenRename(s)
+            Part008FormsTests.ClickIn(s, w, 134, 66)
+            s.Xdo("type Foto")
+            Part008FormsTests.ClickIn(s, w, 40, 110)
+            Dim o As String = s.WaitWindow("^Individuelle Reihenfolge festlegen$")
+            Assert.NotNull(o)
+            Part008FormsTests.ClickIn(s, o, 40, 78)
+            Part008FormsTests.ClickIn(s, o, 52, 311)
+            Part008FormsTests.ClickIn(s, o, 585, 311)
+            Dim f As String = Path.Combine(s.Home, "links", "Foto (1).txt")
+            Assert.True(Scratch.WaitFor(Function() File.Exists(f), 10000))
+            Assert.Equal("b.txt", File.ReadAllText(f))
+        End Using
+    End Sub
+
+    ' 008.226 View a file from a USB device: a picture picked in the dialog opens in the viewer (Form1.Betrachten),
+    ' any other file in OCEdit's view mode. (Mono lists "/" only, so no drive matches the picked path's "/t" and the
+    ' USB check does not apply.)
+    <Fact>
+    Public Sub UsbView_PictureInTheViewerTextInOCEdit()
+        Using s As New Scratch(True), e As New Part008FormsTests.Ender(s)
+            Part008FormsTests.Links(s, "a.txt")
+            File.WriteAllBytes(Path.Combine(s.Home, "links", "bild.jpg"), Jpeg)
+            Part008FormsTests.StartOC(s)
+            Part008FormsTests.Menu(s, 421, 203)
+            Assert.NotNull(s.WaitWindow("USB-Ger"))
+            Dim w As String = s.Xdo("search --onlyvisible --maxdepth 1 --name ""USB-Ger""")
+            For Each n As String In {"bild.jpg", "a.txt"}
+                Part008FormsTests.ClickIn(s, w, 40, 140)
+                Assert.NotNull(s.WaitWindow("^Datei betrachten$"))
+                Threading.Thread.Sleep(1000)
+                s.Xdo("type " & Path.Combine(s.Home, "links", n))
+                Part008FormsTests.Keys(s, "Return")
+                If n = "bild.jpg" Then
+                    Assert.NotNull(s.WaitWindow("^bild.jpg - Betrachten$"))
+                    Part008FormsTests.Keys(s, "Escape")
+                    Assert.True(Scratch.WaitFor(Function() s.Xdo("search --onlyvisible --name ""^bild.jpg - Betrachten$""") = "", 10000))
+                End If
+            Next
+            Assert.True(s.Shown("OCEdit.exe"" " & Path.Combine(s.Home, "links", "a.txt") & "/v", 10000))
+        End Using
+    End Sub
+
+    ' 008.223 Label a volume, store edition: a drive that refuses the label (Mono cannot set one) gets the message;
+    ' the elevated helper OCx64-x86-A.exe is asked only for C: and without is_ws (Form38.vb:41-44).
+    <Fact>
+    Public Sub LabelVolume_RefusedLabelIsReported()
+        Using s As New Scratch(True), e As New Part008FormsTests.Ender(s)
+            StartTraced(s, "", True, True)
+            Part008FormsTests.CloseTrialNotice(s)
+            Part008FormsTests.Menu(s, 263, 125)
+            Dim w As String = s.WaitWindow("^Laufwerk benennen$")
+            Assert.NotNull(w)
+            Part008FormsTests.ClickIn(s, w, 100, 130)
+            Part008FormsTests.Keys(s, "ctrl+a")
+            s.Xdo("type Daten")
+            Part008FormsTests.ClickIn(s, w, 278, 22)
+            Assert.True(s.Shown("Die Laufwerksbezeichnung konnte nicht zugewiesen werden", 10000))
+            Assert.DoesNotContain("OCx64-x86-A.exe", s.WindowsPrograms())
         End Using
     End Sub
 

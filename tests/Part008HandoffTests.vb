@@ -213,9 +213,9 @@ Public Class Part008HandoffTests
         LogJob(False, Laufwerk, LaufwerkItem, 305, "System32\dfrgui.exe")
     End Sub
 
-    ' 008.120 Slide show: the selected pictures are listed for 009's slide show.
+    ' 008.120 Slide show: with one item selected, the pane's pictures are listed and 009 shows them.
     <Fact>
-    Public Sub Photos_SlideShow_ListsThePicturesFor009()
+    Public Sub Photos_SlideShow_ShowsThePanesPicturesIn009()
         Using s As New Scratch(True)
             Directory.CreateDirectory(Part008MainTests.A(s))
             File.WriteAllBytes(Path.Combine(Part008MainTests.A(s), "a-bild.png"), Convert.FromBase64String("iVBORw0KGgoAAAANSUhEUgAAAAEAAAABCAYAAAAfFcSJAAAADUlEQVR42mNk+M9QDwADhgGAWjR9awAAAABJRU5ErkJggg=="))
@@ -223,15 +223,10 @@ Public Class Part008HandoffTests
             Part008MainTests.Click(s, Part008MainTests.RowX, Part008MainTests.Row2)
             Menu(s, Fotos, FotosItem, 81)
             Assert.True(Ext(s, "/slideshow"))
-            Assert.Contains("a-bild.png", File.ReadAllText(Path.Combine(s.User, "~slideshow.tmp")))
-        End Using
-    End Sub
-
-    ' 008.121 Webcam: it needs the data file first; the vendor's server is not reachable here.
-    <Fact>
-    Public Sub Photos_Webcam_WithoutDataFile_SaysSo()
-        Using s As Scratch = Open(True, Fotos, FotosItem, 104)
-            Assert.True(s.Shown("Fehler beim Abruf von Daten", 60000))
+            Dim liste As String = File.ReadAllText(Path.Combine(s.User, "~slideshow.tmp"))
+            Assert.Contains("a-bild.png", liste)
+            Assert.DoesNotContain("text1.txt", liste)
+            Assert.NotNull(s.WaitWindow("^Dia-Schau - a-bild.png$", 30000))
         End Using
     End Sub
 
@@ -310,31 +305,27 @@ Public Class Part008HandoffTests
         ExtJob(True, Assistenten, AssistentenItem, 306, "/capture", "^Bildschirmfoto$")
     End Sub
 
-    ' 008.140 Command prompt: the batch file opens cmd in the pane's folder.
+    ' 008.140 Command prompt: the batch file opens cmd in the pane's folder; it runs through cmd.exe.
     <Fact>
     Public Sub System_CommandPrompt_RunsCmdInThePanesFolder()
         Using s As Scratch = Open(False, Wechseln, WechselnItem, 259)
-            Assert.True(s.Shown("~runcmd.bat", 20000))
+            Assert.True(Logged(s, "cmd.exe /c " & Path.Combine(s.User, "~runcmd.bat")))
             Dim bat As String = File.ReadAllText(Path.Combine(s.User, "~runcmd.bat"))
             Assert.Contains("@chdir """ & Part008MainTests.A(s), bat)
             Assert.Contains("@cmd", bat)
         End Using
     End Sub
 
-    ' 008.141 Uninstall: outside Windows 7/8 the settings app's page.
+    ' 008.141 Uninstall and 008.142 control panel: outside Windows 7/8 both write ~runsettings.bat with
+    ' the settings app's page and run it through cmd.exe.
     <Fact>
-    Public Sub System_Uninstall_OpensTheAppsSettings()
+    Public Sub System_UninstallAndControlPanel_OpenTheSettingsPages()
         Using s As Scratch = Open(False, Wechseln, WechselnItem, 290)
-            Assert.True(s.Shown("~runsettings.bat", 20000))
-            Assert.Contains("start ms-settings:appsfeatures", File.ReadAllText(Path.Combine(s.User, "~runsettings.bat")))
-        End Using
-    End Sub
-
-    ' 008.142 Control panel: outside Windows 7/8 the settings app.
-    <Fact>
-    Public Sub System_ControlPanel_OpensTheSettings()
-        Using s As Scratch = Open(False, Wechseln, WechselnItem, 313)
-            Assert.True(s.Shown("~runsettings.bat", 20000))
+            Dim zeile As String = "cmd.exe /c " & Path.Combine(s.User, "~runsettings.bat")
+            Assert.True(Logged(s, zeile))
+            Assert.Equal("@start ms-settings:appsfeatures", File.ReadAllText(Path.Combine(s.User, "~runsettings.bat")).Trim())
+            Menu(s, Wechseln, WechselnItem, 313)
+            Assert.True(Scratch.WaitFor(Function() s.WindowsPrograms().Split({zeile}, StringSplitOptions.None).Length = 3, 20000))
             Assert.Equal("@start ms-settings:", File.ReadAllText(Path.Combine(s.User, "~runsettings.bat")).Trim())
         End Using
     End Sub

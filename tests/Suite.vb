@@ -55,8 +55,12 @@ Public Class Scratch
     End Function
 
     ' Starts bin/exe under Mono with this HOME and display; Dispose ends what still runs with this HOME.
-    Public Function Start(exe As String, Optional args As String = "") As Process
-        Dim psi As New ProcessStartInfo("mono", "--trace=M:System.Windows.Forms.MessageBox:Show,M:Microsoft.VisualBasic.Interaction:Shell """ & Path.Combine(BinDir, exe) & """ " & args)
+    ' trace adds methods to Mono's trace; drive (an image of Drive) is mounted at /e in the program's own mount
+    ' namespace, where Mono lists it as a second drive "/e" beside "/".
+    Public Function Start(exe As String, Optional args As String = "", Optional trace As String = "", Optional drive As String = Nothing) As Process
+        Dim cmd As String = "--trace=M:System.Windows.Forms.MessageBox:Show,M:Microsoft.VisualBasic.Interaction:Shell" & If(trace = "", "", "," & trace) & " """ & Path.Combine(BinDir, exe) & """ " & args
+        Dim psi As New ProcessStartInfo("mono", cmd)
+        If drive IsNot Nothing Then psi = New ProcessStartInfo("unshare", "-m sh -c 'mkdir -p /e && mount -o loop ""$0"" /e && exec mono ""$@""' """ & drive & """ " & cmd)
         psi.UseShellExecute = False
         psi.WorkingDirectory = Home
         psi.RedirectStandardOutput = True
@@ -72,6 +76,15 @@ Public Class Scratch
         p.BeginOutputReadLine()
         p.BeginErrorReadLine()
         Return p
+    End Function
+
+    ' A small ext2 image in the scratch HOME holding a copy of the folder from (empty without it), for Start's drive.
+    Public Function Drive(Optional from As String = Nothing) As String
+        Dim img As String = Path.Combine(Home, "drive.img")
+        Using mk As Process = Process.Start(New ProcessStartInfo("sh", "-c 'truncate -s 8M ""$0"" && mkfs.ext2 -q ${1:+-d ""$1""} ""$0""' """ & img & """ """ & from & """") With {.UseShellExecute = False})
+            If Not mk.WaitForExit(60000) OrElse mk.ExitCode <> 0 Then Throw New IOException("mkfs.ext2 failed")
+        End Using
+        Return img
     End Function
 
     Private Sub Collect(sender As Object, e As DataReceivedEventArgs)

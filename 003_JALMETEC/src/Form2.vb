@@ -57,7 +57,9 @@ Public Class Form2
 
         If wentThruOK = 1 Then Exit Sub
 
-        Application.Exit()
+        ' Mono's Application.Exit raises this event again from here without end, and its quit message can get lost,
+        ' which left the process running without a window; End quits at once.
+        End
     End Sub
 
     Private Sub Form2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
