@@ -5,7 +5,7 @@
 Friend Class Part007Schnellzugriff
     Implements IDisposable
 
-    Public ReadOnly S As New Scratch(True)
+    Public ReadOnly S As New Scratch(True, True)
     Public Fenster As String
     Private http As System.Net.HttpListener
 
@@ -192,8 +192,8 @@ End Class
 
 Public Class Part007OverlayTests
     ' 007.5: a text file changed after the start is listed under the recent documents and opens with a click. The watch
-    ' covers the parent of HOME, where other tests write too, so the entries are tried one by one (chosen with the keys,
-    ' opened with a click beside the list).
+    ' covers the folder above HOME (its own here), where the program writes too, so the entries are tried one by one
+    ' (chosen with the keys, opened with a click beside the list).
     <Fact>
     Public Sub RecentDocumentsListAChangedFileThatOpensOnClick()
         Using q As New Part007Schnellzugriff()

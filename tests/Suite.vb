@@ -11,8 +11,9 @@ Public Class Scratch
     Public ReadOnly Output As New Text.StringBuilder()
     Private ReadOnly xvfb As Process
 
-    Public Sub New(Optional ownDisplay As Boolean = False)
-        Home = Path.Combine(Path.GetTempPath(), "ocx-" & Guid.NewGuid().ToString("N"))
+    ' inOwnFolder: HOME lies in a folder of its own (007 watches the folder above the documents, i.e. above HOME).
+    Public Sub New(Optional ownDisplay As Boolean = False, Optional inOwnFolder As Boolean = False)
+        Home = Path.Combine(Path.GetTempPath(), "ocx-" & Guid.NewGuid().ToString("N"), If(inOwnFolder, "home", ""))
         Directory.CreateDirectory(Path.Combine(User, "ZIP"))
         ' Mono's SoundPlayer waits for ever without a sound device: the scratch HOME gets ALSA's null device.
         File.WriteAllText(Path.Combine(Home, ".asoundrc"), "pcm.!default { type null }" & vbLf)
@@ -166,7 +167,7 @@ Public Class Scratch
         Catch
         End Try
         Try
-            Directory.Delete(Home, True)
+            Directory.Delete(If(Path.GetFileName(Home) = "home", Path.GetDirectoryName(Home), Home), True)
         Catch
         End Try
     End Sub
