@@ -110,7 +110,7 @@ Public Class Part005BrowseTests
             f.Open()
             f.Opt(Part005Photo.Dia)
             ' Every jpg/png shown asks for its orientation: the show has moved on to the third picture.
-            Assert.True(Scratch.WaitFor(Function() f.S.Output.ToString().Split({"/chkorientation"}, StringSplitOptions.None).Length > 3, 40000))
+            Assert.True(Scratch.WaitFor(Function() f.Ausgabe().Split({"/chkorientation"}, StringSplitOptions.None).Length > 3, 40000))
         End Using
     End Sub
 

@@ -1,5 +1,4 @@
 ' 005 OCPhoto: search (twice in one run), memory-card import, web page import, image from a URL, batch conversion.
-<Collection("Part005 imports")>
 Public Class Part005ImportTests
     <Fact>
     Public Sub Search_005_11()
@@ -28,7 +27,7 @@ Public Class Part005ImportTests
             File.Copy(f.Datei("c.gif"), Path.Combine(karte, "IMG_2.gif"))
             f.Open()
             f.Opt(Part005Photo.Importieren)
-            f.ClickIn(f.S.WaitWindow("^Fotos importieren$"), 60, 53)
+            f.Press("^Von einer Speicherkarte$")
             Assert.True(f.Sees("^Von einer Speicherkarte importieren$"))
             f.Type(karte)
             f.Press("^Importieren$")
@@ -36,32 +35,30 @@ Public Class Part005ImportTests
         End Using
     End Sub
 
-    <Fact(Skip:="005.13 works by hand, but this test's clicks miss the page list under a loaded Xvfb")>
+    <Fact>
     Public Sub WebPageImport_005_13()
         Using f As New Part005Photo
             Dim site As String = Path.Combine(f.S.Home, "site")
             Directory.CreateDirectory(site)
             File.Copy(f.Datei("a1.jpg"), Path.Combine(site, "bild.jpg"))
-            File.WriteAllText(Path.Combine(site, "index.html"), "<html><body><img src=""bild.jpg""></body></html>")
+            File.Copy(f.Datei("c.gif"), Path.Combine(site, "anders.gif"))
             Dim url As String = f.Web(site)
+            ' The first picture is on another host name (the same server): not listed, so bild.jpg gets number 00001.
+            File.WriteAllText(Path.Combine(site, "index.html"), "<html><body><img src=""" & url.Replace("127.0.0.1", "localhost") & "anders.gif""><img src=""bild.jpg""></body></html>")
             Dim ziel As String = Path.Combine(f.S.Home, "ziel")
             Directory.CreateDirectory(ziel)
             f.S.SetSetting("Settings", "Importieren_Pfad", ziel & "\")
             f.Open()
             f.Opt(Part005Photo.Importieren)
-            Dim w1 As String = f.S.WaitWindow("^Fotos importieren$")
-            f.ClickIn(w1, 60, 76)
-            Dim w2 As String = f.S.WaitWindow("^Fotos von einer Webseite importieren$")
-            Assert.NotNull(w2)
-            f.S.Xdo("windowfocus " & w2)
-            f.ClickIn(w2, 100, 37)
+            f.Press("^Von einer Webseite$")
+            Assert.NotNull(f.Dialog("^Fotos von einer Webseite importieren$"))
+            ' The address field has the focus; Return reads the page (Einlesen), which lists its photo checked. The
+            ' program takes the click on Ok only after that, as it handles keys and clicks in the order they came.
             f.Type(url & "index.html")
-            f.ClickIn(w2, 420, 38)
-            Threading.Thread.Sleep(8000)
-            f.ClickIn(w2, 55, 287)
-            f.ClickIn(w2, 628, 407)
-            ' OK keeps target folder and prefix, then Form12 downloads the checked photos.
-            Assert.True(Scratch.WaitFor(Function() f.S.GetSetting("Settings", "Importieren_Bezeichnung") = "Importiert_", 30000))
+            f.Keys("Return")
+            f.Press("^Ok$")
+            Assert.True(Scratch.WaitFor(Function() File.Exists(Path.Combine(ziel, "Importiert_00001.jpg")), 60000))
+            Assert.Equal("Importiert_", f.S.GetSetting("Settings", "Importieren_Bezeichnung"))
         End Using
     End Sub
 
@@ -74,12 +71,12 @@ Public Class Part005ImportTests
             Dim url As String = f.Web(web)
             f.Open()
             f.Opt(Part005Photo.Importieren)
-            Dim w1 As String = f.S.WaitWindow("^Fotos importieren$")
-            f.ClickIn(w1, 60, 99)
-            Assert.True(f.Sees("^Einzelnes Foto von einer URL$"))
+            f.Press("^Einzelnes Foto von einer URL$")
+            ' The dialog's title is the link's text: only the top-level window is the dialog.
+            Assert.NotNull(f.Dialog("^Einzelnes Foto von einer URL$"))
             f.Type(url & "foto.gif")
-            f.Press("^Importieren$")
-            Assert.True(Scratch.WaitFor(Function() File.Exists(f.Datei("foto.gif")), 20000))
+            f.Keys("Return")
+            Assert.True(Scratch.WaitFor(Function() File.Exists(f.Datei("foto.gif")), 60000))
         End Using
     End Sub
 
@@ -98,8 +95,3 @@ Public Class Part005ImportTests
     End Sub
 End Class
 
-' The imports download from a local web server; under the load of the other tests running at the same time they
-' miss their time-outs, so they run on their own.
-<CollectionDefinition("Part005 imports", DisableParallelization:=True)>
-Public Class Part005ImportsCollection
-End Class

@@ -28,13 +28,21 @@ Public Class Part005Photo
     ' Starts OCPhoto.exe on a folder (default: the pictures) and waits for its window.
     Public Function Open(Optional ordner As String = Nothing, Optional title As String = "Fotoverwaltung") As String
         P = S.Start("OCPhoto.exe", If(ordner, Pics))
-        W = S.WaitWindow(title, 60000)
-        Assert.NotNull(W)
+        ' Under load the start can take long; a program that ended instead shows its last output.
+        W = S.WaitWindow(title, 120000)
+        If W Is Nothing Then Assert.True(False, "display " & S.Display & " (" & S.Xdo("getdisplaygeometry") & "): " & If(P.HasExited, "OCPhoto ended: " & Strings.Right(Ausgabe(), 1500), "no window in 120 s"))
         S.Xdo("windowmove " & W & " 0 0")
         Threading.Thread.Sleep(1500)
         S.Xdo("windowfocus " & W)
         Click(1200, 700)
         Return W
+    End Function
+
+    ' What the program printed so far, read under the lock that the output handlers take while they append.
+    Public Function Ausgabe() As String
+        SyncLock S.Output
+            Return S.Output.ToString()
+        End SyncLock
     End Function
 
     Public Sub Click(x As Integer, y As Integer, Optional button As Integer = 1)
@@ -48,9 +56,10 @@ Public Class Part005Photo
         Threading.Thread.Sleep(700)
     End Sub
 
-    ' Presses a button of a dialog or message box by its text (pattern), e.g. "^(Yes|Ja)$".
+    ' Presses a button or link of a dialog or message box by its text (pattern), e.g. "^(Yes|Ja)$", in the window
+    ' that Mono gives each control.
     Public Sub Press(pattern As String)
-        Dim b As String = S.WaitWindow(pattern, 15000)
+        Dim b As String = S.WaitWindow(pattern, 30000)
         Assert.NotNull(b)
         ClickIn(b, 10, 8)
         S.Xdo("windowfocus " & W)
@@ -65,11 +74,23 @@ Public Class Part005Photo
     ' An entry of the Optionen panel, by its y.
     Public Sub Opt(y As Integer)
         Click(67, 20)
-        ' The panel's strip takes the first click only once the pointer has rested on it.
+        ' The panel's strip takes a click only once the pointer has moved onto it, so the move waits until it shows.
+        Assert.NotNull(S.WaitWindow("^ToolStrip1$", 30000))
         S.Xdo("mousemove 100 " & y)
         Threading.Thread.Sleep(500)
         Click(100, y)
     End Sub
+
+    ' The window of a form (top level, so not a control with the same text) whose title matches; it gets the keyboard.
+    Public Function Dialog(pattern As String, Optional ms As Integer = 60000) As String
+        Dim id As String = Nothing
+        Scratch.WaitFor(Function()
+                            id = S.Xdo("search --maxdepth 1 --onlyvisible --name """ & pattern & """").Split({CChar(vbLf)}, StringSplitOptions.RemoveEmptyEntries).LastOrDefault()
+                            Return id IsNot Nothing
+                        End Function, ms)
+        If id IsNot Nothing Then S.Xdo("windowfocus " & id)
+        Return id
+    End Function
 
     Public Sub Keys(ParamArray k As String())
         For Each key As String In k
@@ -103,10 +124,10 @@ Public Class Part005Photo
         l.Start()
         Dim port As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port
         l.Stop()
-        Dim psi As New ProcessStartInfo("python3", "-m http.server " & port & " --bind 127.0.0.1 --directory """ & ordner & """")
+        ' Its log goes to /dev/null: a pipe to this process would close once the Process object is collected, and the
+        ' server then drops every request it logs (the program saw "ReceiveFailure" and could not download).
+        Dim psi As New ProcessStartInfo("sh", "-c ""exec python3 -m http.server " & port & " --bind 127.0.0.1 --directory '" & ordner & "' >/dev/null 2>&1""")
         psi.UseShellExecute = False
-        psi.RedirectStandardError = True
-        psi.RedirectStandardOutput = True
         psi.EnvironmentVariables("HOME") = S.Home
         Process.Start(psi)
         ' Ready once it answers a page request.

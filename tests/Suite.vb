@@ -163,7 +163,9 @@ Public Class Scratch
             End Try
         Next
         Try
-            If xvfb IsNot Nothing Then xvfb.Kill()
+            ' TERM, so that Xvfb removes its lock and socket.
+            If xvfb IsNot Nothing Then Process.Start("kill", xvfb.Id.ToString()).WaitForExit(5000)
+            If xvfb IsNot Nothing AndAlso Not xvfb.WaitForExit(5000) Then xvfb.Kill()
         Catch
         End Try
         Try
