@@ -1,4 +1,4 @@
-' Navigation and extension jobs of the main program (008.13, 008.14, 008.62, 008.63, 008.121), driven like a user
+' Navigation and extension jobs of the main program (008.10, 008.13, 008.14, 008.62, 008.63, 008.121), driven like a user
 ' on a private display through the store edition's start of Part008MainTests (scratch copy of bin/ with is_ws).
 ' The drive jobs run in a private mount namespace with a small ext2 image mounted at /e, which Mono lists as a
 ' second drive "/e" (label "/e [/e]"); its root holds lost+found, Ordner\Tief and w1-w3.txt.
@@ -76,7 +76,7 @@ Public Class Part008NavTests
     <Fact>
     Public Sub Webcam_ShowsTheWorldMapOfThisMonth()
         Using s As New Scratch(True)
-            File.WriteAllBytes(Path.Combine(s.User, "Worldmap"), Convert.FromBase64String("R0lGODlhAQABAIAAAAAAAP///yH5BAEAAAAALAAAAAABAAEAAAIBRAA7"))
+            File.WriteAllBytes(Path.Combine(s.User, "Worldmap"), Gif)
             s.SetSetting("Temporary", "Update_Worldmap", Now.Month.ToString())
             Part008MainTests.StartOC(s, True)
             s.SetSetting("Settings", "Longer_Timeout", "9")
@@ -90,6 +90,69 @@ Public Class Part008NavTests
             Assert.NotNull(s.WaitWindow("^Webcam betrachten$", 15000))
             Assert.False(File.Exists(Path.Combine(s.User, "~OCx64-x86.data")))
             Assert.Equal(Now.Month.ToString(), s.GetSetting("Temporary", "Update_Worldmap"))
+        End Using
+    End Sub
+
+    ' A 1x1 GIF, the world map.
+    Private Shared ReadOnly Gif As Byte() = Convert.FromBase64String("R0lGODlhAQABAIAAAAAAAP///yH5BAEAAAAALAAAAAABAAEAAAIBRAA7")
+
+    ' Serves HOME/www with the world map as worldmap_v17.gif and points Settings\Data_File_URL at its OC64_data_file.
+    Private Shared Function DataServer(s As Scratch) As String
+        Directory.CreateDirectory(Path.Combine(s.Home, "www"))
+        File.WriteAllBytes(Path.Combine(s.Home, "www", "worldmap_v17.gif"), Gif)
+        Dim web As String = s.Web(Path.Combine(s.Home, "www"))
+        s.SetSetting("Settings", "Data_File_URL", web & "OC64_data_file")
+        Return web
+    End Function
+
+    ' The data file as getDataFile reads it: header, update line, #s.. flags, date, two unused lines, INFO:, the world
+    ' map's address, lines up to the third "#", packer0 and packer1.
+    Private Shared Sub DataFile(s As Scratch, web As String, kopf As String, update As String)
+        File.WriteAllText(Path.Combine(s.Home, "www", "OC64_data_file"), String.Join(vbCrLf, kopf, update, "#s01 #s03", "Stand 14.12.2026", "-", "-", "INFO:Neuigkeit|News", web & "worldmap_v12.gif", "#", "#", "#", "packer-a", "packer-b") & vbCrLf)
+    End Sub
+
+    ' 008.10 + 008.121 Webcam without a world map (in the trial): the data file comes from Settings\Data_File_URL.
+    ' One whose first line is wrong gives the error; the right one stores s01/s03 (s02 and s04 go), Curr_Info and
+    ' packer0/1, and the world map from the address on its 8th line (v12 asked for as v17), and Form34 opens.
+    <Fact>
+    Public Sub Webcam_FetchesTheDataFileAndTheWorldMap()
+        Using s As New Scratch(True)
+            Dim web As String = DataServer(s)
+            DataFile(s, web, "#Operation Center x64 Platform - Daten", "-")
+            s.SetSetting("Temporary", "s02", "1")
+            Part008MainTests.StartOC(s, True)
+            Click(s, 336, 53)
+            Click(s, 427, 102)
+            Assert.True(s.Shown("Fehler beim Abruf von Daten.", 30000))
+            Keys(s, "Return")
+            Assert.False(File.Exists(Path.Combine(s.User, "Worldmap")))
+            DataFile(s, web, "#Operation Center x64 Platform - Data File", "-")
+            Click(s, 336, 53)
+            Click(s, 427, 102)
+            Assert.NotNull(s.WaitWindow("^Webcam betrachten$", 30000))
+            Assert.Equal(Gif, File.ReadAllBytes(Path.Combine(s.User, "Worldmap")))
+            Assert.Equal(Now.Month.ToString(), s.GetSetting("Temporary", "Update_Worldmap"))
+            Assert.Equal({"1", Nothing, "1", Nothing}, {"s01", "s02", "s03", "s04"}.Select(Function(k) s.GetSetting("Temporary", k)))
+            Assert.Equal("Neuigkeit|News", s.GetSetting("Temporary", "Curr_Info"))
+            Assert.Equal({"packer-a", "packer-b"}, {"packer0", "packer1"}.Select(Function(k) s.GetSetting("Temporary", k)))
+            Assert.False(File.Exists(Path.Combine(s.User, "~OCx64-x86.data")))
+        End Using
+    End Sub
+
+    ' 008.10 A data file that names an urgent update for every version: Urgent_v<Version> is set and the program
+    ' restarts through 009 (/restart) before it stores the rest or fetches the world map.
+    <Fact>
+    Public Sub Webcam_UrgentUpdateInTheDataFileRestarts()
+        Using s As New Scratch(True)
+            DataFile(s, DataServer(s), "#Operation Center x64 Platform - Data File", "URGENT_ALL")
+            Dim p As Process = Part008MainTests.StartOC(s, True)
+            Click(s, 336, 53)
+            Click(s, 427, 102)
+            Assert.True(s.Shown("OCx64-x86-Ext.exe"" /restart", 30000))
+            Assert.True(p.WaitForExit(30000))
+            Assert.Equal("1", s.GetSetting("Settings", "Urgent_v" & s.GetSetting("Boot", "Version")))
+            Assert.Null(s.GetSetting("Temporary", "Curr_Info"))
+            Assert.False(File.Exists(Path.Combine(s.User, "Worldmap")))
         End Using
     End Sub
 

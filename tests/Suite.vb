@@ -79,6 +79,34 @@ Public Class Scratch
         Return p
     End Function
 
+    ' A web server on 127.0.0.1 for a folder of this HOME; returns its address ending in "/".
+    Public Function Web(ordner As String) As String
+        ' A free port, so that tests running at the same time do not share one.
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        Dim port As Integer = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+        ' Its log goes to /dev/null: a pipe to this process would close once the Process object is collected, and the
+        ' server then drops every request it logs (the program saw "ReceiveFailure" and could not download).
+        Dim psi As New ProcessStartInfo("sh", "-c ""exec python3 -m http.server " & port & " --bind 127.0.0.1 --directory '" & ordner & "' >/dev/null 2>&1""")
+        psi.UseShellExecute = False
+        psi.EnvironmentVariables("HOME") = Home
+        Process.Start(psi)
+        ' Ready once it answers a page request.
+        Assert.True(WaitFor(Function()
+                                Try
+                                    Using c As New Net.WebClient()
+                                        c.Proxy = Nothing
+                                        c.DownloadString("http://127.0.0.1:" & port & "/")
+                                    End Using
+                                    Return True
+                                Catch
+                                    Return False
+                                End Try
+                            End Function, 30000))
+        Return "http://127.0.0.1:" & port & "/"
+    End Function
+
     ' A small ext2 image in the scratch HOME holding a copy of the folder from (empty without it), for Start's drive.
     Public Function Drive(Optional from As String = Nothing) As String
         Dim img As String = Path.Combine(Home, "drive.img")

@@ -18,7 +18,9 @@ Partial Public Class Form1
         Dim timeoutLimit As Integer = 5000
         If GetSetting("Operation Center x64 Platform", "Settings", "Longer_Timeout", 0) = 1 Then timeoutLimit = 10000
         If GetSetting("Operation Center x64 Platform", "Settings", "Longer_Timeout", 0) = 2 Then timeoutLimit = 20000
-        My.Computer.Network.DownloadFile("http://downloads.example/data/OC64_data_file", FileIO.SpecialDirectories.MyDocuments & "\Operation Center x64 Platform\User\~OCx64-x86.data", "", "", False, timeoutLimit, True)
+        ' Settings\Data_File_URL can point the download at another server, e.g. a local one for tests;
+        ' without it the vendor's address is used.
+        My.Computer.Network.DownloadFile(GetSetting("Operation Center x64 Platform", "Settings", "Data_File_URL", "http://downloads.example/data/OC64_data_file"), FileIO.SpecialDirectories.MyDocuments & "\Operation Center x64 Platform\User\~OCx64-x86.data", "", "", False, timeoutLimit, True)
         FileOpen(1, FileIO.SpecialDirectories.MyDocuments & "\Operation Center x64 Platform\User\~OCx64-x86.data", OpenMode.Input)
         datum = LineInput(1)
         If datum <> "#Operation Center x64 Platform - Data File" Then
