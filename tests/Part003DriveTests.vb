@@ -9,8 +9,7 @@ Public Class Part003DriveTests
             Directory.CreateDirectory(Path.Combine(src, "ordner"))
             File.WriteAllText(Path.Combine(src, "a.txt"), "a")
             File.WriteAllText(Path.Combine(src, "b.txt"), "b")
-            Dim img As String = f.S.Drive(src)
-            f.Mount = "mkdir -p /e && mount -o loop """ & img & """ /e"
+            f.Drive = f.S.Drive(src)
             Assert.True(f.Ready({}, {"s.txt"}), f.Names())
             Assert.True(f.Shown("^/e \[/e\]$"), f.Names())
             ' lost+found, ordner, a.txt, b.txt and no ".." at a drive root.

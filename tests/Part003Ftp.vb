@@ -11,8 +11,8 @@ Public Class Part003Ftp
     ' What the client printed; with TraceShell set before Start, Mono traces its Interaction.Shell calls with their arguments.
     Public ReadOnly Output As New Text.StringBuilder()
     Public TraceShell As Boolean
-    ' A shell command run first in a private mount namespace of the client (Part003DriveTests mounts a drive there).
-    Public Mount As String
+    ' An image of Scratch.Drive that the client sees as the drive /e (Part003DriveTests).
+    Public Drive As String
     Private ReadOnly helpers As New List(Of Process)
     Public App As Process
 
@@ -64,8 +64,7 @@ Public Class Part003Ftp
 
     ''' <summary>Starts JALMETEC.exe on the private display and waits for the login dialog.</summary>
     Public Sub Start(Optional args As String = "")
-        Dim psi As New ProcessStartInfo("mono", If(TraceShell, "--trace=M:Microsoft.VisualBasic.Interaction:Shell ", "") & """" & Path.Combine(Scratch.BinDir, "JALMETEC.exe") & """ " & args)
-        If Mount IsNot Nothing Then psi = New ProcessStartInfo("unshare", "-m sh -c '" & Mount & " && exec mono " & psi.Arguments & "'")
+        Dim psi As ProcessStartInfo = Scratch.Mono(If(TraceShell, "--trace=M:Microsoft.VisualBasic.Interaction:Shell ", "") & """" & Path.Combine(Scratch.BinDir, "JALMETEC.exe") & """ " & args, Drive)
         psi.UseShellExecute = False
         psi.WorkingDirectory = S.Home
         psi.EnvironmentVariables("HOME") = S.Home

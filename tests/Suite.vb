@@ -60,8 +60,7 @@ Public Class Scratch
     ' namespace, where Mono lists it as a second drive "/e" beside "/".
     Public Function Start(exe As String, Optional args As String = "", Optional trace As String = "", Optional drive As String = Nothing) As Process
         Dim cmd As String = "--trace=M:System.Windows.Forms.MessageBox:Show,M:Microsoft.VisualBasic.Interaction:Shell" & If(trace = "", "", "," & trace) & " """ & Path.Combine(BinDir, exe) & """ " & args
-        Dim psi As New ProcessStartInfo("mono", cmd)
-        If drive IsNot Nothing Then psi = New ProcessStartInfo("unshare", "-m sh -c 'mkdir -p /e && mount -o loop ""$0"" /e && exec mono ""$@""' """ & drive & """ " & cmd)
+        Dim psi As ProcessStartInfo = Mono(cmd, drive)
         psi.UseShellExecute = False
         psi.WorkingDirectory = Home
         psi.RedirectStandardOutput = True
@@ -105,6 +104,12 @@ Public Class Scratch
                                 End Try
                             End Function, 30000))
         Return "http://127.0.0.1:" & port & "/"
+    End Function
+
+    ' Mono with these arguments; with drive (an image of Drive) in a mount namespace of its own with the image at /e.
+    Public Shared Function Mono(args As String, drive As String) As ProcessStartInfo
+        If drive Is Nothing Then Return New ProcessStartInfo("mono", args)
+        Return New ProcessStartInfo("unshare", "-m sh -c 'mkdir -p /e && mount -o loop ""$0"" /e && exec mono ""$@""' """ & drive & """ " & args)
     End Function
 
     ' A small ext2 image in the scratch HOME holding a copy of the folder from (empty without it), for Start's drive.
