@@ -180,25 +180,6 @@ Public Class Part008FormsMoreTests
     ' A JPEG of 8x8 pixels whose EXIF block names the camera maker "Testkamera".
     Private Shared ReadOnly Jpeg As Byte() = Convert.FromBase64String("/9j/4QAtRXhpZgAASUkqAAgAAAABAA8BAgALAAAAGgAAAAAAAABUZXN0a2FtZXJhAP/gABBKRklGAAEBAAABAAEAAP/bAEMAEAsMDgwKEA4NDhIREBMYKBoYFhYYMSMlHSg6Mz08OTM4N0BIXE5ARFdFNzhQbVFXX2JnaGc+TXF5cGR4XGVnY//AAAsIAAgACAEBEQD/xAAUAAEAAAAAAAAAAAAAAAAAAAAH/8QAFBABAAAAAAAAAAAAAAAAAAAAAP/aAAgBAQAAPwBAf//Z")
 
-    ' Starts the store edition as Part008FormsTests.StartOC does (panes on links and rechts, trial over and noticed
-    ' today, or on day 3), with Mono also tracing the given methods, whose arguments then show in s.Output (s.Shown).
-    ' drive: in a private mount namespace with an ext2 image mounted on /e (a Fixed drive "/e"), pane 1 showing it.
-    Private Shared Sub StartTraced(s As Scratch, trace As String, Optional trial As Boolean = False, Optional drive As Boolean = False)
-        Dim bin As String = Part008MainTests.CopyBin(s)
-        Directory.CreateDirectory(Path.Combine(s.Home, "links"))
-        Directory.CreateDirectory(Path.Combine(s.Home, "rechts"))
-        s.SetSetting("Settings", "LastDirectory", If(drive, "/e/", Path.Combine(s.Home, "links")) & "\")
-        s.SetSetting("Settings", "LastDirectory0", Path.Combine(s.Home, "rechts") & "\")
-        If trial Then
-            s.SetSetting("Settings", "Day", "3")
-            s.SetSetting("Settings", "Last_Use", DateString)
-            s.SetSetting("Settings", "Main_Windows_no_Fading", "1")
-        End If
-        s.Start(Path.Combine(bin, "OCx64-x86.exe"), "", trace, If(drive, s.Drive(), Nothing))
-        Assert.NotNull(s.WaitWindow("^Operation Center \[64-Bit-Modus\]$", 60000))
-        Threading.Thread.Sleep(3000)
-    End Sub
-
     ' Selects the pane's first row and clicks the point until the top-level window shows; returns it. The preview
     ' and task links follow the selection with a delay, so a click may come too early; it is repeated only after a
     ' long wait, since a second Show of a shown preview leaves it without the keyboard.
@@ -248,7 +229,7 @@ Public Class Part008FormsMoreTests
             Directory.CreateDirectory(Path.Combine(s.Home, "links"))
             File.WriteAllBytes(Path.Combine(s.Home, "links", "foto.jpg"), Jpeg)
             File.WriteAllBytes(s.Home & "/links\foto.jpg", Jpeg)
-            StartTraced(s, "M:System.Windows.Forms.ListControl:GetItemText")
+            Part008FormsTests.StartOC(s, trace:="M:System.Windows.Forms.ListControl:GetItemText")
             ClickUntil(s, 1160, 614, "^EXIF-Daten$")
             Assert.True(s.Shown("Kamerahersteller: Testkamera", 10000))
         End Using
@@ -263,7 +244,7 @@ Public Class Part008FormsMoreTests
             ' 10 s of silence, 8 kHz mono 8 bit.
             Dim header As Byte() = Convert.FromBase64String("UklGRqQ4AQBXQVZFZm10IBAAAAABAAEAQB8AAEAfAAABAAgAZGF0YYA4AQA=")
             File.WriteAllBytes(Path.Combine(s.Home, "links", "ton.wav"), header.Concat(Enumerable.Repeat(CByte(128), 80000)).ToArray())
-            StartTraced(s, "M:System.Media.SoundPlayer:Play,M:System.Media.SoundPlayer:Stop")
+            Part008FormsTests.StartOC(s, trace:="M:System.Media.SoundPlayer:Play,M:System.Media.SoundPlayer:Stop")
             ClickUntil(s, 1181, 352, "^Vorschau$")
             Assert.True(s.Shown("LEAVE: System.Media.SoundPlayer:Play", 10000))
             Part008FormsTests.Keys(s, "Escape")
@@ -325,7 +306,7 @@ Public Class Part008FormsMoreTests
     <Fact>
     Public Sub LabelVolume_RefusedLabelIsReported()
         Using s As New Scratch(True), e As New Part008FormsTests.Ender(s)
-            StartTraced(s, "", True, True)
+            Part008FormsTests.StartOC(s, True, drive:=True)
             Part008FormsTests.CloseTrialNotice(s)
             Part008FormsTests.Menu(s, 263, 125)
             Dim w As String = s.WaitWindow("^Laufwerk benennen$")

@@ -20,17 +20,13 @@ Public Class Part008FormsTests
         Return fs
     End Function
 
-    Friend Shared Function StartOC(s As Scratch, Optional trial As Boolean = False, Optional lastUse As String = Nothing, Optional welcome As Boolean = False) As Process
-        Dim b As String = Path.Combine(s.Home, "bin")
-        Directory.CreateDirectory(b)
-        For Each f As String In Directory.GetFiles(Scratch.BinDir)
-            File.Copy(f, Path.Combine(b, Path.GetFileName(f)))
-        Next
-        File.WriteAllText(Path.Combine(b, "is_ws"), "")
+    ' trace: methods that Mono also traces into s.Output; drive: the image of Scratch.Drive at /e, shown in pane 1.
+    Friend Shared Function StartOC(s As Scratch, Optional trial As Boolean = False, Optional lastUse As String = Nothing, Optional welcome As Boolean = False, Optional trace As String = "", Optional drive As Boolean = False) As Process
+        Dim b As String = Part008MainTests.CopyBin(s)
         s.SetSetting("Settings", "Welcome_Window", If(welcome, "0", "1"))
         Directory.CreateDirectory(Path.Combine(s.Home, "links"))
         Directory.CreateDirectory(Path.Combine(s.Home, "rechts"))
-        s.SetSetting("Settings", "LastDirectory", Path.Combine(s.Home, "links") & "\")
+        s.SetSetting("Settings", "LastDirectory", If(drive, "/e/", Path.Combine(s.Home, "links")) & "\")
         s.SetSetting("Settings", "LastDirectory0", Path.Combine(s.Home, "rechts") & "\")
         If trial Then
             s.SetSetting("Settings", "Day", "3")
@@ -38,9 +34,8 @@ Public Class Part008FormsTests
             s.SetSetting("Settings", "Main_Windows_no_Fading", "1")
         Else
             s.SetSetting("Settings", "Day", "22")
-            s.SetSetting("Settings", "No_Buy_Window_Today", DateString)
         End If
-        Dim p As Process = s.Start(Path.Combine(b, "OCx64-x86.exe"))
+        Dim p As Process = s.Start(Path.Combine(b, "OCx64-x86.exe"), "", trace, If(drive, s.Drive(), Nothing))
         If welcome Then Return p
         Assert.NotNull(s.WaitWindow("^Operation Center \[64-Bit-Modus\]$", 60000))
         Threading.Thread.Sleep(3000)
