@@ -85,6 +85,14 @@ Public Class Part001Tests
             s.SetSetting("Settings", "ZIP_Pfad", bad)
             s.Start("OCCmpr.exe", "/test")
             Assert.True(s.Shown("Es wurden Fehler im Archiv festgestellt."), s.Output.ToString())
+
+            ' An archive cut to half its length does not open at all.
+            Dim cut As String = MakeZip(s, "cut.zip", "a.txt", "b.txt")
+            bytes = File.ReadAllBytes(cut)
+            File.WriteAllBytes(cut, bytes.Take(bytes.Length \ 2).ToArray())
+            s.SetSetting("Settings", "ZIP_Pfad", cut)
+            s.Start("OCCmpr.exe", "/test")
+            Assert.True(Scratch.WaitFor(Function() s.Output.ToString().Split({"Fehler im Archiv"}, StringSplitOptions.None).Length = 3), s.Output.ToString())
         End Using
     End Sub
 

@@ -47,15 +47,18 @@ Public Class Part002ProfTests
     <Fact>
     Public Sub J53_ReplaceLineBreaksWithText()
         Assert.Equal("a, b", Bar("a" & vbLf & "b", 281, ", "))
+        Assert.Equal("a, b, c", Bar("a" & vbCrLf & "b" & vbCrLf & "c", 281, ", "))
     End Sub
 
     <Fact>
     Public Sub J54_TextAtStartOfEveryLine()
         Assert.Equal("> a" & vbLf & "> b", Bar("a" & vbLf & "b", 308, "> "))
+        Assert.Equal("> a" & vbLf & "> b" & vbLf & "> c", Bar("a" & vbCrLf & "b" & vbCrLf & "c", 308, "> "))
     End Sub
 
     <Fact>
     Public Sub J55_TextAtEndOfEveryLine()
         Assert.Equal("a;" & vbLf & "b;", Bar("a" & vbLf & "b", 328, ";"))
+        Assert.Equal("a;" & vbLf & "b;" & vbLf & "c;", Bar("a" & vbCrLf & "b" & vbCrLf & "c", 328, ";"))
     End Sub
 End Class

@@ -152,38 +152,37 @@ Public Class Part002StartTests
     <Fact>
     Public Sub J13_Save_WritesThePlainText()
         Using e As New Part002Editor()
-            Dim f = e.Datei_("s.txt", "alt")
+            Dim f = e.Datei_("s.txt", "Grüße ")
             e.Open(f)
             e.Keys("ctrl+End")
             e.Type("neu")
             e.Keys("ctrl+s")
-            Assert.True(Scratch.WaitFor(Function() File.ReadAllText(f) = "altneu", 10000))
+            Assert.True(Scratch.WaitFor(Function() File.ReadAllText(f) = "Grüße neu", 10000))
         End Using
     End Sub
 
     <Fact>
     Public Sub J14_SaveAs_WritesTheNewFileAndRenamesTheWindow()
         Using e As New Part002Editor()
-            e.Open()
-            e.Type("hallo")
+            e.Open(e.Datei_("a.txt", "Grüße"))
             e.Menu(Part002Editor.Datei, 3)
             Assert.True(e.Dialog("^Speichern unter$"))
             e.Type("neu.txt")
             e.Keys("Return")
             Assert.True(e.Sees("^neu.txt.* Bearbeiten$"))
-            Assert.Equal("hallo", File.ReadAllText(Path.Combine(e.S.Home, "neu.txt")).Trim())
+            Assert.Equal("Grüße", File.ReadAllText(Path.Combine(e.S.Home, "neu.txt")).Trim())
         End Using
     End Sub
 
     <Fact>
     Public Sub J15_Print_WritesThePrintFileAndStartsTheExtension()
         Using e As New Part002Editor()
-            Dim f = e.Datei_("p.txt", "drucken")
+            Dim f = e.Datei_("p.txt", "Grüße drucken")
             e.Open(f)
             e.Keys("ctrl+p")
             Assert.True(e.Shelled("OCx64-x86-Ext.exe /md5"))
             Assert.Equal("3", e.S.GetSetting("Temporary", "md5_param"))
-            Assert.Contains("drucken", File.ReadAllText(Path.Combine(e.S.User, "~print.txt")))
+            Assert.Contains("Grüße drucken", File.ReadAllText(Path.Combine(e.S.User, "~print.txt")))
         End Using
     End Sub
 

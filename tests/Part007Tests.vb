@@ -197,8 +197,14 @@ Public Class Part007OverlayTests
     <Fact>
     Public Sub RecentDocumentsListAChangedFileThatOpensOnClick()
         Using q As New Part007Schnellzugriff()
+            Dim notiz As String = Path.Combine(q.S.Home, "..", "appdata", "Notiz.txt")
+            Directory.CreateDirectory(Path.GetDirectoryName(notiz))
             q.Starte()
             Threading.Thread.Sleep(1000)
+            ' A file under the profile's appdata folder, which would come first, is left out of the list.
+            File.WriteAllText(notiz, "Hallo")
+            File.AppendAllText(notiz, " Welt")
+            Threading.Thread.Sleep(1100)
             Dim brief As String = Path.Combine(q.S.Home, "Brief.txt")
             File.WriteAllText(brief, "Hallo")
             File.AppendAllText(brief, " Welt")
@@ -214,6 +220,7 @@ Public Class Part007OverlayTests
                 If q.S.WindowsPrograms().Contains("explorer.exe " & brief) Then Exit For
             Next
             Assert.Contains("explorer.exe " & brief, q.S.WindowsPrograms())
+            Assert.DoesNotContain("Notiz.txt", q.S.WindowsPrograms())
         End Using
     End Sub
 

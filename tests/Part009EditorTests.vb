@@ -35,7 +35,7 @@ Public Class Part009EditorTests
     End Function
 
     ''' <summary>Apply, then Save As under the name; waits for the file.</summary>
-    Private Shared Sub ApplyAndSaveAs(x As Part009Ext, f As String)
+    Friend Shared Sub ApplyAndSaveAs(x As Part009Ext, f As String)
         Threading.Thread.Sleep(1500)
         x.ClickOn("^Anwenden$")
         Threading.Thread.Sleep(1500)

@@ -33,7 +33,8 @@ Public Class Part009WindowTests
     Public Sub Search0_FindsTheNamedFile_AndOpensItByDoubleClick()
         Using x As New Part009Ext()
             Directory.CreateDirectory(Path.Combine(x.S.Home, "docs"))
-            File.WriteAllText(Path.Combine(x.S.Home, "docs", "urlaub2.jpg"), "x")
+            ' The capital U: the name search ignores case, as on Windows.
+            File.WriteAllText(Path.Combine(x.S.Home, "docs", "Urlaub2.jpg"), "x")
             File.WriteAllText(Path.Combine(x.S.Home, "docs", "anderes.txt"), "x")
             x.Start("/search0")
             Assert.True(x.Shown("^Suche starten$"), x.Names())
@@ -46,7 +47,7 @@ Public Class Part009WindowTests
             ' The list takes clicks once Timer5 has hidden the progress bar.
             Threading.Thread.Sleep(3000)
             x.Click(150, 298, 2)
-            Assert.True(Scratch.WaitFor(Function() x.S.WindowsPrograms().Contains("urlaub2.jpg"), 10000), x.S.WindowsPrograms())
+            Assert.True(Scratch.WaitFor(Function() x.S.WindowsPrograms().Contains("Urlaub2.jpg"), 10000), x.S.WindowsPrograms())
             Assert.DoesNotContain("anderes.txt", x.S.WindowsPrograms())
         End Using
     End Sub
@@ -236,6 +237,13 @@ Public Class Part009WindowTests
             x.Xdo("mousemove 786 378 click 1 sleep 0.3 click 1 sleep 0.3")
             x.ClickOn("^OK$")
             Assert.True(x.Shown("28x30 Pixel"), x.Names())
+            ' A filter after the crop keeps the cropped size.
+            x.Click(977, 211)
+            Dim neu As String = Path.Combine(x.S.Home, "c.bmp")
+            Part009EditorTests.ApplyAndSaveAs(x, neu)
+            Assert.True(Scratch.WaitFor(Function() File.Exists(neu), 15000), x.Names())
+            Dim b As Byte() = File.ReadAllBytes(neu)
+            Assert.Equal("28x30", BitConverter.ToInt32(b, 18) & "x" & BitConverter.ToInt32(b, 22))
         End Using
     End Sub
 

@@ -185,7 +185,10 @@ Public Class Form3
 
 
             Me.Opacity = 1
+            ' An archive that does not open resumes after End Using, so it counts as faulty too.
+            Result = 1
             Using zip As ZipArchive = ZipFile.OpenRead(arc)
+                Result = 0
 
                 For Each entry As ZipArchiveEntry In zip.Entries
                     ' Every entry is extracted to the same file, and ExtractToFile fails on an

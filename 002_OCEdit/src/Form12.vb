@@ -17,7 +17,7 @@ Public Class Form12
             ' With no selection the whole text is processed.
             Form2.RichTextBox1.SelectAll()
         End If
-        auswahl = Form2.RichTextBox1.SelectedText
+        auswahl = Replace(Form2.RichTextBox1.SelectedText, vbCr, "")
         Form3.editField.Clear()
         Form3.editField.Rtf = Form2.RichTextBox1.SelectedRtf
         ' Positions are taken from the selected text, as the RTF copy may end with one more line

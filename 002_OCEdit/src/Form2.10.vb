@@ -205,7 +205,7 @@ Partial Public Class Form2
 		ElseIf isRichtext = 1 Then
 			RichTextBox1.SaveFile(ordnerString & "~print.rtf", RichTextBoxStreamType.RichText)
 		Else
-			RichTextBox1.SaveFile(ordnerString & "~print.txt", RichTextBoxStreamType.PlainText)
+			My.Computer.FileSystem.WriteAllText(ordnerString & "~print.txt", RichTextBox1.Text, False, System.Text.Encoding.Default)
 		End If
 		' The file and the setting are written before the helper starts, so it finds both when it
 		' runs.

@@ -318,7 +318,7 @@ WeiterS: 'nochmal von vorne starten
                     hXth.Write(RichTextBox1.Text)
                     hXth.Close()
                 Else
-                    RichTextBox1.SaveFile(SaveFileDialog1.FileName, RichTextBoxStreamType.PlainText)
+                    My.Computer.FileSystem.WriteAllText(SaveFileDialog1.FileName, RichTextBox1.Text, False, Encoding.Default)
                 End If
                 If Err.Number > 0 Then fehler = 1
             End If

@@ -148,7 +148,7 @@ Partial Public Class Form2
                         writer.Write(RichTextBox1.Text)
                         writer.Close()
                     Else
-                        RichTextBox1.SaveFile(dateiName, System.Windows.Forms.RichTextBoxStreamType.PlainText)
+                        My.Computer.FileSystem.WriteAllText(dateiName, RichTextBox1.Text, False, System.Text.Encoding.Default)
                     End If
 
                 End If

@@ -70,7 +70,7 @@ Public Class Form3
         If lastFile = e.FullPath Then Exit Sub
         lastFile = e.FullPath
         If include = 0 Then Exit Sub
-        If LCase(Strings.Left(e.FullPath, Len(FileSystemWatcher1.Path & "appdata\"))) = LCase(FileSystemWatcher1.Path & "appdata\") Then Exit Sub
+        If LCase(Strings.Left(e.FullPath, Len(FileSystemWatcher1.Path & "appdata\"))).Replace("/", "\") = LCase(FileSystemWatcher1.Path & "appdata\").Replace("/", "\") Then Exit Sub
 
         Dim j As Integer
         For j = 0 To ListView2.Items.Count - 1

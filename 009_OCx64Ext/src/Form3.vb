@@ -70,6 +70,16 @@ Public Class Form3
 
         ListBox1.Items.Add(tempvar)
     End Sub
+    ''' <summary>
+    ''' The folder's files whose names match the pattern without regard to case, as on Windows:
+    ''' those GetFiles finds with it, and those whose name in lower case is Like the pattern in
+    ''' lower case ("[" and "#" taken literally).
+    ''' </summary>
+    Function Dateien(di1 As IO.DirectoryInfo, Muster As String) As IO.FileInfo()
+        Dim Treffer As New HashSet(Of String)(From f In di1.GetFiles(Muster) Select f.Name)
+        Dim Wie As String = LCase(Replace(Replace(Muster, "[", "[[]"), "#", "[#]"))
+        Return Array.FindAll(di1.GetFiles(), Function(f) Treffer.Contains(f.Name) Or LCase(f.Name) Like Wie)
+    End Function
     Sub SecondB()
         On Error Resume Next
         Dim FileName As String
@@ -112,7 +122,7 @@ Public Class Form3
                 ' skipped.
                 On Error GoTo 900
                 Dim di1 As IO.DirectoryInfo = New IO.DirectoryInfo(ListBox1.Items.Item(i).ToString)
-                Dim diar1 As IO.FileInfo() = di1.GetFiles(tempchar)
+                Dim diar1 As IO.FileInfo() = Dateien(di1, tempchar)
                 Dim dra As IO.FileInfo
 
                 For Each dra In diar1

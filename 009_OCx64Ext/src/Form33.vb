@@ -27,6 +27,7 @@ Public Class Form33
         Dim Ziel As Bitmap = Quelle.Clone(New Rectangle(HScrollBar1.Value, HScrollBar3.Value, Breite, Hoehe), Quelle.PixelFormat)
         Form29.PictureBox1.Image = Ziel
         Form29.PictureBox2.Image = Ziel.Clone
+        Form29.PictureBox3.Image = Form29.PictureBox1.Image
         Form29.setChanges()
         Form29.updateInfo()
         DialogResult = DialogResult.OK
