@@ -105,6 +105,9 @@ Public Class Part005FileTests
             f.Keys("Return")
             Dim oc As String = f.Datei("Descriptions.oc")
             Assert.True(Scratch.WaitFor(Function() File.Exists(oc) AndAlso File.ReadAllText(oc).Contains("a1.jpg" & vbCrLf & "Am Strand"), 20000))
+            ' After the reload of the changed folder (Timer4, 1 s) the status bar still shows the selected photo's description.
+            Threading.Thread.Sleep(3000)
+            Assert.True(f.Status("Am Strand", 5000))
         End Using
     End Sub
 

@@ -3,18 +3,34 @@ Public Class Part005ImportTests
     <Fact>
     Public Sub Search_005_11()
         Using f As New Part005Photo
+            Directory.CreateDirectory(Path.Combine(f.Pics, "tief"))
+            File.Copy(f.Datei("c.gif"), Path.Combine(f.Pics, "tief", "e.gif"))
+            f.Farbe("gross.png", 600, "red")
+            f.Farbe("gross2.png", 600, "blue")
             f.Open()
             f.Opt(Part005Photo.Suchen)
             Assert.True(f.Sees("^Fotos suchen$"))
             f.Keys("Return")
             Assert.True(f.Sees("^Suchergebnis"))
+            ' The seven pictures of the folder and the one in its subfolder.
+            Assert.True(f.Status("^Das Suchergebnis.* 8 Fotos"))
             ' A second search in the same run must not end the program.
             f.Opt(Part005Photo.Suchen)
             Assert.True(f.Sees("^Fotos suchen$"))
-            f.Keys("Return")
+            ' At least 500 x 500 and red: only gross.png. Both minimum fields "0" become "500" (Mono's text box puts the
+            ' caret of a click past its text, so Home first); in the opened colour list "rot" is five down, Return takes
+            ' it and confirms the dialog.
+            For Each t As String In f.S.Xdo("search --onlyvisible --name ""^0$""").Split({CChar(vbLf)}, StringSplitOptions.RemoveEmptyEntries)
+                f.ClickIn(t, 10, 8)
+                f.Keys("Home")
+                f.Type("50")
+            Next
+            f.ClickIn(f.S.WaitWindow("beliebig"), 10, 8)
+            f.Keys("Down", "Down", "Down", "Down", "Down", "Return")
             Threading.Thread.Sleep(8000)
             Assert.False(f.P.HasExited)
             Assert.True(f.Sees("^Suchergebnis"))
+            Assert.True(f.Status("^Das Suchergebnis.* 1 Foto,"))
         End Using
     End Sub
 
@@ -25,13 +41,16 @@ Public Class Part005ImportTests
             Directory.CreateDirectory(karte)
             File.Copy(f.Datei("a1.jpg"), Path.Combine(karte, "IMG_1.jpg"))
             File.Copy(f.Datei("c.gif"), Path.Combine(karte, "IMG_2.gif"))
+            ' Subfolders of the card are imported too.
+            Directory.CreateDirectory(Path.Combine(karte, "DCIM"))
+            File.Copy(f.Datei("a1.jpg"), Path.Combine(karte, "DCIM", "IMG_4.jpg"))
             f.Open()
             f.Opt(Part005Photo.Importieren)
             f.Press("^Von einer Speicherkarte$")
             Assert.True(f.Sees("^Von einer Speicherkarte importieren$"))
             f.Type(karte)
             f.Press("^Importieren$")
-            Assert.True(Scratch.WaitFor(Function() Directory.GetFiles(f.Pics).Count(Function(x) Path.GetFileName(x).StartsWith("Importiert_0000")) = 2, 30000))
+            Assert.True(Scratch.WaitFor(Function() Directory.GetFiles(f.Pics).Count(Function(x) Path.GetFileName(x).StartsWith("Importiert_0000")) = 3, 30000))
         End Using
     End Sub
 

@@ -23,7 +23,9 @@ Public Class Part005OtherTests
     <Fact>
     Public Sub Exif_005_29()
         Using f As New Part005Photo
-            f.Open()
+            ' A JPEG whose EXIF block names maker, model and date; the list's lines show in Mono's trace.
+            f.Bild("a1.jpg", "/9j/4QB0RXhpZgAASUkqAAgAAAADAA8BAgALAAAAMgAAABABAgAJAAAAPQAAAGmHBAABAAAARgAAAAAAAABUZXN0a2FtZXJhAE1vZGVsbCBYAAEAA5ACABQAAABYAAAAAAAAADIwMjA6MDU6MDYgMDc6MDg6MDkA/+AAEEpGSUYAAQEAAAEAAQAA/9sAQwADAgICAgIDAgICAwMDAwQGBAQEBAQIBgYFBgkICgoJCAkJCgwPDAoLDgsJCQ0RDQ4PEBAREAoMEhMSEBMPEBAQ/8AACwgACAAIAQERAP/EABQAAQAAAAAAAAAAAAAAAAAAAAP/xAAUEAEAAAAAAAAAAAAAAAAAAAAA/9oACAEBAAA/ACf/2Q==")
+            f.Open(trace:="M:System.Windows.Forms.ListControl:GetItemText")
             ' Without a selection the program asks for one first.
             f.Opt(Part005Photo.Exif)
             Assert.True(f.S.Shown("Bitte wählen Sie zuerst mindestens ein Foto aus."))
@@ -31,6 +33,9 @@ Public Class Part005OtherTests
             f.Tile(0)
             f.Opt(Part005Photo.Exif)
             Assert.True(f.Sees("^EXIF-Daten$"))
+            Assert.True(f.S.Shown("Kamerahersteller: Testkamera"))
+            Assert.True(f.S.Shown("Kameramodell: Modell X"))
+            Assert.True(f.S.Shown("Aufnahmedatum: 2020:05:06 07:08:09"))
         End Using
     End Sub
 

@@ -26,8 +26,8 @@ Public Class Part005Photo
     End Sub
 
     ' Starts OCPhoto.exe on a folder (default: the pictures) and waits for its window.
-    Public Function Open(Optional ordner As String = Nothing, Optional title As String = "Fotoverwaltung") As String
-        P = S.Start("OCPhoto.exe", If(ordner, Pics))
+    Public Function Open(Optional ordner As String = Nothing, Optional title As String = "Fotoverwaltung", Optional trace As String = "") As String
+        P = S.Start("OCPhoto.exe", If(ordner, Pics), trace)
         ' Under load the start can take long; a program that ended instead shows its last output.
         W = S.WaitWindow(title, 120000)
         If W Is Nothing Then Assert.True(False, "display " & S.Display & " (" & S.Xdo("getdisplaygeometry") & "): " & If(P.HasExited, "OCPhoto ended: " & Strings.Right(Ausgabe(), 1500), "no window in 120 s"))
@@ -111,6 +111,18 @@ Public Class Part005Photo
         S.Xdo("windowfocus " & id)
         Threading.Thread.Sleep(300)
         Return True
+    End Function
+
+    ' A square picture of one colour in the folder, made by ImageMagick.
+    Public Sub Farbe(name As String, groesse As Integer, farbe As String)
+        Using c As Process = Process.Start(New ProcessStartInfo("convert", "-size " & groesse & "x" & groesse & " xc:" & farbe & " """ & Datei(name) & """") With {.UseShellExecute = False})
+            c.WaitForExit()
+        End Using
+    End Sub
+
+    ' True once the status bar (a window named by its text, not a visible one to xdotool) matches the pattern.
+    Public Function Status(pattern As String, Optional ms As Integer = 20000) As Boolean
+        Return Scratch.WaitFor(Function() S.Xdo("search --name """ & pattern & """") <> "", ms)
     End Function
 
     Public Function Datei(name As String) As String

@@ -49,9 +49,9 @@ Public Class Form62
             wert1(6) = "Objektivmodell: "
             wert1(7) = "Blitz: "
         End If
-        Dim sr As New IO.FileStream(datei, IO.FileMode.Open, IO.FileAccess.Read)
-        Dim bild As Image = Image.FromStream(sr)
-        sr.Close()
+        ' Loaded from the file, as 008 does: libgdiplus gives a JPEG read from a stream no EXIF data,
+        ' and it takes "\" in a file name literally.
+        Dim bild As Image = Image.FromFile(datei.Replace("\"c, IO.Path.DirectorySeparatorChar))
         Dim encoding As System.Text.Encoding = System.Text.Encoding.Default
         For Each pi As Imaging.PropertyItem In bild.PropertyItems
             Dim fid As String = pi.Id.ToString("X")

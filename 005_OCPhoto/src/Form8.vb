@@ -55,7 +55,9 @@ Public Class Form8
 
         subDirs = DirInfo.GetDirectories("*", System.IO.SearchOption.TopDirectoryOnly)
         For Each dir In subDirs
-            SearchResult = dir.FullName
+            ' The folder's own path plus the name, not FullName (under Mono joined with "/"), so that
+            ' every entry begins with dirPath and sorts after its parent.
+            SearchResult = p & dir.Name
             If Strings.Right(SearchResult, 1) = "\" Then
             Else : SearchResult = SearchResult & "\"
             End If
@@ -158,7 +160,8 @@ Public Class Form8
                     Dim tempz1 = 0
                     Dim tempz11 = 0
                     If datei4 = 1 Then
-                        PreChecker.Image = New Bitmap(ListBox1.Items.Item(Position).ToString & datei1)
+                        ' Read through a stream: under Mono, a file name skips the path mapping of "\".
+                        PreChecker.Image = Image.FromStream(New IO.FileStream(ListBox1.Items.Item(Position).ToString & datei1, IO.FileMode.Open, IO.FileAccess.Read))
                         ' Both limits are inclusive.
                         If PreChecker.Image.Width >= Int(MinSizeX.Text) And PreChecker.Image.Height >= Int(MinSizeY.Text) Then
                             If PreChecker.Image.Width <= Int(MaxSizeX.Text) And PreChecker.Image.Height <= Int(MaxSizeY.Text) Then
@@ -192,7 +195,7 @@ Public Class Form8
                         Dim Au As Integer = 0
                         ' The picture is scaled to 100 by 100 first, so the colour test costs the
                         ' same for every image size.
-                        Dim oImage As New Bitmap(Image.FromFile(ListBox1.Items.Item(Position).ToString & datei1), 100, 100)
+                        Dim oImage As New Bitmap(Image.FromStream(New IO.FileStream(ListBox1.Items.Item(Position).ToString & datei1, IO.FileMode.Open, IO.FileAccess.Read)), 100, 100)
                         Using oGraphic As Graphics = Graphics.FromImage(oImage)
                             Dim colretour As Object
                             ' Sums 99 by 99 = 9801 pixels of the 100 by 100 copy, leaving out row
