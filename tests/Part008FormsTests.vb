@@ -20,7 +20,8 @@ Public Class Part008FormsTests
         Return fs
     End Function
 
-    ' trace: methods that Mono also traces into s.Output; drive: the image of Scratch.Drive at /e, shown in pane 1.
+    ' trace: methods that Mono also traces into s.Output; drive: the image of Scratch.Drive at /e, shown in pane 1,
+    ' holding the scratch HOME's folder e where there is one.
     Friend Shared Function StartOC(s As Scratch, Optional trial As Boolean = False, Optional lastUse As String = Nothing, Optional welcome As Boolean = False, Optional trace As String = "", Optional drive As Boolean = False) As Process
         Dim b As String = Part008MainTests.CopyBin(s)
         s.SetSetting("Settings", "Welcome_Window", If(welcome, "0", "1"))
@@ -35,7 +36,7 @@ Public Class Part008FormsTests
         Else
             s.SetSetting("Settings", "Day", "22")
         End If
-        Dim p As Process = s.Start(Path.Combine(b, "OCx64-x86.exe"), "", trace, If(drive, s.Drive(), Nothing))
+        Dim p As Process = s.Start(Path.Combine(b, "OCx64-x86.exe"), "", trace, If(drive, s.Drive(If(Directory.Exists(Path.Combine(s.Home, "e")), Path.Combine(s.Home, "e"), Nothing)), Nothing))
         If welcome Then Return p
         Assert.NotNull(s.WaitWindow("^Operation Center \[64-Bit-Modus\]$", 60000))
         Threading.Thread.Sleep(3000)
@@ -116,6 +117,18 @@ Public Class Part008FormsTests
             Keys(s, k.Split(" "c))
             Keys(s, "Return")
             Assert.True(Scratch.WaitFor(Function() s.GetSetting(section, name) = value, 10000))
+        End Using
+    End Sub
+
+    ' 008.230 OK with a change that needs a restart (here the theme): the program ends and a new main window comes.
+    <Fact>
+    Public Sub Options_RestartBringsANewMainWindow()
+        Using l As FileStream = Lock008(), s As New Scratch(True), e As New Ender(s)
+            Dim p As Process = StartOC(s)
+            Options(s, "L")
+            Keys(s, "Tab", "Down", "Return")
+            Assert.True(p.WaitForExit(30000))
+            Assert.NotNull(s.WaitWindow("^Operation Center \[64-Bit-Modus\]$", 60000))
         End Using
     End Sub
 
@@ -402,6 +415,24 @@ Public Class Part008FormsTests
         End Using
     End Sub
 
+    ' 008.222 Copy a volume: the drive's whole tree lands in the target (the space check only warns).
+    <Fact>
+    Public Sub CopyVolume_WholeTree()
+        Using l As FileStream = Lock008(), s As New Scratch(True), e As New Ender(s)
+            Directory.CreateDirectory(Path.Combine(s.Home, "e", "Bilder", "2023"))
+            File.WriteAllText(Path.Combine(s.Home, "e", "Bilder", "2023", "nordsee.jpg"), "x")
+            s.SetSetting("Settings", "Copy_Drive_Pfad", Path.Combine(s.Home, "rechts") & "\")
+            s.SetSetting("Settings", "Prevent_Space_Block", "1")
+            StartOC(s, True, drive:=True)
+            CloseTrialNotice(s)
+            Menu(s, 263, 79)
+            Assert.NotNull(s.WaitWindow("^Laufwerk kopieren$"))
+            Keys(s, "Return")
+            If s.Shown("Speicherplatz", 3000) Then Keys(s, "Return")
+            Assert.True(Scratch.WaitFor(Function() File.Exists(Path.Combine(s.Home, "rechts", "Bilder", "2023", "nordsee.jpg")), 15000))
+        End Using
+    End Sub
+
     ' 008.223 Label a volume opens.
     <Fact>
     Public Sub LabelVolume_Opens()
@@ -473,16 +504,23 @@ Public Class Part008FormsTests
         End Using
     End Sub
 
-    ' 008.214 Duplicate: "name (2).ext" beside the file.
+    ' 008.214 Duplicate: "name (2).ext" beside the file, "Fotos (2)" with its files beside a folder selected with it.
     <Fact>
     Public Sub Duplicate_File()
         Using l As FileStream = Lock008(), s As New Scratch(True), e As New Ender(s)
             Links(s, "a.txt")
+            Directory.CreateDirectory(Path.Combine(s.Home, "links", "Fotos"))
+            File.WriteAllText(Path.Combine(s.Home, "links", "Fotos", "b.jpg"), "b")
             StartOC(s, True)
             CloseTrialNotice(s)
             Click(s, 50, 219)
+            s.Xdo("keydown ctrl")
+            Click(s, 50, 238)
+            s.Xdo("keyup ctrl")
             Menu(s, 46, 102)
             Assert.True(Scratch.WaitFor(Function() File.Exists(Path.Combine(s.Home, "links", "a (2).txt")), 15000))
+            Assert.True(File.Exists(Path.Combine(s.Home, "links", "Fotos (2)", "b.jpg")))
+            Assert.False(Directory.Exists(Path.Combine(s.Home, "links", "Fotos (3)")))
         End Using
     End Sub
 

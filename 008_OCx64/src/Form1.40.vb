@@ -86,6 +86,7 @@ Partial Public Class Form1
     Sub restartApp()
         On Error Resume Next
         isRestarting = 1
+        Environment.SetEnvironmentVariable("OCx64_PID", Process.GetCurrentProcess.Id) ' 009 waits for this process to end
         Shell("""" + My.Application.Info.DirectoryPath + "\" + "OCx64-x86-Ext.exe"" /restart", AppWinStyle.NormalFocus)
         Application.Exit()
         End

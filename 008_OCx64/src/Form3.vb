@@ -29,7 +29,7 @@ Public Class Form3
         Dim dra As IO.DirectoryInfo
         Dim tempString As String
         For Each dra In diar1
-            tempString = dra.FullName
+            tempString = p & dra.Name
             If Microsoft.VisualBasic.Right(tempString, 1) = "\" Then
             Else
                 tempString += "\"

@@ -120,6 +120,8 @@ Public Class Form5
             Form1.extSignalAuswertung(1)
         End If
 
+        ' Duplicating reads its pane at the end of Form45, whose loop still goes through the pane's selection.
+        If Me.Text = "Duplizieren" Or Me.Text = "Duplicate" Then Me.Close() : Exit Sub
         ' Both panes are read again; the pane active before stays active.
         Dim f As String = Form2.Fenster.Text
         If Form1.Dateifenster2.Visible Then

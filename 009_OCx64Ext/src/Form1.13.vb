@@ -9,10 +9,11 @@ Partial Class Form1
         Dim WorkDir As String = FileIO.SpecialDirectories.MyDocuments & "\Operation Center x64 Platform\User\"
 
         If Parameter = "/restart" Then
-            ' The main program is single-instance: it is started again only once the ending one
-            ' is gone (at most 30 seconds).
+            ' The main program is single-instance: it is started again only once the ending one,
+            ' whose process id it hands over in OCx64_PID, is gone (at most 30 seconds).
+            Dim alt As Process = Process.GetProcessById(Environ("OCx64_PID"))
             Dim warten As Integer = 0
-            Do While Process.GetProcessesByName("OCx64-x86").Length > 0 And warten < 300
+            Do While warten < 300 AndAlso alt IsNot Nothing AndAlso Not alt.HasExited
                 Threading.Thread.Sleep(100)
                 warten += 1
             Loop
