@@ -42,7 +42,7 @@ Public Class Part003Ftp
             n += 1
         Loop
         display = ":" & n
-        helpers.Add(Process.Start(New ProcessStartInfo("Xvfb", display & " -screen 0 1280x1024x24 -nolisten tcp") With {.UseShellExecute = False, .RedirectStandardError = True}))
+        helpers.Add(Process.Start(New ProcessStartInfo("Xvfb", display & " -screen 0 1280x1024x24 -nolisten tcp -noreset") With {.UseShellExecute = False, .RedirectStandardError = True}))
         S.SetSetting("Settings", "Day", "1")
         S.SetSetting("Settings", "LastDirectory_FTP", LocalWin)
         If english Then S.SetSetting("Boot", "Language", "EN")

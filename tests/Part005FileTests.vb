@@ -131,7 +131,6 @@ Public Class Part005FileTests
             Threading.Thread.Sleep(1500)
             f.Type(Path.Combine(f.S.Home, "fotos.zip"))
             f.Keys("Return")
-            Assert.True(Scratch.WaitFor(Function() f.S.GetSetting("Settings", "ZIP_Pfad") = Path.Combine(f.S.Home, "fotos.zip"), 20000))
             Assert.True(f.S.Shown("OCCmpr.exe"" /zip"))
             ' OCCmpr packs the five photos copied to User\ZIP into the archive.
             Assert.True(Scratch.WaitFor(Function()

@@ -15,7 +15,7 @@ Public Class Part009Ext
             n += 1
         Loop
         display = ":" & n
-        helpers.Add(Process.Start(New ProcessStartInfo("Xvfb", display & " -screen 0 1280x1024x24 -nolisten tcp") With {.UseShellExecute = False, .RedirectStandardError = True}))
+        helpers.Add(Process.Start(New ProcessStartInfo("Xvfb", display & " -screen 0 1280x1024x24 -nolisten tcp -noreset") With {.UseShellExecute = False, .RedirectStandardError = True}))
         Directory.CreateDirectory(Temp)
         S.SetSetting("Settings", "Day", "1")
         Scratch.WaitFor(Function() File.Exists("/tmp/.X11-unix/X" & n), 10000)

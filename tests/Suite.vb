@@ -18,7 +18,7 @@ Public Class Scratch
         ' Mono's SoundPlayer waits for ever without a sound device: the scratch HOME gets ALSA's null device.
         File.WriteAllText(Path.Combine(Home, ".asoundrc"), "pcm.!default { type null }" & vbLf)
         If ownDisplay Then
-            Dim psi As New ProcessStartInfo("Xvfb", "-displayfd 1 -screen 0 1280x1024x24 -nolisten tcp")
+            Dim psi As New ProcessStartInfo("Xvfb", "-displayfd 1 -screen 0 1280x1024x24 -nolisten tcp -noreset")
             psi.UseShellExecute = False
             psi.RedirectStandardOutput = True
             psi.RedirectStandardError = True
@@ -51,7 +51,13 @@ Public Class Scratch
     Public Function GetSetting(section As String, key As String) As String
         Dim f As String = SectionFile(section)
         If Not File.Exists(f) Then Return Nothing
-        Dim v = XDocument.Load(f).Root.Elements("value").FirstOrDefault(Function(e) String.Equals(e.@name, key, StringComparison.OrdinalIgnoreCase))
+        Dim doc As XDocument
+        Try
+            doc = XDocument.Load(f)
+        Catch ex As Xml.XmlException
+            Return Nothing ' the program is writing the file at this moment
+        End Try
+        Dim v = doc.Root.Elements("value").FirstOrDefault(Function(e) String.Equals(e.@name, key, StringComparison.OrdinalIgnoreCase))
         Return If(v Is Nothing, Nothing, v.Value)
     End Function
 
