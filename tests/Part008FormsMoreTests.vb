@@ -35,6 +35,30 @@ Public Class Part008FormsMoreTests
         End Using
     End Sub
 
+    ' 008.217 Remove description in a folder without descriptions (pane 2's rechts, after a removal in links):
+    ' nothing is written there, and the removal's temp file is gone.
+    <Fact>
+    Public Sub Description_RemovedWhereNoneAreWritesNothing()
+        Using s As New Scratch(True), e As New Part008FormsTests.Ender(s)
+            Part008FormsTests.Links(s, "a.txt", "b.txt")
+            File.WriteAllText(Path.Combine(s.Home, "links", "Descriptions.oc"), "a.txt" & vbCrLf & "Rechnung" & vbCrLf & "b.txt" & vbCrLf & "Brief" & vbCrLf)
+            Directory.CreateDirectory(Path.Combine(s.Home, "rechts"))
+            File.WriteAllText(Path.Combine(s.Home, "rechts", "c.txt"), "c.txt")
+            Part008FormsTests.StartOC(s)
+            Dim dialog As String = "search --onlyvisible --maxdepth 1 --name ""^Beschreibung bearbeiten$"""
+            For Each x As Integer In {50, Part008MainTests.Pane2X}
+                Part008FormsTests.Click(s, x, 219)
+                Part008FormsTests.Menu(s, 185, 79)
+                Assert.NotNull(s.WaitWindow("^Beschreibung bearbeiten$"))
+                Part008FormsTests.ClickIn(s, s.Xdo(dialog), 55, 135)
+                Assert.True(Scratch.WaitFor(Function() s.Xdo(dialog) = "", 10000))
+                Assert.False(File.Exists(Path.Combine(s.User, "descrip.tmp")))
+            Next
+            Assert.Contains("Brief", File.ReadAllText(Path.Combine(s.Home, "links", "Descriptions.oc")))
+            Assert.False(File.Exists(Path.Combine(s.Home, "rechts", "Descriptions.oc")))
+        End Using
+    End Sub
+
     ' Starts with a.txt and b.txt, selects both, F2; returns the "Umbenennen" window.
     Private Shared Function OpenRename(s As Scratch) As String
         Part008FormsTests.Links(s, "a.txt", "b.txt")

@@ -327,22 +327,32 @@ Public Class Part008FormsTests
         End Using
     End Sub
 
-    ' 008.246 Unlock code: a wrong code is refused and nothing is unlocked.
+    ' 008.246 Unlock code: a wrong code is refused and nothing is unlocked; after the third the program ends.
     <Fact>
     Public Sub UnlockCode_WrongCodeIsRefused()
         Using l As FileStream = Lock008(), s As New Scratch(True), e As New Ender(s)
-            StartOC(s, True)
+            Dim p As Process = StartOC(s, True)
             Assert.NotNull(s.WaitWindow("^Unregistrierte Version$"))
             Click(s, 256, 237)
             Dim w As String = s.WaitWindow("^Freischaltcode eingeben$")
             Assert.NotNull(w)
             Threading.Thread.Sleep(3000)
-            ClickIn(s, w, 100, 35)
-            s.Xdo("type 123456789-ABCD")
-            Keys(s, "Return")
-            Assert.True(s.Shown("Der eingegebene Freischaltcode ist falsch", 15000))
+            For i As Integer = 1 To 3
+                Dim n As Integer = i
+                ClickIn(s, w, 100, 35)
+                Keys(s, "ctrl+a")
+                s.Xdo("type 123456789-ABCD")
+                Keys(s, "Return")
+                Assert.True(Scratch.WaitFor(Function()
+                                                SyncLock s.Output
+                                                    Return s.Output.ToString().Split({"Der eingegebene Freischaltcode ist falsch"}, StringSplitOptions.None).Length > n
+                                                End SyncLock
+                                            End Function, 15000))
+                Keys(s, "Return")
+            Next
             Assert.Null(s.GetSetting("Boot", "$$$"))
             Assert.Null(s.GetSetting("Boot", "fingerprint"))
+            Assert.True(p.WaitForExit(20000))
         End Using
     End Sub
 
@@ -392,13 +402,34 @@ Public Class Part008FormsTests
         End Using
     End Sub
 
-    ' 008.225 USB download opens.
+    ' 008.225 USB download: two files picked in the dialog land in the pane's folder; the same file again asks
+    ' before overwriting. (Mono lists "/" only, so no drive matches the picked path's "/t" and the USB check does not apply.)
     <Fact>
-    Public Sub UsbDownload_Opens()
+    Public Sub UsbDownload_CopiesThePickedFilesAndAsksBeforeOverwriting()
         Using l As FileStream = Lock008(), s As New Scratch(True), e As New Ender(s)
+            Dim k As String = Path.Combine(s.Home, "Kamera")
+            Directory.CreateDirectory(k)
+            File.WriteAllText(Path.Combine(k, "a.txt"), "a")
+            File.WriteAllText(Path.Combine(k, "b.txt"), "b")
             StartOC(s)
             Menu(s, 421, 203)
             Assert.NotNull(s.WaitWindow("USB-Ger"))
+            Dim w As String = s.Xdo("search --onlyvisible --maxdepth 1 --name ""USB-Ger""")
+            ' The dialog's name box takes several files as quoted names.
+            Dim q As String = "\"""
+            For Each n As String In {"""" & q & Path.Combine(k, "a.txt") & q & " " & q & Path.Combine(k, "b.txt") & q & """", Path.Combine(k, "a.txt")}
+                ClickIn(s, w, 40, 113)
+                Assert.NotNull(s.WaitWindow("^Datei herunterladen$"))
+                Threading.Thread.Sleep(1000)
+                s.Xdo("type " & n)
+                Keys(s, "Return")
+                If n.StartsWith("""") Then
+                    Assert.NotNull(s.WaitWindow("^Erfolgreich heruntergeladen.$", 10000))
+                    Assert.Equal("b", File.ReadAllText(Path.Combine(s.Home, "links", "b.txt")))
+                    Assert.Equal("a", File.ReadAllText(Path.Combine(s.Home, "links", "a.txt")))
+                End If
+            Next
+            Assert.True(s.Shown("Es existiert bereits eine Datei", 10000))
         End Using
     End Sub
 

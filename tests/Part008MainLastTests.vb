@@ -94,6 +94,22 @@ Public Class Part008MainLastTests
         End Using
     End Sub
 
+    ' 008.80 Quick tasks: with a picture selected, "Als Desktophintergrund" writes it as the PNG in User, which
+    ' 009's /wallpaper hands to reg.exe.
+    <Fact>
+    Public Sub QuickTask_Wallpaper()
+        Using s As New Scratch(True)
+            Bild(s)
+            Part008MainTests.StartOC(s)
+            Click(s, RowX, Part008MainTests.Row2)
+            Threading.Thread.Sleep(2000)
+            Click(s, 1167, 592)
+            Assert.True(Scratch.WaitFor(Function() s.WindowsPrograms().Contains("RUNDLL32"), 20000))
+            Assert.True(File.Exists(Path.Combine(s.User, "Operation Center Wallpaper.png")))
+            Assert.Contains("/d " & s.Home & "\Operation Center x64 Platform\User\Operation Center Wallpaper.png /f", s.WindowsPrograms())
+        End Using
+    End Sub
+
     ' 008.81 Resize: dragging the divider between the panes to the left widens pane 2 and keeps its share.
     <Fact>
     Public Sub Resize_DividerDragWidensPaneTwo()

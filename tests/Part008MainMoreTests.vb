@@ -363,6 +363,26 @@ Public Class Part008MainMoreTests
         End Using
     End Sub
 
+    ' 008.56 Compare folders: of gleich.txt (same bytes) and Sub (other files inside) in both panes, only gleich.txt
+    ' is marked. Pane 1's status line counts the marked objects and adds the size of the files among them; the
+    ' folder Sub1 selected before the run gives "1 Objekt ausgewählt" without a size.
+    <Fact>
+    Public Sub CompareFolders_MarksOnlyTheEqualFile()
+        Using s As New Scratch(True)
+            For Each d As String In {A(s), Part008MainTests.B(s)}
+                Directory.CreateDirectory(Path.Combine(d, "Sub"))
+                File.WriteAllText(Path.Combine(d, "Sub", Path.GetFileName(d) & ".txt"), Path.GetFileName(d))
+                File.WriteAllText(Path.Combine(d, "gleich.txt"), "gleich")
+            Next
+            Part008MainTests.StartOC(s, True)
+            ' Rows: .., Sub, Sub1, gleich.txt, text1.txt, text2.txt.
+            Menu(s, 185, 157, Part008MainTests.Row2)
+            Assert.True(s.Shown("Offensichtlich identische Objekte wurden markiert.", 30000))
+            Assert.NotNull(s.WaitWindow("^1 Objekt ausgew.*, 0 KB", 10000))
+            Assert.Equal("", s.Xdo("search --onlyvisible --name ""^2 Objekte ausgew"""))
+        End Using
+    End Sub
+
     ' 008.48 Description (Extras): Form24 opens beside the preview's link of the same name.
     <Fact>
     Public Sub Description_OpensForm24()

@@ -45,4 +45,25 @@ Public Class Part009RescueTests
             Assert.False(Directory.Exists(Path.Combine(s.Home, "Leer")))
         End Using
     End Sub
+
+    ' 009.12 A chosen drive ("/e [/e]") is listed from its own root, not from the machine's "/".
+    <Fact>
+    Public Sub ChosenDrive_ListsThatDrive_NotTheMachinesRoot()
+        Using s As New Scratch(ownDisplay:=True)
+            Dim src As String = Path.Combine(s.Home, "src")
+            Directory.CreateDirectory(Path.Combine(src, "Fotos"))
+            File.WriteAllText(Path.Combine(src, "top.txt"), "eins")
+            s.SetSetting("Settings", "Day", "1")
+            ' Mono traces what Dir returns: the names that the file list is built from.
+            s.Start("OCx64-x86-Ext.exe", "/datenrettung", "M:Microsoft.VisualBasic.FileSystem:Dir", s.Drive(src))
+            Assert.NotNull(s.WaitWindow("^Datenrettung$", 60000))
+            ClickOn(s, "^Ich habe den vorstehenden Hinweis gelesen und verstanden$")
+            Threading.Thread.Sleep(1000)
+            s.Xdo("mousemove 380 515 click 1 sleep 1 key Down sleep 0.5 key Return sleep 0.5")
+            ClickOn(s, "^Weiter$")
+            ClickOn(s, "^Yes$") ' not an optical drive: continue anyway
+            Assert.True(s.Shown(":top.txt]") AndAlso s.Shown(":Fotos]"), "/e not listed")
+            Assert.False(s.Shown(":boot]", 0), "/ listed instead of /e")
+        End Using
+    End Sub
 End Class

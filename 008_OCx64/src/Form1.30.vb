@@ -302,7 +302,11 @@ Partial Public Class Form1
                 params.Param(0) = bert
                 wallImage.Save(Form2.WorkDir.Text & "Operation Center Wallpaper.jpg", wickenWickowitsch, params)
             Else
-                wallImage.Save(Form2.WorkDir.Text & "Operation Center Wallpaper.png", ImageFormat.Png)
+                ' Written through a stream, as in the photo manager: the image's own Save takes a "\"
+                ' path literally under Mono.
+                Using fs As New IO.FileStream(Form2.WorkDir.Text & "Operation Center Wallpaper.png", IO.FileMode.Create)
+                    wallImage.Save(fs, ImageFormat.Png)
+                End Using
             End If
 
             ' Replaces the loaded photo in TempField with a copy of the Clear image.

@@ -430,6 +430,10 @@ gleich:
                 End If
             End If
 
+            ' As in Button1_Click, the temp file does not outlive this pass: a later removal in a folder without
+            ' Descriptions.oc jumps to gleich and would otherwise copy this folder's list there.
+            My.Computer.FileSystem.DeleteFile(Form2.WorkDir.Text + "descrip.tmp")
+
             Me.Close()
 
         Next

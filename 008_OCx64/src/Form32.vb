@@ -363,11 +363,11 @@ Public Class Form32
 
                 zielFile = ""
 
-                ' Scans back to the last "\" to get the bare file name. For example,
-                ' "E:\DCIM\a.jpg" has 13 characters with its last "\" at 8, giving Right(..., 5) =
-                ' "a.jpg".
+                ' Scans back to the last "\" or "/" (the separator under Mono) to get the bare file
+                ' name. For example, "E:\DCIM\a.jpg" has 13 characters with its last "\" at 8, giving
+                ' Right(..., 5) = "a.jpg".
                 For zeichen = Len(OpenFileDialog1.FileNames(stCnt).ToString) To 1 Step -1
-                    If Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Left(OpenFileDialog1.FileNames(stCnt).ToString, zeichen), 1) = "\" Then
+                    If Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Left(OpenFileDialog1.FileNames(stCnt).ToString, zeichen), 1) Like "[\/]" Then
                         zielFile = Microsoft.VisualBasic.Right(OpenFileDialog1.FileNames(stCnt).ToString, Len(OpenFileDialog1.FileNames(stCnt).ToString) - zeichen)
 
                         GoTo 150

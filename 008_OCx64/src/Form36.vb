@@ -229,6 +229,7 @@ exstyle:
                 wrongCnt = wrongCnt + 1
                 If wrongCnt >= 3 Then
                     System.Windows.Forms.Application.Exit()
+                    End
                 End If
                 Exit Sub
             End If

@@ -31,15 +31,15 @@ Public Class Form61
                             End If
                         End If
                         Me.Refresh()
-                        ' Seeding "x" and "y" keeps sum1 and sum2 unequal when no checksum is
-                        ' written back.
+                        ' For a path it cannot open (a folder) CalculateMD5 still writes "00" over the
+                        ' seeded "x" and "y", so only a 32-character MD5 counts as equal.
                         Form2.MD5.Text = "x"
                         Form2.CalculateMD5(Form2.Location.Text & Form1.ListView1.Items(v).Text)
                         sum1 = Form2.MD5.Text
                         Form2.MD5.Text = "y"
                         Form2.CalculateMD5(Form2.Location_b.Text & Form1.ListView2.Items(w).Text)
                         sum2 = Form2.MD5.Text
-                        If sum1 = sum2 Then
+                        If sum1 = sum2 And Len(sum1) = 32 Then
                             ' The ".." parent entry is never marked.
                             If Form1.ListView1.Items(v).Text = ".." Then
                             Else
@@ -82,7 +82,7 @@ Public Class Form61
                         Form2.MD5.Text = "y"
                         Form2.CalculateMD5(Form2.Location.Text & Form1.ListView1.Items(z).Text)
                         sum2 = Form2.MD5.Text
-                        If sum1 = sum2 Then
+                        If sum1 = sum2 And Len(sum1) = 32 Then
                             If Form1.ListView2.Items(y).Text = ".." Then
                             Else
                                 Form1.ListView2.Items(y).Selected = True

@@ -226,8 +226,9 @@ Public Class Form9
 
 
         ' The first two characters of the combo text, for example "D:" from "D: [DVD]", plus "\"
-        ' give the root that browsing starts from.
-        DirLocation = Path.GetPathRoot(Trim(Microsoft.VisualBasic.Strings.Left(ComboBox1.Text, 2)) + "\")
+        ' give the root that browsing starts from. Under Mono "/e" gives "/e\", while the root "/"
+        ' stays "/", since "/\" would be read as a network path.
+        DirLocation = Replace(Trim(Microsoft.VisualBasic.Strings.Left(ComboBox1.Text, 2)) + "\", "/\", "/")
         EinlesenLokal()
 
         ListView1.Focus()
