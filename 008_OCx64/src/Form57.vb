@@ -31,6 +31,7 @@ Public Class Form57
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         On Error Resume Next
+        Form1.unsetLater()
         If CheckBox1.Checked Then SaveSetting("Operation Center x64 Platform", "Settings", "Activation_Window", 1)
         Me.Close()
     End Sub
