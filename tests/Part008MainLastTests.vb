@@ -64,19 +64,19 @@ Public Class Part008MainLastTests
         End Using
     End Sub
 
-    ' A 1x1 PNG picture in A, listed after Sub1 (row 2).
-    Private Shared Sub Bild(s As Scratch)
+    ' A 1x1 PNG picture in A, listed after Sub1 (row 2); the program is started and the picture selected.
+    Private Shared Sub StartWithBildSelected(s As Scratch)
         Directory.CreateDirectory(Part008MainTests.A(s))
         File.WriteAllBytes(Path.Combine(Part008MainTests.A(s), "a-bild.png"), Convert.FromBase64String("iVBORw0KGgoAAAANSUhEUgAAAAEAAAABCAYAAAAfFcSJAAAADUlEQVR42mNk+M9QDwADhgGAWjR9awAAAABJRU5ErkJggg=="))
+        Part008MainTests.StartOC(s)
+        Click(s, RowX, Part008MainTests.Row2)
     End Sub
 
     ' 008.79 Preview: a selected picture is shown with its size in pixels.
     <Fact>
     Public Sub Preview_PictureShowsItsSize()
         Using s As New Scratch(True)
-            Bild(s)
-            Part008MainTests.StartOC(s)
-            Click(s, RowX, Part008MainTests.Row2)
+            StartWithBildSelected(s)
             Assert.NotNull(s.WaitWindow("1x1 Pixel$", 10000))
         End Using
     End Sub
@@ -99,9 +99,7 @@ Public Class Part008MainLastTests
     <Fact>
     Public Sub QuickTask_Wallpaper()
         Using s As New Scratch(True)
-            Bild(s)
-            Part008MainTests.StartOC(s)
-            Click(s, RowX, Part008MainTests.Row2)
+            StartWithBildSelected(s)
             Threading.Thread.Sleep(2000)
             Click(s, 1167, 592)
             Assert.True(Scratch.WaitFor(Function() s.WindowsPrograms().Contains("RUNDLL32"), 20000))
@@ -126,9 +124,7 @@ Public Class Part008MainLastTests
     <Fact>
     Public Sub Preview_DoubleClickOpensThePicture()
         Using s As New Scratch(True)
-            Bild(s)
-            Part008MainTests.StartOC(s)
-            Click(s, RowX, Part008MainTests.Row2)
+            StartWithBildSelected(s)
             Threading.Thread.Sleep(2000)
             s.Xdo("mousemove 1181 352 click --repeat 2 --delay 80 1")
             Assert.True(Scratch.WaitFor(Function() s.WindowsPrograms().Contains("explorer.exe " & Part008MainTests.A(s) & "\a-bild.png"), 10000))
