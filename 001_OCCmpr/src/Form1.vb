@@ -29,6 +29,7 @@ Public Class Form1
 
     Public Sub createPreview()
         On Error Resume Next
+        Err.Clear()
         Dim OC_Dir As String = FileIO.SpecialDirectories.MyDocuments & "\Operation Center x64 Platform\User\"
         Dim zip_source = GetSetting("Operation Center x64 Platform", "Temporary", "ZIP_Preview", "")
 
@@ -56,6 +57,11 @@ Public Class Form1
             PrintLine(1, "[...]")
         End If
         FileClose(1)
+
+        If Err.Number <> 0 Then
+            Application.Exit()
+            End
+        End If
 
         ' Writing "done" over the source path happens only after FileClose, so this setting never
         ' shows "done" before the preview file has been written.
