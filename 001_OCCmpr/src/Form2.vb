@@ -4,9 +4,10 @@ Imports System.IO.Compression
 Public Class Form2
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         Dim CP As String
-        ' With Resume Next, any failing step below is skipped and the sub still reaches the
-        ' completion report and Application.Exit.
-        On Error Resume Next
+        Dim Extern As Boolean = False
+        ' Any failing step below jumps to Fehler, which shows the error message and exits
+        ' without the completion report.
+        On Error GoTo Fehler
         Timer1.Enabled = False
         Form1.startExtSignals()
 
@@ -98,9 +99,10 @@ Public Class Form2
                 PrintLine(1, "cls")
 
                 FileClose(1)
-                ' With Wait set to False this returns at once, and the built-in extraction below
-                ' runs without waiting for the batch window.
+                ' With Wait set to False this returns at once; the built-in extraction below
+                ' is then skipped.
                 Shell(BATFD & "~extract.bat", AppWinStyle.NormalFocus, False)
+                Extern = True
             End If
 
         End If
@@ -152,15 +154,16 @@ Public Class Form2
 
                     FileClose(1)
                     Shell(BATFD & "~extract.bat", AppWinStyle.NormalFocus, False)
+                    Extern = True
                 End If
 
             End If
 
         End If
 
-        If LCase(Microsoft.VisualBasic.Right(Quelle, 3)) = ".gz" Then
+        If Not Extern AndAlso LCase(Microsoft.VisualBasic.Right(Quelle, 3)) = ".gz" Then
 
-            Using zipToOpen As FileStream = File.Open(Quelle, FileMode.Open)
+            Using zipToOpen As FileStream = File.Open(Quelle, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
                 ' The output name is the source file name from Dir without its last three
                 ' characters, joined directly onto Ziel, so Ziel must end with a backslash. For
                 ' example, Ziel "D:\out\" and Quelle "C:\in\data.tar.gz" give "D:\out\data.tar".
@@ -173,8 +176,8 @@ Public Class Form2
 
         End If
 
-        If LCase(Microsoft.VisualBasic.Right(Quelle, 4)) = ".zip" Then
-            ' This throws if a target file already exists. Resume Next then skips it.
+        If Not Extern AndAlso LCase(Microsoft.VisualBasic.Right(Quelle, 4)) = ".zip" Then
+            ' This throws if a target file already exists. Fehler then handles it.
             System.IO.Compression.ZipFile.ExtractToDirectory(Quelle, Ziel)
         End If
 
@@ -188,6 +191,10 @@ Public Class Form2
         End While
         Form1.extSignalAuswertung(1)
         Application.Exit()
+        Exit Sub
+Fehler:
+        If Form1.lang.Text = "1" Then MsgBox("An error occurred while extracting. The process is aborted.", MsgBoxStyle.Critical, Me.Text) Else MsgBox("Beim Extrahieren trat ein Fehler auf. Der Vorgang wird abgebrochen.", MsgBoxStyle.Critical, Me.Text)
+        System.Windows.Forms.Application.Exit()
     End Sub
 
     Private Shared Function BatchArgument(ByVal value As String) As String
