@@ -155,7 +155,7 @@ Public Class Form3
 
             Me.Opacity = 1
 
-            Using fs As FileStream = File.Open(arc, FileMode.Open)
+            Using fs As FileStream = File.Open(arc, FileMode.Open, FileAccess.Read, FileShare.ReadWrite)
 
                 Using writeStream As FileStream = System.IO.File.Create(pfadWork & "_zip_test")
                     Using decompStream As New GZipStream(fs, CompressionMode.Decompress)
