@@ -54,7 +54,10 @@ Public Class Form1
                     xl += 1
                 Else
                     Form3.editField.SelectionLength = 1
+                    Dim lenBefore As Integer = Len(Form3.editField.Text)
                     Form3.editField.SelectedText = ""
+                    ' Protected text refuses the deletion; the search then continues after this match.
+                    If Len(Form3.editField.Text) = lenBefore Then xl = n + 1
                 End If
                 GoTo 10
 
@@ -63,15 +66,18 @@ Public Class Form1
         End If
 
         If CheckBox2.Checked Then
+            Dim yl As Integer = 1
 20:
-            n = InStr(Form3.editField.Text, vbLf & vbLf, CompareMethod.Text)
+            n = InStr(yl, Form3.editField.Text, vbLf & vbLf, CompareMethod.Text)
 
             If n > 0 Then
                 ' n - 1 is the zero-based start of the first line feed; each pair becomes one
-                ' until none remain.
+                ' until none remain outside protected text.
                 Form3.editField.SelectionStart = n - 1
                 Form3.editField.SelectionLength = 2
+                Dim lenBefore As Integer = Len(Form3.editField.Text)
                 Form3.editField.SelectedText = vbLf
+                If Len(Form3.editField.Text) = lenBefore Then yl = n + 1
                 GoTo 20
             End If
 
@@ -108,9 +114,9 @@ Public Class Form1
         On Error Resume Next
         Me.Cursor = Cursors.WaitCursor
         If Form3.lang.Text = "1" Then
-            Call Shell(My.Application.Info.DirectoryPath & "\" & "OCHelp.exe 44EN", AppWinStyle.NormalFocus)
+            Call Shell("""" & My.Application.Info.DirectoryPath & "\" & "OCHelp.exe"" 44EN", AppWinStyle.NormalFocus)
         Else
-            Call Shell(My.Application.Info.DirectoryPath & "\" & "OCHelp.exe 44", AppWinStyle.NormalFocus)
+            Call Shell("""" & My.Application.Info.DirectoryPath & "\" & "OCHelp.exe"" 44", AppWinStyle.NormalFocus)
         End If
         Cursor = Cursors.Arrow
     End Sub
