@@ -87,13 +87,14 @@ Partial Public Class Form2
             If Form3.editField.SelectedText = Chr(34) Then
                 i = 1
             End If
-            If Asc(Form3.editField.SelectedText) = 10 Or Asc(Form3.editField.SelectedText) = 13 Or Asc(Form3.editField.SelectedText) = 32 Then
+            If Asc(Form3.editField.SelectedText) = 10 Or Asc(Form3.editField.SelectedText) = 13 Or Asc(Form3.editField.SelectedText) = 32 Or
+               InStr(".:,;-!?([" & Chr(34), Form3.editField.SelectedText) > 0 Then
                 GoTo weiterC
             End If
 
-            ' Only a space, CR or LF jumps past this test without touching i, so the flag carries
-            ' to the next non-whitespace character. Every other character, punctuation included,
-            ' takes the upper or lower branch and clears or keeps i at 0.
+            ' A space, CR, LF or one of the marks above jumps past this test without touching i,
+            ' so the flag carries to the next other character. Every other character takes the
+            ' upper or lower branch and clears or keeps i at 0.
             If i = 1 Then
                 Form3.editField.SelectedText = Form3.editField.SelectedText.ToUpper
                 i = 0
@@ -378,6 +379,7 @@ weiterC:
             Form11.Label7.Text = "–"
         Else
             Form11.TextBox1.Text = dateiName
+            Form11.Label7.Text = "–"
             If Form3.lang.Text = "1" Then
                 ' FileLen reads the saved file on disk, so unsaved edits do not change the size
                 ' shown.
