@@ -244,17 +244,26 @@ subroutine1:
         ' File number 1 is used for both the write and the read, so it must be closed before it is
         ' reopened for input. PrintLine ends the text with a line break, and LineInput then
         ' returns one list item per line.
+        Err.Clear()
         FileOpen(1, config1 & "~professionalediting.tmp", OpenMode.Output)
         PrintLine(1, RichTextBox1.SelectedText)
         FileClose(1)
         Dim b As String
         Form3.duplikateListe.Items.Clear()
         FileOpen(1, config1 & "~professionalediting.tmp", OpenMode.Input)
+        If Err.Number <> 0 Then
+            Cursor = Cursors.Arrow
+            Exit Sub
+        End If
         Do While Not EOF(1)
             b = LineInput(1)
             Form3.duplikateListe.Items.Add(b)
         Loop
         FileClose(1)
+        If Err.Number <> 0 Then
+            Cursor = Cursors.Arrow
+            Exit Sub
+        End If
         My.Computer.FileSystem.DeleteFile(config1 & "~professionalediting.tmp")
         Dim Count As Integer
         Dim i As Integer
@@ -439,7 +448,7 @@ subroutine1:
         checkHideMenu()
         ' Shell returns as soon as the process starts, so the wait cursor is only shown during the
         ' launch.
-        Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /symbole", AppWinStyle.NormalFocus)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /symbole", AppWinStyle.NormalFocus)
         Cursor = Cursors.Arrow
         On Error Resume Next
     End Sub
@@ -462,7 +471,7 @@ subroutine1:
         On Error Resume Next
         Cursor = Cursors.WaitCursor
         checkHideMenu()
-        Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /ascii", AppWinStyle.NormalFocus)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /ascii", AppWinStyle.NormalFocus)
         Cursor = Cursors.Arrow
     End Sub
 
@@ -470,7 +479,7 @@ subroutine1:
         On Error Resume Next
         Cursor = Cursors.WaitCursor
         checkHideMenu()
-        Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /textbausteine", AppWinStyle.NormalFocus)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /textbausteine", AppWinStyle.NormalFocus)
         Cursor = Cursors.Arrow
     End Sub
 
