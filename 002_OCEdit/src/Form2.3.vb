@@ -118,7 +118,7 @@ Partial Public Class Form2
             .Text = "Position"
         End With
 
-        If Microsoft.VisualBasic.Right(Command, 2) = "/v" Then
+        If LCase(Microsoft.VisualBasic.Right(Command, 2)) = "/v" Then
             RichTextBox1.SelectAll()
             ' In view mode the whole text gets a 76-pixel indent on both sides.
             RichTextBox1.SelectionIndent = 76
@@ -167,7 +167,7 @@ Partial Public Class Form2
             If My.Computer.FileSystem.FileExists((commandCopy)) = True Then
                 loadAtStart(commandCopy)
             Else
-                If Microsoft.VisualBasic.Right(Command, 2) = "/v" Then
+                If LCase(Microsoft.VisualBasic.Right(Command, 2)) = "/v" Then
                     If Form3.lang.Text = "1" Then
                         MsgBox("The file " + Chr(34) + commandCopy + Chr(34) + " does not exist anymore.", vbCritical, "View")
                     Else
