@@ -354,6 +354,7 @@ Partial Public Class Form2
             c = DataGridView1.CurrentCell.RowIndex
             ' The search starts at the row after the current cell, so the rest of the current row
             ' is not searched.
+6:
             For i = c + 1 To DataGridView1.Rows.Count - 1
                 For k = 0 To DataGridView1.Columns.Count - 1
 
@@ -382,9 +383,9 @@ Partial Public Class Form2
             If (awnser = 6) Then
 
                 DataGridView1.CurrentCell = DataGridView1.Item(0, 0)
-                c = 0
+                c = -1
                 tp = 0
-                GoTo 5
+                GoTo 6
             End If
 
             Exit Sub
@@ -436,7 +437,7 @@ Partial Public Class Form2
             If (awnser = 6) Then
                 RichTextBox1.SelectionStart = 0
                 RichTextBox1.SelectionLength = 0
-                If (CheckBox1.Checked = True) Then
+                If (CheckBox2.Checked = True) Then
                     If (Strings.Left(RichTextBox1.Text, Len(TextBox1.Text)) = TextBox1.Text) Then
                         RichTextBox1.SelectionLength = Len(TextBox1.Text)
                         Exit Sub
