@@ -165,7 +165,7 @@ Partial Public Class Form2
                 End If
 
                 'Cursor speichern
-                If speicherCursor = 1 Then
+                If speicherCursor = 1 And fehler = 0 Then
                     ' The selection start and length are kept across the reload so the caret does
                     ' not jump.
                     Dim hier, neben As Integer
@@ -174,9 +174,7 @@ Partial Public Class Form2
 
                     If isUTF8 = 1 Then
                         Dim utf8WithoutBOM As New System.Text.UTF8Encoding(False)
-                        Dim writer As New StreamWriter(dateiName, False, utf8WithoutBOM)
-                        writer.Write(RichTextBox1.Text)
-                        writer.Close()
+                        RichTextBox1.Text = File.ReadAllText(dateiName, utf8WithoutBOM)
                     Else
                         RichTextBox1.LoadFile(dateiName, System.Windows.Forms.RichTextBoxStreamType.PlainText)
                     End If
@@ -220,7 +218,7 @@ Partial Public Class Form2
         On Error Resume Next
         Cursor = Cursors.WaitCursor
         checkHideMenu()
-        Shell(My.Application.Info.DirectoryPath & "\OCEdit.exe", AppWinStyle.NormalFocus, False)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCEdit.exe""", AppWinStyle.NormalFocus, False)
         Cursor = Cursors.Arrow
     End Sub
     Private Sub ÖffnenToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ÖffnenToolStripMenuItem1.Click
@@ -277,9 +275,9 @@ Partial Public Class Form2
             ElseIf isViewOnly = 1 Then
                 ' A window that already holds a document keeps it and opens the chosen file in a
                 ' new OCEdit process. A view-only window also appends "/v" to the argument.
-                Shell(My.Application.Info.DirectoryPath + "\OCEdit.exe " + OpenFileDialog1.FileName + "/v", AppWinStyle.NormalFocus)
+                Shell("""" + My.Application.Info.DirectoryPath + "\OCEdit.exe"" " + OpenFileDialog1.FileName + "/v", AppWinStyle.NormalFocus)
             Else
-                Shell(My.Application.Info.DirectoryPath + "\OCEdit.exe " + OpenFileDialog1.FileName, AppWinStyle.NormalFocus)
+                Shell("""" + My.Application.Info.DirectoryPath + "\OCEdit.exe"" " + OpenFileDialog1.FileName, AppWinStyle.NormalFocus)
             End If
         End If
 
