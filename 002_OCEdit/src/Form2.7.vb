@@ -38,8 +38,13 @@ Partial Public Class Form2
                 SaveSetting("Operation Center x64 Platform", "Temporary", "docx_image_width_limiter", Form3.maxImageWidth.Width)
             End If
             ' Shell returns without waiting for the process, hence the polling loop that follows.
-            Shell(My.Application.Info.DirectoryPath + "\OCPreviewExt.exe /xmldoc_preview", AppWinStyle.Hide)
+            Err.Clear()
+            Shell("""" + My.Application.Info.DirectoryPath + "\OCPreviewExt.exe"" /xmldoc_preview", AppWinStyle.Hide)
             Dim previewFehler As Integer = 0
+            If Err.Number <> 0 Then
+                previewFehler = 1
+                GoTo 8
+            End If
             ' Only the difference between two readings matters; the fixed reference date just
             ' turns the time into a millisecond count.
             Dim previewTimer As Double = ((DateTime.UtcNow - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds)
@@ -106,7 +111,7 @@ Partial Public Class Form2
                 ' SelectionLength to 0 afterwards collapses the selection.
                 RichTextBox1.SelectAll()
                 RichTextBox1.Font = New Font(RichTextBox1.Font.Name, SeitenbreiteBegrenzenToolStripMenuItem.Font.Size)
-                If Strings.Right(Command(), 2) = "/v" Then
+                If LCase(Strings.Right(Command(), 2)) = "/v" Then
                     RichTextBox1.SelectionIndent = 76
                     RichTextBox1.SelectionRightIndent = 76
                 End If
@@ -247,7 +252,7 @@ Partial Public Class Form2
             Else
                 Text = "unbenannt – Bearbeiten"
             End If
-            Exit Sub
+            GoTo 11
         End If
         If Form3.lang.Text = "1" Then
             If isViewOnly = 1 Then
@@ -275,7 +280,7 @@ Partial Public Class Form2
                 Exit For
             End If
         Next
-        If fehlerBeimLaden = 1 Then
+11:     If fehlerBeimLaden = 1 Then
             If Form3.lang.Text = "1" Then
                 MsgBox("An error occurred while reading the file.", MsgBoxStyle.Critical, "Error")
             Else
