@@ -20,7 +20,12 @@ Partial Public Class Form2
         trennen = ","
         zeile = 1
 
+        Err.Clear()
         FileOpen(1, dn, OpenMode.Input)
+        If Err.Number <> 0 Then
+            Marker = 1
+            GoTo 40
+        End If
         Dim ausText$
         Dim ausgabe As String = ""
         Dim i As Integer, k As Integer
@@ -152,7 +157,7 @@ Partial Public Class Form2
         DataGridView1.Font = New Font(DataGridView1.Font.Name, SeitenbreiteBegrenzenToolStripMenuItem.Font.Size)
         convertToCSV()
         LöschenToolStripMenuItem1.ShortcutKeys = Keys.Delete
-        If Marker = 1 Then
+40:     If Marker = 1 Then
             If Form3.lang.Text = "1" Then
                 MsgBox("An error occurred while reading the file.", MsgBoxStyle.Critical, "Error")
             Else
