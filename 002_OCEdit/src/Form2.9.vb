@@ -38,7 +38,7 @@ Partial Public Class Form2
                 SaveSetting("Operation Center x64 Platform", "Temporary", "Check_Orientation_of", OpenFileDialog1.FileName)
                 ' The file path goes to the helper through the settings store. The helper's answer
                 ' is then read back from Check_Orientation_res.
-                Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe" & " /chkorientation", AppWinStyle.Hide)
+                Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe""" & " /chkorientation", AppWinStyle.Hide)
                 Dim tmrstart As Double = Date.UtcNow.Subtract(New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds
                 ' 99999 means the helper has not answered yet. Waiting stops after 5000 ms, and
                 ' the UI thread is busy during that time.
@@ -52,8 +52,19 @@ Partial Public Class Form2
             Dim fs As System.IO.FileStream
             fs = New System.IO.FileStream(OpenFileDialog1.FileName, IO.FileMode.Open, IO.FileAccess.Read)
             Form3.TempField.Image = Nothing
-            Form3.TempField.Image = Image.FromStream(fs)
+            Dim srcImg As Image = Image.FromStream(fs)
+            Form3.TempField.Image = New Bitmap(srcImg)
+            srcImg.Dispose()
             fs.Close()
+            If Form3.TempField.Image Is Nothing Then
+                Cursor = Cursors.Arrow
+                If Form3.lang.Text = "1" Then
+                    MsgBox("The image could not be opened.", MsgBoxStyle.Exclamation, "Insert Image")
+                Else
+                    MsgBox("Das Bild konnte nicht geöffnet werden.", MsgBoxStyle.Exclamation, "Bild einfügen")
+                End If
+                Exit Sub
+            End If
             Dim correctPaste = 1
             ' DrawImage takes three target points for the source's upper-left, upper-right and
             ' lower-left corners. The order of imgArray decides the rotation.
@@ -168,7 +179,7 @@ Partial Public Class Form2
         On Error Resume Next
         Cursor = Cursors.WaitCursor
         checkHideMenu()
-        Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe" & " /eclp", AppWinStyle.NormalFocus)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe""" & " /eclp", AppWinStyle.NormalFocus)
         Cursor = Cursors.Arrow
     End Sub
     Private Sub OperationCenterHilfeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OperationCenterHilfeToolStripMenuItem.Click
@@ -177,9 +188,9 @@ Partial Public Class Form2
         checkHideMenu()
         If Form3.lang.Text = "1" Then
             ' The English help is opened with the "EN" suffix on the same argument.
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 44EN", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 44EN", AppWinStyle.NormalFocus)
         Else
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 44", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 44", AppWinStyle.NormalFocus)
         End If
         Cursor = Cursors.Arrow
     End Sub
