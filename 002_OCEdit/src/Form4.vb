@@ -61,9 +61,9 @@ Public Class Form4
         If Form3.lang.Text = "1" Then
             ' Shell is called with Wait = False, so the handler returns right after starting the
             ' help program. Only the argument differs between the two languages.
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe " & "44EN", AppWinStyle.NormalFocus, False, -1)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" " & "44EN", AppWinStyle.NormalFocus, False, -1)
         Else
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe " & "44", AppWinStyle.NormalFocus, False, -1)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" " & "44", AppWinStyle.NormalFocus, False, -1)
         End If
         Cursor = Cursors.Arrow
     End Sub
@@ -325,7 +325,7 @@ Public Class Form4
         original(201) = "aprupter" : ersetzung(201) = "abrupter"
         original(202) = "apruptem" : ersetzung(202) = "abruptem"
         original(203) = "aprupten" : ersetzung(203) = "abrupten"
-        original(204) = "aprupt" : ersetzung(204) = "abrupt"
+        original(204) = "aprubt" : ersetzung(204) = "abrupt"
         original(205) = "aprubte" : ersetzung(205) = "abrupte"
         original(206) = "aprubtes" : ersetzung(206) = "abruptes"
         original(207) = "aprubter" : ersetzung(207) = "abrupter"
