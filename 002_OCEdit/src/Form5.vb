@@ -6,7 +6,7 @@ Public Class Form5
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         On Error Resume Next
         ' Replaces the current selection in Form2's editor with the chosen entry.
-        Form2.RichTextBox1.SelectedText = ListBox1.Text
+        If ListBox1.SelectedIndex <> -1 Then Form2.RichTextBox1.SelectedText = ListBox1.Text
         Me.Close()
     End Sub
     ''' <summary>
@@ -89,9 +89,9 @@ Public Class Form5
         On Error Resume Next
         Me.Cursor = Cursors.WaitCursor
         If Form3.lang.Text = "1" Then
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 44EN", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 44EN", AppWinStyle.NormalFocus)
         Else
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 44", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 44", AppWinStyle.NormalFocus)
         End If
         Me.Cursor = Cursors.Arrow
     End Sub
