@@ -72,7 +72,9 @@ Partial Public Class Form1
 
         Dim lstImages1 As New ImageList() ' Imageliste erstellen
         lstImages1.ColorDepth = ColorDepth.Depth32Bit
+        Dim oldImages1 As ImageList = ListView1.SmallImageList
         ListView1.SmallImageList = lstImages1 'Imageliste an ListView1 zuweisen
+        If oldImages1 IsNot Nothing AndAlso oldImages1 IsNot lstImages1 Then oldImages1.Dispose()
 
         ' The icon edge is the measure height divided by 1.2 and truncated, e.g. 24 gives 20.
         lstImages1.ImageSize = New System.Drawing.Size(Fix(Form3.iconSizeMeasure.Height / 1.2), Fix(Form3.iconSizeMeasure.Height / 1.2))
@@ -80,20 +82,24 @@ Partial Public Class Form1
         Dim extrIcon As Icon
         extrIcon = Icon.ExtractAssociatedIcon(My.Application.Info.DirectoryPath & "\Folder.ico")
         lstImages1.Images.Add("Ordner", extrIcon) ' Ordnersymbol
+        extrIcon.Dispose()
 
         extrIcon = Icon.ExtractAssociatedIcon(My.Application.Info.DirectoryPath & "\File_ext")
         lstImages1.Images.Add("Datei", extrIcon) ' Dateisymbol
+        extrIcon.Dispose()
 
         If faster_read = 0 Then
             'Icons aus Verzeichnis hinzufügen
             extrIcon = Icon.ExtractAssociatedIcon(My.Application.Info.DirectoryPath & "\File_ext")
             lstImages1.Images.Add("Datei", extrIcon) ' Dateisymbol
             lstImages1.Images.Add(".ico", extrIcon) ' Dateisymbol *.ico
+            extrIcon.Dispose()
 
             'Icons laden und der Bilderliste hinzufügen
             extrIcon = Icon.ExtractAssociatedIcon(My.Application.Info.DirectoryPath & "\File_ext.bmp")
             lstImages1.Images.Add(".bmp", extrIcon) ' Dateisymbol *.bmp
             lstImages1.Images.Add(".dib", extrIcon) ' Dateisymbol *.dib
+            extrIcon.Dispose()
         End If
 
         Me.Cursor = Cursors.WaitCursor
@@ -274,7 +280,9 @@ Partial Public Class Form1
 
             ListenUnterordner = searchtxt & Form3.ListBox2.Items(i).ToString
 
+            getFileInfo = Nothing
             getFileInfo = My.Computer.FileSystem.GetFileInfo(ListenUnterordner)
+            If getFileInfo Is Nothing OrElse Not getFileInfo.Exists Then Continue For
 
             FGroesse = getFileInfo.Length.ToString("n0")
             zaehler0 = zaehler0 + getFileInfo.Length
@@ -326,6 +334,7 @@ Partial Public Class Form1
                     If Not lstImages1.Images.ContainsKey(app_prefix & getFileInfo.Name) Then
                         extrIcon = Icon.ExtractAssociatedIcon(getFileInfo.FullName)
                         lstImages1.Images.Add(app_prefix & getFileInfo.Name, extrIcon)
+                        extrIcon.Dispose()
                     End If
                 Else
                     ' Other files share one icon per lower-case extension, taken from the first
@@ -333,6 +342,7 @@ Partial Public Class Form1
                     If Not lstImages1.Images.ContainsKey(getFileInfo.Extension.ToLower) Then
                         extrIcon = Icon.ExtractAssociatedIcon(getFileInfo.FullName) ' Dateisymbol für jede Dateierweiterung erstellen
                         lstImages1.Images.Add(getFileInfo.Extension.ToLower, extrIcon) ' Neue Bildeigenschaft auch an Image-List weitergeben
+                        extrIcon.Dispose()
                     End If
                 End If
             End If
@@ -483,7 +493,7 @@ Partial Public Class Form1
             tooLong = 1
         End If
 
-        LastColumnSO = 0
+        If reorderNow <> 1 Then LastColumnSO = 0
 
         If ListView1.View = View.Details Then ListView1.HeaderStyle = ColumnHeaderStyle.Clickable ' Kopfzeile wiederherstellen
         ListView1.Scrollable = True ' Scroll-Leisten wieder zulassen 
