@@ -48,6 +48,10 @@ Partial Public Class Form1
         ' Finds the first backslash after the current path, which ends the next folder down.
         ' Example: current "C:\Data\", remembered "C:\Data\Docs\Sub\" gives bis 13 and loc
         ' "C:\Data\Docs\".
+        If Strings.Len(loc) <= bis Then
+            Exit Sub
+        End If
+
         For x = bis + 1 To Strings.Len(loc)
             If Strings.Right(Strings.Left(loc, x), 1) = "\" Then
                 bis = x
