@@ -61,14 +61,18 @@ Partial Public Class Form1
         Status2.Refresh()
         Dim il As New ImageList
         il.ColorDepth = ColorDepth.Depth32Bit
+        Dim oldIl As ImageList = ListView2.SmallImageList
         ListView2.SmallImageList = il
+        If oldIl IsNot Nothing AndAlso oldIl IsNot il Then oldIl.Dispose()
         Form3.iconSizeMeasure.Font = ListView2.Font
         il.ImageSize = New Size(CInt(Fix(Form3.iconSizeMeasure.Height / 1.2)), CInt(Fix(Form3.iconSizeMeasure.Height / 1.2)))
         Dim ico As System.Drawing.Icon
         ico = System.Drawing.Icon.ExtractAssociatedIcon(My.Application.Info.DirectoryPath & "\Folder.ico")
         il.Images.Add("Ordner", ico)
+        ico.Dispose()
         ico = System.Drawing.Icon.ExtractAssociatedIcon(My.Application.Info.DirectoryPath & "\File_ext")
         il.Images.Add("Datei", ico)
+        ico.Dispose()
         ListView2.Items.Clear()
         If ListView2.View = View.Details Then
             ListView2.HeaderStyle = ColumnHeaderStyle.None
@@ -128,7 +132,8 @@ Partial Public Class Form1
         ' With Resume Next active, a stale Err.Number from an earlier statement would otherwise be
         ' taken as a failed connection.
         Err.Clear()
-        Dim reader As StreamReader = New StreamReader(request.GetResponse().GetResponseStream())
+        Dim response As WebResponse = request.GetResponse()
+        Dim reader As StreamReader = New StreamReader(response.GetResponseStream())
         If Err.Number > 0 Then
             ' Once serverFail is 1 or 2, a failed listing shows no message and does not reopen the
             ' login form.
@@ -136,6 +141,8 @@ Partial Public Class Form1
                 serverFail = 2
             End If
             If serverFail = 2 Then
+                Me.Cursor = Cursors.Arrow
+                Exit Sub
             Else
                 Me.Cursor = Cursors.Arrow
                 ' connectionWasHere is set only after a successful listing, so it tells an
@@ -170,6 +177,8 @@ Partial Public Class Form1
             Zeilen.Add(line)
             line = reader.ReadLine()
         End While
+        reader.Close()
+        response.Close()
         Dim x, y, z As Integer
         ' The ".." row is added only when the server path is longer than one character, so the
         ' root gets none.
@@ -351,7 +360,7 @@ Partial Public Class Form1
         ListView2.Focus()
         Status2.Text = TotalSize
         status2_copy = TotalSize
-        LastColumnSO2 = 0
+        If CMD <> 1 Then LastColumnSO2 = 0
         If noRefreshSoundNow = 1 Then
         Else
             If GetSetting("Operation Center x64 Platform", "Settings", "Sound", 1) = 1 Then
