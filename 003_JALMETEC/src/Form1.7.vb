@@ -126,7 +126,7 @@ Partial Public Class Form1
         ' Widths are not saved while the form is still starting up. Only the visible columns 0 to
         ' 3 are stored.
         If startUpCompleted = 0 Then Exit Sub
-        If e.ColumnIndex >= 3 Then Exit Sub
+        If e.ColumnIndex > 3 Then Exit Sub
         SaveSetting("Operation Center x64 Platform", "Settings", "FTP_Window1_Col0", ListView1.Columns(0).Width)
         SaveSetting("Operation Center x64 Platform", "Settings", "FTP_Window1_Col1", ListView1.Columns(1).Width)
         SaveSetting("Operation Center x64 Platform", "Settings", "FTP_Window1_Col2", ListView1.Columns(2).Width)
