@@ -189,7 +189,16 @@ Public Class Form2
             checksum = checksum + Asc(Strings.Right(Strings.Left(eintragsSoll, i), 1))
         Next
 
+        Err.Clear()
         FileOpen(1, WorkDir & Strings.Right(ComboBox1.Text, Len(ComboBox1.Text) - 6) & ".FTP", OpenMode.Output)
+        If Err.Number <> 0 Then
+            If Form3.lang.Text = "1" Then
+                MsgBox("The login details could not be saved.", MsgBoxStyle.Critical, "FTP")
+            Else
+                MsgBox("Die Zugangsdaten konnten nicht gespeichert werden.", MsgBoxStyle.Critical, "FTP")
+            End If
+            Exit Sub
+        End If
         PrintLine(1, TextBox2.Text)
         PrintLine(1, einlesen)
         PrintLine(1, TextBox1.Text)
@@ -399,7 +408,10 @@ Public Class Form2
 
         Me.Cursor = Cursors.WaitCursor
         Dim request As Net.FtpWebRequest
-        request = Net.WebRequest.Create(ComboBox1.Text & Form3.locationServer.Text)
+        Dim serverUrl As String = ComboBox1.Text
+        If Strings.Right(serverUrl, 1) = "/" Then serverUrl = Strings.Left(serverUrl, Len(serverUrl) - 1)
+        If Len(TextBox1.Text) > 0 Then serverUrl = serverUrl & ":" & TextBox1.Text
+        request = Net.WebRequest.Create(serverUrl & Form3.locationServer.Text)
         request.Credentials = New Net.NetworkCredential(TextBox2.Text, TextBox4.Text)
         request.Method = Net.WebRequestMethods.Ftp.ListDirectoryDetails
         If CheckBox2.Checked = False Then
@@ -410,7 +422,9 @@ Public Class Form2
 
         Dim readStream As StreamReader
         Err.Clear()
-        readStream = New StreamReader(request.GetResponse().GetResponseStream())
+        Dim response As Net.WebResponse = Nothing
+        response = request.GetResponse()
+        readStream = New StreamReader(response.GetResponseStream())
         Me.Cursor = Cursors.Arrow
 
         If Err.Number > 0 Then
@@ -426,6 +440,9 @@ Public Class Form2
                 MsgBox("Eine Verbindung mit dem FTP-Server wurde erfolgreich hergestellt.", MsgBoxStyle.Information, LinkLabel1.Text)
             End If
         End If
+
+        If readStream IsNot Nothing Then readStream.Close()
+        If response IsNot Nothing Then response.Close()
 
     End Sub
 
