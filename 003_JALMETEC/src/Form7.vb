@@ -181,6 +181,7 @@ Public Class Form7
                         Dim folderDirEntry As String
                         ' Entries other than . and .. are counted only to choose between the "not
                         ' empty" message and the plain one.
+                        odlCount = 0
                         folderDirEntry = Dir$(Form3.locationLocal.Text & Form1.ListView1.SelectedItems(i).Text & "\" & "*.*", vbReadOnly Or vbHidden Or vbSystem Or vbDirectory)
                         While folderDirEntry <> ""
                             If folderDirEntry = "." Or folderDirEntry = ".." Then
