@@ -57,6 +57,7 @@ Public Class Form1
                 If GetSetting("Operation Center x64 Platform", "Settings", "Longer_Timeout", 0) = 2 Then
                     wmt = 20000
                 End If
+                My.Computer.FileSystem.DeleteFile(FileIO.SpecialDirectories.MyDocuments & "\Operation Center x64 Platform\User\~help.tmp")
                 If id = "N1" Then
                     If Form3.lang.Text = "1" Then
                         ' The arguments after the path are: no user name or password, no progress
@@ -84,6 +85,7 @@ Public Class Form1
         Else
             a = 0
             b = 0
+            RichTextBox1.Clear()
             FileOpen(1, My.Application.Info.DirectoryPath & "\OCx64-x86.och", OpenMode.Input)
             LastMyData = LineInput(1)
             Dim suchString = LineInput(1)
@@ -556,9 +558,14 @@ Public Class Form1
             Exit Sub
         End If
 
+        Dim reuseLine As Boolean = False
         Do While Not EOF(1) 'Bis zum Ende der Datei
-            lastMyData = LineInput(1)
-            myData = Decode(lastMyData)
+            If reuseLine Then
+                reuseLine = False
+            Else
+                lastMyData = LineInput(1)
+                myData = Decode(lastMyData)
+            End If
             If myData = "#e" Then
 
                 Dim myThma = LineInput(1)
@@ -571,6 +578,7 @@ Public Class Form1
 
                 ' A marker directly after the id means an empty record, which is not listed.
                 If lastMyData = "#e" Or myData = "#e" Then
+                    reuseLine = (myData = "#e")
                 Else
                     If suchString = "24" Or suchString = "24EN" Or suchString = "54" Or suchString = "54EN" Then
                         ' The leading space lets a term that starts with a space match the first
