@@ -79,7 +79,7 @@ Public Class Form15
                 End If
                 ' Looks for an existing " (n)" suffix at or after the last backslash. Duplicating
                 ' "Urlaub (2).jpg" then yields "Urlaub (3).jpg" instead of "Urlaub (2) (2).jpg".
-                ' The first n found is the one stripped below.
+                ' The first n found is stripped below if it ends the stem.
                 For n = 2 To 99999
                     ue = 0
                     ' Str(n) has a leading space for positive numbers, so Right(..., Len - 1)
@@ -98,7 +98,7 @@ Public Class Form15
                 Do While k >= 1
                     If Strings.Right(Strings.Left(zuN, k), 1) = "." Then
                         dateiname = Strings.Left(zuN, k - 1)
-                        If fehler_zuN = 1 Then
+                        If fehler_zuN = 1 AndAlso Strings.Right(dateiname, Len(" (" & Strings.Right(Str(n), Len(Str(n)) - 1) & ")")) = " (" & Strings.Right(Str(n), Len(Str(n)) - 1) & ")" Then
                             ' Cuts the suffix found above off the end of the stem. For example,
                             ' "Urlaub (2)" loses Len(" (2)") = 4 characters and becomes "Urlaub".
                             dateiname = Strings.Left(dateiname, Len(dateiname) - Len(" (" & Strings.Right(Str(n), Len(Str(n)) - 1) & ")"))
@@ -110,7 +110,7 @@ Public Class Form15
                     End If
                     k = k - 1
                 Loop
-                If fehler_zuN = 1 Then
+                If fehler_zuN = 1 AndAlso Strings.Right(dateiname, Len(" (" & Strings.Right(Str(n), Len(Str(n)) - 1) & ")")) = " (" & Strings.Right(Str(n), Len(Str(n)) - 1) & ")" Then
                     dateiname = Strings.Left(dateiname, Len(dateiname) - Len(" (" & Strings.Right(Str(n), Len(Str(n)) - 1) & ")"))
                 Else
                     n = 2
@@ -223,13 +223,12 @@ Public Class Form15
                             Else
                                 abbruch_flag = MsgBox("Sollen alle weiteren Dateien überschrieben werden?", 3 + 32, "Datei existiert bereits")
                             End If
-                            If abbruch_flag = MsgBoxResult.No Then
-                                GoTo 10
-                            ElseIf abbruch_flag = MsgBoxResult.Cancel Then
+                            If abbruch_flag = MsgBoxResult.Cancel Then
                                 abbruch = 1
                                 GoTo 20
+                            ElseIf abbruch_flag = MsgBoxResult.Yes Then
+                                gefunden = -99
                             End If
-                            gefunden = -99
                         End If
                         ' Clears attributes such as read-only on the target so the overwrite can
                         ' go through.
@@ -304,11 +303,11 @@ Public Class Form15
                 MsgBox("Es trat ein Fehler auf. Der Vorgang wurde abgebrochen.", MsgBoxStyle.Critical, Me.Text)
             End If
         End If
-        ' The failure message is chosen by the bare title.
-        If Me.Text = "Kopieren" And failFlag = 1 Then MsgBox("Mindestens eine Datei konnte nicht kopiert werden.", 16, "Kopieren")
-        If Me.Text = "Copy" And failFlag = 1 Then MsgBox("At least one file could not be copied.", 16, "Copy")
-        If Me.Text = "Duplizieren" And failFlag = 1 Then MsgBox("Mindestens eine Datei konnte nicht dupliziert werden.", 16, "Duplizieren")
-        If Me.Text = "Duplicate" And failFlag = 1 Then MsgBox("At least one file could not be duplicated.", 16, "Duplicate")
+        ' The failure message is chosen by the title, with or without the paused suffix.
+        If Me.Text.StartsWith("Kopieren") And failFlag = 1 Then MsgBox("Mindestens eine Datei konnte nicht kopiert werden.", 16, "Kopieren")
+        If Me.Text.StartsWith("Copy") And failFlag = 1 Then MsgBox("At least one file could not be copied.", 16, "Copy")
+        If Me.Text.StartsWith("Duplizieren") And failFlag = 1 Then MsgBox("Mindestens eine Datei konnte nicht dupliziert werden.", 16, "Duplizieren")
+        If Me.Text.StartsWith("Duplicate") And failFlag = 1 Then MsgBox("At least one file could not be duplicated.", 16, "Duplicate")
         ' inside must be 0 before Close, or FormClosing would cancel the close.
         inside = 0
         Me.Hide()
