@@ -64,6 +64,7 @@ Public Class Form20
             ' Scans backwards for the last dot, so only the final extension is kept ("a.b.jpg"
             ' gives "jpg"). With no dot, file_ext stays empty.
             For m = Len(Form4.Sammelkorb_work.Items(i).ToString) To 1 Step -1
+                If Strings.Right(Strings.Left(Form4.Sammelkorb_work.Items(i).ToString, m), 1) = "\" Then Exit For
                 If Strings.Right(Strings.Left(Form4.Sammelkorb_work.Items(i).ToString, m), 1) = "." Then
                     file_ext = Strings.Right(Form4.Sammelkorb_work.Items(i).ToString, Len(Form4.Sammelkorb_work.Items(i).ToString) - m)
                     Exit For
@@ -91,13 +92,13 @@ Public Class Form20
                 di_path = di_path & TextBox2.Text & (i + 1).ToString(FormatString) & "." & file_ext
             End If
 
-            ' Cleared so errFlag reflects only setWaitAfterRefreshNow. A failing Rename is passed
-            ' over by On Error Resume Next without setting errFlag, and the loop goes on with the
-            ' next file.
+            ' Cleared so errFlag reflects setWaitAfterRefreshNow and Rename. A failing Rename sets
+            ' errFlag, and the loop goes on with the next file.
             Err().Clear()
             Form3.setWaitAfterRefreshNow()
             If Err().Number > 0 Then errFlag = 1
             Rename(Form4.Sammelkorb_work.Items(i).ToString, di_path)
+            If Err().Number > 0 Then errFlag = 1
         Next
 
         If errFlag = 1 Then
