@@ -37,8 +37,12 @@ Public Class Form35
                     selectedFile0 = Dir(Form4.Sammelkorb_work.Items.Item(num).ToString, vbDirectory Or vbHidden Or vbSystem Or vbReadOnly)
                 End If
                 Dim fNam As String = Form4.Location.Text
-                ' Search results span folders, so the folder comes from selectedFileDir.
-                If Form4.Location.Text = "Suchergebnis" Then fNam = selectedFileDir
+                ' Search results span folders, so the folder comes from the item's path, or from
+                ' selectedFileDir for a single item.
+                If Form4.Location.Text = "Suchergebnis" Then
+                    fNam = selectedFileDir
+                    If Form4.Sammelkorb_work.Items.Count > 1 Then fNam = IO.Path.GetDirectoryName(Form4.Sammelkorb_work.Items.Item(num).ToString).TrimEnd("\"c) & "\"
+                End If
                 xx = 0
                 ' Descriptions.oc holds line pairs: a file name, then its description. xx becomes
                 ' 1 if any listed name still exists in the folder, not only the selected one.
@@ -66,6 +70,7 @@ Public Class Form35
                         FileOpen(2, Form4.Thumbnails.Text & "\descrip.tmp", OpenMode.Output)
                         Do While Not EOF(1)
                             bak = LineInput(1)
+                            If EOF(1) Then Exit Do
                             desc = LineInput(1)
                             If CheckBox1.Checked = True Then
                                 If LCase(bak) = LCase(Dir(fNam & selectedFile0, vbDirectory Or vbHidden Or vbSystem Or vbReadOnly)) Then
@@ -92,7 +97,7 @@ Public Class Form35
 final:
                         Loop
                         ' No matching pair was found, so the new pair goes at the end.
-                        If f = 0 Then
+                        If f = 0 And TextBox1.Text <> "" Then
                             PrintLine(2, selectedFile0)
                             PrintLine(2, TextBox1.Text)
                         End If
@@ -163,13 +168,17 @@ schumm:
                 If Form4.Sammelkorb_work.Items.Count > 1 Then
                     selectedFile0 = Dir(Form4.Sammelkorb_work.Items.Item(num).ToString, vbDirectory Or vbHidden Or vbSystem Or vbReadOnly)
                 End If
-                If Form4.Location.Text = "Suchergebnis" Then fNam = selectedFileDir
+                If Form4.Location.Text = "Suchergebnis" Then
+                    fNam = selectedFileDir
+                    If Form4.Sammelkorb_work.Items.Count > 1 Then fNam = IO.Path.GetDirectoryName(Form4.Sammelkorb_work.Items.Item(num).ToString).TrimEnd("\"c) & "\"
+                End If
                 If IO.File.Exists(fNam & "Descriptions.oc") = True Then
                     FileOpen(1, fNam & "Descriptions.oc", OpenMode.Input)
                     xx = 0
                     FileOpen(2, Form4.Thumbnails.Text & "\descrip.tmp", OpenMode.Output)
                     Do While Not EOF(1)
                         bak = LineInput(1)
+                        If EOF(1) Then Exit Do
                         desc = LineInput(1)
                         ' The stored name is compared case-insensitively with selectedFile0 as it
                         ' stands, without Dir.
@@ -183,9 +192,21 @@ schumm:
                     Loop
                     FileClose(1)
                     FileClose(2)
+                    IO.File.SetAttributes(fNam & "Descriptions.oc", vbNormal)
+                    My.Computer.FileSystem.CopyFile(Form4.Thumbnails.Text & "\descrip.tmp", fNam & "Descriptions.oc", True)
+                    Dim la As Integer = 0, ln As Integer = 0
+                    la = FileLen(Form4.Thumbnails.Text & "\descrip.tmp")
+                    ln = FileLen(fNam & "Descriptions.oc")
+                    IO.File.SetAttributes(fNam & "Descriptions.oc", vbHidden)
+                    If la <> ln Then
+                        If Form4.lang.Text = "1" Then
+                            MsgBox("The description could not be removed because the folder is read-only.", vbCritical, Me.Text)
+                        Else
+                            MsgBox("Die Beschreibung konnte nicht entfernt werden, weil der Ordner schreibgeschützt ist.", vbCritical, Me.Text)
+                        End If
+                        Exit For
+                    End If
                 End If
-                IO.File.SetAttributes(fNam & "Descriptions.oc", vbNormal)
-                My.Computer.FileSystem.CopyFile(Form4.Thumbnails.Text & "\descrip.tmp", fNam & "Descriptions.oc", True)
             End If
         Next
         ' The temp file is reused for every item and deleted once, after the loop.
