@@ -36,7 +36,7 @@ Public Class Form3
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         On Error Resume Next
         Dim p As Integer
-        For p = 0 To ListView2.Items.Count - 1
+        For p = ListView2.Items.Count - 1 To 0 Step -1
             If CLng(ListView2.Items(p).Text) + 3600 < CLng(Fix((DateTime.Now - New DateTime(1970, 1, 1, 0, 0, 0, 0)).TotalSeconds)) Then
                 ListView2.Items.RemoveAt(p)
             End If
@@ -90,8 +90,10 @@ Public Class Form3
         Me.Cursor = Cursors.WaitCursor
         isBookmarks = 0
         Dim iconSize As New ImageList
+        Dim oldList As ImageList = ListView1.LargeImageList
         Form8.iconSizeMeasure.Font = ListView1.Font
         ListView1.LargeImageList = iconSize
+        If oldList IsNot Nothing Then oldList.Dispose()
         iconSize.ImageSize = New Size(CInt(Fix(Form8.iconSizeMeasure.Height / 1.2)), CInt(Fix(Form8.iconSizeMeasure.Height / 1.2)))
         Dim li As Icon
         ListView1.Items.Clear()
@@ -115,6 +117,7 @@ Public Class Form3
                     If iconSize.Images.ContainsKey(File1.Extension) = False Then
                         li = System.Drawing.Icon.ExtractAssociatedIcon(File1.FullName)
                         iconSize.Images.Add(File1.Extension, li)
+                        li.Dispose()
                     End If
                     ListView1.Items.Add(New ListViewItem(New String() {ListView2.Items(k).SubItems(1).Text}, File1.Extension))
                 End If
@@ -138,8 +141,10 @@ Public Class Form3
         Me.Cursor = Cursors.WaitCursor
         isBookmarks = 1
         Dim iconSize As New ImageList
+        Dim oldList As ImageList = ListView1.LargeImageList
         Form8.iconSizeMeasure.Font = ListView1.Font
         ListView1.LargeImageList = iconSize
+        If oldList IsNot Nothing Then oldList.Dispose()
         iconSize.ImageSize = New Size(CInt(Fix(Form8.iconSizeMeasure.Height / 1.2)), CInt(Fix(Form8.iconSizeMeasure.Height / 1.2)))
         ListView1.Items.Clear()
         Dim datei As String
