@@ -26,7 +26,9 @@ Partial Public Class Form1
 
         ' The first pass only looks for a stale entry, so an index with no stale entries is never
         ' rewritten.
+        Err.Clear()
         FileOpen(1, d1 & "Descriptions.oc", OpenMode.Input)
+        If Err.Number <> 0 Then Exit Sub
         While Not EOF(1)
             d2 = LineInput(1)
             d3 = LineInput(1)
@@ -84,7 +86,9 @@ Partial Public Class Form1
             d1 = Form2.Location.Text
         End If
 
+        Err.Clear()
         FileOpen(1, d1 & "Categorization.oc", OpenMode.Input)
+        If Err.Number <> 0 Then Exit Sub
         While Not EOF(1)
             d2 = LineInput(1)
             ' The last character of each line is not part of the name, so "Photos3" checks
@@ -164,6 +168,7 @@ Partial Public Class Form1
 
         ' Example: with location "C:\A\" and remembered path "C:\A\B\C\", str is cut to "C:\A\B\"
         ' and ale becomes "B".
+        If Len(str) <= le Then Exit Sub
         For i = le + 1 To Len(str)
             If Strings.Right(Strings.Left(str, i), 1) = "\" Then
                 le = i
