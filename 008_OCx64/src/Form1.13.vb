@@ -26,6 +26,7 @@ Partial Public Class Form1
                 If rememberSelected1 = ListView2.SelectedItems.Count Then
 
                 Else
+                    rememberSelected1 = ListView2.SelectedItems.Count
                     GoTo auswahl_geaendert
                 End If
                 rememberSelected1 = ListView2.SelectedItems.Count
@@ -35,6 +36,7 @@ Partial Public Class Form1
                 If rememberSelected0 = ListView1.SelectedItems.Count Then
 
                 Else
+                    rememberSelected0 = ListView1.SelectedItems.Count
                     GoTo auswahl_geaendert
                 End If
                 rememberSelected0 = ListView1.SelectedItems.Count
@@ -226,7 +228,7 @@ Redo1:
             ' wider than Vorschau minus four times Label1's left margin. With Label1.Left = 8 the
             ' allowed width is Vorschau.Width − 32. The loop relies on that label's Width
             ' following its text.
-            If Form2.quickviewPre.Width > (Vorschau.Width - (Label1.Left * 4)) Then
+            If Form2.quickviewPre.Width > (Vorschau.Width - (Label1.Left * 4)) AndAlso Len(Form2.quickviewPre.Text) > 0 Then
                 Form2.quickviewPre.Text = Microsoft.VisualBasic.Left(Form2.quickviewPre.Text, Len(Form2.quickviewPre.Text) - 1)
                 gekürzt = 1
                 GoTo Redo1
@@ -488,6 +490,7 @@ Redo1:
         sizeNotice.Visible = False
         Label9.Visible = False
         Label11.Visible = False
+        If PictureBox1.Image IsNot Nothing Then PictureBox1.Image.Dispose()
         PictureBox1.Image = Nothing
         PictureBox1.BackColor = Color.Transparent
         PictureBox1.Refresh()
@@ -561,22 +564,31 @@ Redo1:
                 End If
 
                 Dim bmp As FileStream = New FileStream(dn, FileMode.Open, FileAccess.Read)
+                Dim bmpQuelle As Image = Bitmap.FromStream(bmp)
+                Dim altesTempBild As Image = Form2.TempField.Image
 
                 Dim bmp2 As Bitmap
-                bmp2 = New Bitmap(Bitmap.FromStream(bmp).Width, Bitmap.FromStream(bmp).Height)
+                bmp2 = New Bitmap(bmpQuelle.Width, bmpQuelle.Height)
 
                 ' A GIF is drawn into a new bitmap of the same size and that copy is stored. Other
-                ' formats store the decoded image directly, and the stream is closed right after.
+                ' formats store a copy of the decoded image, and the stream is closed right after.
                 If LCase(Strings.Right(dn, 4)) = ".gif" Then
                     Using g As Graphics = Graphics.FromImage(bmp2)
-                        g.DrawImage(Bitmap.FromStream(bmp), 0, 0, bmp2.Width, bmp2.Height)
+                        g.DrawImage(bmpQuelle, 0, 0, bmp2.Width, bmp2.Height)
                     End Using
                     Form2.TempField.Image = bmp2.Clone
                 Else
-                    Form2.TempField.Image = Bitmap.FromStream(bmp)
+                    Form2.TempField.Image = New Bitmap(bmpQuelle)
                 End If
 
                 bmp.Close()
+                bmp2.Dispose()
+                bmpQuelle.Dispose()
+                If altesTempBild IsNot Nothing AndAlso altesTempBild IsNot Form2.TempField.Image Then altesTempBild.Dispose()
+                If quickviewOn2ndScreen = 1 AndAlso Form23.PictureBox1.Image IsNot Nothing Then
+                    Form23.PictureBox1.Image.Dispose()
+                    Form23.PictureBox1.Image = Nothing
+                End If
 
 
                 asd = 1
@@ -588,7 +600,7 @@ Redo1:
                     Dim destinationPoints As Point() = New Point(2) {}
                     destinationPoints(0) = New Point(Form2.TempField.Image.Width, Form2.TempField.Image.Height)
                     destinationPoints(1) = New Point(0, Form2.TempField.Image.Height)
-                    destinationPoints(2) = New Point(Form2.TempField.Image.Width, -1)
+                    destinationPoints(2) = New Point(Form2.TempField.Image.Width, 0)
 
                     Dim newbmp As Bitmap = New Bitmap(Form2.TempField.Image.Width, Form2.TempField.Image.Height)
                     Using gr As Graphics = Graphics.FromImage(newbmp)
@@ -677,12 +689,14 @@ Redo1:
                     Vorschau.Visible = True
                     qTaskSel0.Visible = True
                 End If
+                Dim gezeigtesBild As Image = PictureBox1.Image
+                If quickviewOn2ndScreen = 1 Then gezeigtesBild = Form23.PictureBox1.Image
                 If Form2.lang.Text = "1" Then
                     ' The marker is replaced by the shown image's size. A 4000×3000 photo turned a
                     ' quarter turn reads ", 3000x4000 pixels".
-                    Label8.Text = quickviewInfo.Replace("?#?", ", " & PictureBox1.Image.Width.ToString & "x" & PictureBox1.Image.Height.ToString & " pixels")
+                    Label8.Text = quickviewInfo.Replace("?#?", ", " & gezeigtesBild.Width.ToString & "x" & gezeigtesBild.Height.ToString & " pixels")
                 Else
-                    Label8.Text = quickviewInfo.Replace("?#?", ", " & PictureBox1.Image.Width.ToString & "x" & PictureBox1.Image.Height.ToString & " Pixel")
+                    Label8.Text = quickviewInfo.Replace("?#?", ", " & gezeigtesBild.Width.ToString & "x" & gezeigtesBild.Height.ToString & " Pixel")
                 End If
             End If
             Me.Cursor = Cursors.Arrow
@@ -761,8 +775,8 @@ Redo1:
                             ' Chr maps these to characters of the system's single-byte code page,
                             ' not to fixed Unicode points.
                             RichTextBox1.Text = RichTextBox1.Text.Replace("â€ž", Chr(132))
-                            RichTextBox1.Text = RichTextBox1.Text.Replace("â€œ", Chr(148))
-                            RichTextBox1.Text = RichTextBox1.Text.Replace("â€" & ChrW(157), Chr(147))
+                            RichTextBox1.Text = RichTextBox1.Text.Replace("â€œ", Chr(147))
+                            RichTextBox1.Text = RichTextBox1.Text.Replace("â€" & ChrW(157), Chr(148))
                             RichTextBox1.Text = RichTextBox1.Text.Replace("â€" & Chr(147), "–")
                             RichTextBox1.Text = RichTextBox1.Text.Replace("â€¢", "•")
                         End If
@@ -809,7 +823,9 @@ Redo1:
                 abtr = ","
                 ' File number 1 is used by both CSV passes and by the ZIP reader, so each FileOpen
                 ' must be followed by FileClose before the next one.
+                Err.Clear()
                 FileOpen(1, dn, OpenMode.Input)
+                If Err.Number <> 0 Then GoTo LeaveLoop
                 Do While Not EOF(1)
                     spltrs = 0
                     aktuell = LineInput(1)
@@ -851,7 +867,9 @@ Redo1:
                 ' and add no row, so layersneeded counts only filled rows.
                 Percent = (DateTime.UtcNow() - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds
                 layersneeded = 0
+                Err.Clear()
                 FileOpen(1, dn, OpenMode.Input)
+                If Err.Number <> 0 Then GoTo LeaveLoop
                 Do While Not EOF(1)
                     spltrs = 0
                     aktuell = LineInput(1)
@@ -879,11 +897,13 @@ Redo1:
                         ' When the budget runs out, a notice is written in the first cell of the
                         ' row after the last one filled, and reading stops.
                         If Percent + 5000 <= (DateTime.UtcNow() - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds Then
-                            DataGridView1.CurrentCell = DataGridView1.Item(0, layersneeded + 1)
+                            Dim hinweisGrid As DataGridView = DataGridView1
+                            If quickviewOn2ndScreen = 1 Then hinweisGrid = Form23.DataGridView1
+                            hinweisGrid.CurrentCell = hinweisGrid.Item(0, layersneeded + 1)
                             If Form2.lang.Text = "1" Then
-                                DataGridView1.CurrentCell.Value = "[Preview ends here]"
+                                hinweisGrid.CurrentCell.Value = "[Preview ends here]"
                             Else
-                                DataGridView1.CurrentCell.Value = "[Vorschau endet hier]"
+                                hinweisGrid.CurrentCell.Value = "[Vorschau endet hier]"
 
                             End If
                             GoTo LeaveLoop
@@ -1294,7 +1314,7 @@ PEP_JustLeave2:
 
         ' From here the links follow unbekannt, the type found before the size limit. The copy and
         ' move links appear only when the second file window is enabled.
-        If unbekannt = 0 Or unbekannt = 7 Or unbekannt = 8 Then
+        If unbekannt = 0 Or unbekannt = 7 Or unbekannt = 8 Or unbekannt = 10 Then
             If Form2.lang.Text = "1" Then
                 If ZweitesDateifensterToolStripMenuItem1.Checked = True Then
                     taskSel0.Text = "Copy to Other File Window"
