@@ -118,6 +118,13 @@ Partial Public Class Form1
 
             ' Each .ocpl file is read as seven lines: header, name, title, info and three
             ' capability lines.
+            ocpl_content = ""
+            ocpl_name = ""
+            ocpl_title = ""
+            ocpl_info = ""
+            ocpl_supported = ""
+            ocpl_supportedw = ""
+            ocpl_supportedc = ""
             FileOpen(1, ocpl_file & hfile, OpenMode.Input)
             ocpl_content = LineInput(1)
             ocpl_name = LineInput(1)
@@ -472,8 +479,8 @@ Partial Public Class Form1
             If GetSetting("Operation Center x64 Platform", "Settings", "Sort2", 0) = 5 Then ListView2.Sorting = SortOrder.Descending
             If GetSetting("Operation Center x64 Platform", "Settings", "Window2_List", 1) = 0 Then ListView2.View = View.List
             EinlesenLokal()
-            noRefreshSoundNow = 0
         End If
+        noRefreshSoundNow = 0
 
         Form2.Fenster.Text = "1"
         ListView1.Focus()
