@@ -326,12 +326,13 @@ Partial Public Class Form1
         End If
 
         If Taste = 2 Then
+            ' With Ctrl held, Label3 lists the Ctrl shortcuts. The description entry appears only
+            ' while column 4 of the active pane is visible, as Ctrl+F7 below requires.
+            Dim descrSichtbar As Boolean = If(Form2.Fenster.Text = "2", ListView2, ListView1).Columns(4).Width > 1
             If Form2.lang.Text = "1" Then
-                ' With Ctrl held, Label3 lists the Ctrl shortcuts. The description entry appears
-                ' only while column 4 is visible.
-                If ListView2.Columns(4).Width > 1 Then Label3.Text = "Ctrl+F1: List     Ctrl+F2: Details     Ctrl+F3 Sort by Name     Ctrl+F4 Sort by Size     Ctrl+F5 Sort by Type     Ctrl+F6 Sort by Date     Ctrl+F7 Sort by Description" Else Label3.Text = "Ctrl+F1: List     Ctrl+F2: Details     Ctrl+F3 Sort by Name     Ctrl+F4 Sort by Size     Ctrl+F5 Sort by Type     Ctrl+F6 Sort by Date"
+                If descrSichtbar Then Label3.Text = "Ctrl+F1: List     Ctrl+F2: Details     Ctrl+F3 Sort by Name     Ctrl+F4 Sort by Size     Ctrl+F5 Sort by Type     Ctrl+F6 Sort by Date     Ctrl+F7 Sort by Description" Else Label3.Text = "Ctrl+F1: List     Ctrl+F2: Details     Ctrl+F3 Sort by Name     Ctrl+F4 Sort by Size     Ctrl+F5 Sort by Type     Ctrl+F6 Sort by Date"
             Else
-                If ListView1.Columns(4).Width > 1 Then Label3.Text = "Strg+F1: Liste     Strg+F2: Details     Strg+F3 Sortieren nach Name     Strg+F4 Sortieren nach Größe     Strg+F5 Sortieren nach Typ     Strg+F6 Sortieren nach Datum     Strg+F7 Sortieren nach Beschreibung" Else Label3.Text = "Strg+F1: Liste     Strg+F2: Details     Strg+F3 Sortieren nach Name     Strg+F4 Sortieren nach Größe     Strg+F5 Sortieren nach Typ     Strg+F6 Sortieren nach Datum"
+                If descrSichtbar Then Label3.Text = "Strg+F1: Liste     Strg+F2: Details     Strg+F3 Sortieren nach Name     Strg+F4 Sortieren nach Größe     Strg+F5 Sortieren nach Typ     Strg+F6 Sortieren nach Datum     Strg+F7 Sortieren nach Beschreibung" Else Label3.Text = "Strg+F1: Liste     Strg+F2: Details     Strg+F3 Sortieren nach Name     Strg+F4 Sortieren nach Größe     Strg+F5 Sortieren nach Typ     Strg+F6 Sortieren nach Datum"
             End If
             ' 65, 67 and 88 are A, C and X.
             If v = 65 Then
