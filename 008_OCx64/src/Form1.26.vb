@@ -12,13 +12,14 @@ Partial Public Class Form1
         Dim Startwert As Integer = 0
         Dim SearchPos As Integer = 0
         If RichTextBox1.Visible = True Then
-            Startwert = RichTextBox1.SelectionStart
+            Startwert = RichTextBox1.SelectionStart - If(RichTextBox1.SelectionLength = 0, 1, 0)
             SearchPos = 0
             ' When CheckBox1 is checked the search is case-sensitive; otherwise case is ignored.
             If CheckBox1.Checked = True Then
                 ' InStr counts from 1 but SelectionStart counts from 0, so adding 2 starts one
-                ' character past the current selection. Repeated clicks then step to the next
-                ' match instead of finding the same one again.
+                ' character past the start of the current selection, or at the caret when nothing
+                ' is selected. Repeated clicks then step to the next match instead of finding the
+                ' same one again.
                 SearchPos = InStr(Startwert + 2, RichTextBox1.Text, TextBox1.Text, CompareMethod.Binary)
             Else
                 SearchPos = InStr(Startwert + 2, RichTextBox1.Text, TextBox1.Text, CompareMethod.Text)
