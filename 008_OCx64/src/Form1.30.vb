@@ -226,7 +226,11 @@ Partial Public Class Form1
             Dim objFileStream As New System.IO.FileStream(walldir, IO.FileMode.Open, IO.FileAccess.Read)
             Form2.TempField.Image = Nothing
             Form2.TempField.Image = Image.FromStream(objFileStream)
-            objFileStream.Close()
+            If Form2.TempField.Image Is Nothing Then
+                objFileStream.Close()
+                Me.Cursor = Cursors.Arrow
+                Exit Sub
+            End If
 
             Dim old As Integer = 1
             Dim wallImage As Object
@@ -236,12 +240,13 @@ Partial Public Class Form1
                 Dim g As Graphics
                 ' The three points are where the source's upper-left, upper-right and lower-left
                 ' corners land. A 180° turn keeps width and height.
-                Dim destinationPoints() As Point = {New Point(Form2.TempField.Image.Width, Form2.TempField.Image.Height), New Point(0, Form2.TempField.Image.Height), New Point(Form2.TempField.Image.Width, -1)}
+                Dim destinationPoints() As Point = {New Point(Form2.TempField.Image.Width, Form2.TempField.Image.Height), New Point(0, Form2.TempField.Image.Height), New Point(Form2.TempField.Image.Width, 0)}
                 rotateImage = New Bitmap(Form2.TempField.Image.Width, Form2.TempField.Image.Height)
                 g = Graphics.FromImage(rotateImage)
                 g.DrawImage(Form2.TempField.Image, destinationPoints)
                 g.Dispose()
                 wallImage = New Bitmap(rotateImage, rotateImage.Width, rotateImage.Height)
+                rotateImage.Dispose()
                 old = 0
             End If
 
@@ -256,6 +261,7 @@ Partial Public Class Form1
                 g.DrawImage(Form2.TempField.Image, destinationPoints)
                 g.Dispose()
                 wallImage = New Bitmap(rotateImage, rotateImage.Width, rotateImage.Height)
+                rotateImage.Dispose()
                 old = 0
             End If
 
@@ -270,6 +276,7 @@ Partial Public Class Form1
                 g.DrawImage(Form2.TempField.Image, destinationPoints)
                 g.Dispose()
                 wallImage = New Bitmap(rotateImage, rotateImage.Width, rotateImage.Height)
+                rotateImage.Dispose()
                 old = 0
             End If
 
@@ -278,6 +285,7 @@ Partial Public Class Form1
             If old = 1 Then
                 wallImage = New Bitmap(Form2.TempField.Image, Form2.TempField.Image.Width, Form2.TempField.Image.Height)
             End If
+            objFileStream.Close()
 
             ' Attributes are set to Normal so a read-only copy can still be deleted. Both formats
             ' are removed so only the file written below remains. If a file is missing, these
@@ -309,8 +317,12 @@ Partial Public Class Form1
                 End Using
             End If
 
+            wallImage.Dispose()
+
             ' Replaces the loaded photo in TempField with a copy of the Clear image.
+            Dim replacedImage As Image = Form2.TempField.Image
             Form2.TempField.Image = Form2.Clear.Image.Clone
+            replacedImage.Dispose()
 
             ' The helper starts only after the new wallpaper file has been saved.
             VB.Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /wallpaper", AppWinStyle.NormalFocus, False)
