@@ -8,10 +8,11 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' With On Error Resume Next a failing step is skipped and the method carries on. With no
-    ''' selected item, SelectedItems(0) fails and the image is not replaced.
+    ''' selected item, SelectedItems(0) fails, no image is loaded and the method returns.
     ''' </summary>
     Sub showEXIF()
         On Error Resume Next
+        Form2.EXIF_Field.Image = Nothing
 
         If Form2.Fenster.Text = "2" Then
             'EXIF-Darstellung für 2 Fenster
@@ -20,6 +21,7 @@ Partial Public Class Form1
             'EXIF-Darstellung für 1 Fenster
             Form2.EXIF_Field.Image = Image.FromFile(Form2.Location.Text & ListView1.SelectedItems(0).Text)
         End If
+        If Form2.EXIF_Field.Image Is Nothing Then Exit Sub
 
 
         Form62.ListBox1.Items.Clear()
@@ -517,7 +519,7 @@ Partial Public Class Form1
             End If
 
             If LesezeichenAnwendungenToolStripMenuItem.Checked = True Then
-                neuerHor = neuerHor + LesezeichenAnwendungenToolStripMenuItem.Width
+                neuerHor = neuerHor + leftContainer.Width
             End If
 
             Form4.Left = neuerHor
@@ -531,7 +533,7 @@ Partial Public Class Form1
 
             If Form2.Fenster.Text = "2" Then
                 If LesezeichenAnwendungenToolStripMenuItem.Checked = True Then
-                    neuerHor = neuerHor + LesezeichenAnwendungenToolStripMenuItem.Width
+                    neuerHor = neuerHor + leftContainer.Width
                 End If
 
                 ' The right container's width is added only when the Layout setting is 1. A
@@ -544,7 +546,7 @@ Partial Public Class Form1
                 neuerHor = neuerHor + Dateifenster2.Width / 2 - Form4.Width / 2
             Else
                 If LesezeichenAnwendungenToolStripMenuItem.Checked = True Then
-                    neuerHor = neuerHor + LesezeichenAnwendungenToolStripMenuItem.Width
+                    neuerHor = neuerHor + leftContainer.Width
                 End If
 
                 neuerHor = neuerHor + Dateifenster1.Width / 2 - Form4.Width / 2
@@ -629,7 +631,7 @@ Partial Public Class Form1
             End If
 
             If LesezeichenAnwendungenToolStripMenuItem.Checked = True Then
-                neuerHor = neuerHor + LesezeichenAnwendungenToolStripMenuItem.Width
+                neuerHor = neuerHor + leftContainer.Width
             End If
 
             Form4.Left = neuerHor
@@ -643,7 +645,7 @@ Partial Public Class Form1
 
             If Form2.Fenster.Text = "2" Then
                 If LesezeichenAnwendungenToolStripMenuItem.Checked = True Then
-                    neuerHor = neuerHor + LesezeichenAnwendungenToolStripMenuItem.Width
+                    neuerHor = neuerHor + leftContainer.Width
                 End If
 
                 If GetSetting("Operation Center x64 Platform", "Settings", "Layout", 2) = 1 Then
@@ -654,7 +656,7 @@ Partial Public Class Form1
                 neuerHor = neuerHor + Dateifenster2.Width / 2 - Form4.Width / 2
             Else
                 If LesezeichenAnwendungenToolStripMenuItem.Checked = True Then
-                    neuerHor = neuerHor + LesezeichenAnwendungenToolStripMenuItem.Width
+                    neuerHor = neuerHor + leftContainer.Width
                 End If
 
                 neuerHor = neuerHor + Dateifenster1.Width / 2 - Form4.Width / 2
