@@ -294,7 +294,7 @@ Partial Public Class Form1
         Dim attributes As Integer
         attributes = 0
         If selectedCount = 1 Then
-            attributes = GetAttr(itemPath)
+            attributes = GetAttr(itemPath) And 39
             Dim var_archive As Integer
             Dim var_hidden As Integer
             Dim var_readonly As Integer
@@ -303,9 +303,9 @@ Partial Public Class Form1
             var_hidden = 0
             var_readonly = 0
             var_system = 0
-            ' Only these exact GetAttr values are mapped: 1 read-only, 2 hidden, 4 system, 16
-            ' directory, 32 archive, and their sums. For example, 33 is archive plus read-only. A
-            ' value with any other flag set leaves all four boxes unchecked.
+            ' The GetAttr value is reduced to 1 read-only, 2 hidden, 4 system and 32 archive, and
+            ' their sums are mapped. For example, 33 is archive plus read-only. Other flags, such as
+            ' 16 directory, are ignored.
             If attributes = 1 Then
                 var_readonly = 1
             End If
