@@ -34,8 +34,8 @@ Partial Public Class Form1
                 ' area's far edge on each side. For a 1920-wide area at 0, the left is 9.6 and the
                 ' width is 1920 - 19.2 = 1900.8; the fractions are rounded when assigned to the
                 ' Integer form bounds.
-                Wind_lef = My.Computer.Screen.WorkingArea.Left + GetSetting("Operation Center x64 Platform", "Settings", "Window_left", My.Computer.Screen.WorkingArea.Left + Wids * 0.005)
-                Wind_top = My.Computer.Screen.WorkingArea.Top + GetSetting("Operation Center x64 Platform", "Settings", "Window_top", My.Computer.Screen.WorkingArea.Top + Tops * 0.005)
+                Wind_lef = GetSetting("Operation Center x64 Platform", "Settings", "Window_left", My.Computer.Screen.WorkingArea.Left + Wids * 0.005)
+                Wind_top = GetSetting("Operation Center x64 Platform", "Settings", "Window_top", My.Computer.Screen.WorkingArea.Top + Tops * 0.005)
                 Wind_wid = GetSetting("Operation Center x64 Platform", "Settings", "Window_width", My.Computer.Screen.WorkingArea.Width - Wids * 0.01)
                 Wind_hei = GetSetting("Operation Center x64 Platform", "Settings", "Window_height", My.Computer.Screen.WorkingArea.Height - Tops * 0.01)
                 Left = Wind_lef
