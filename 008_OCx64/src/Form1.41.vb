@@ -67,13 +67,19 @@ Partial Public Class Form1
         ' folder still exists are kept, so stale tags are dropped on every save.
         If hasCateg = 1 Then
             'If file content is already sorted to query if a file is linked, all files on the current folder will be checked
+            Err.Clear()
             If Form2.Fenster.Text = "2" Then
                 FileOpen(1, Form2.Location_b.Text & "Categorization.oc", OpenMode.Input)
             Else
                 FileOpen(1, Form2.Location.Text & "Categorization.oc", OpenMode.Input)
             End If
+            If Err.Number <> 0 Then Exit Sub
             While EOF(1) = False
                 f = LineInput(1)
+                If Err.Number <> 0 Then
+                    FileClose(1)
+                    Exit Sub
+                End If
                 If Form2.Fenster.Text = "2" Then
                     If My.Computer.FileSystem.DirectoryExists(Strings.Left((Form2.Location_b.Text & f), Len(Form2.Location_b.Text & f) - 1)) Then
                         Form2.Temp_List.Items.Add(f)
@@ -190,13 +196,19 @@ Partial Public Class Form1
 
         If hasCateg = 1 Then
             'If file content is already sorted to query if a file is linked, all files on the current folder will be checked
+            Err.Clear()
             If Form2.Fenster.Text = "2" Then
                 FileOpen(1, Form2.Location_b.Text & "Categorization.oc", OpenMode.Input)
             Else
                 FileOpen(1, Form2.Location.Text & "Categorization.oc", OpenMode.Input)
             End If
+            If Err.Number <> 0 Then Exit Sub
             While EOF(1) = False
                 f = LineInput(1)
+                If Err.Number <> 0 Then
+                    FileClose(1)
+                    Exit Sub
+                End If
                 If Form2.Fenster.Text = "2" Then
                     If My.Computer.FileSystem.DirectoryExists(Strings.Left((Form2.Location_b.Text & f), Len(Form2.Location_b.Text & f) - 1)) Then
                         Form2.Temp_List.Items.Add(f)
