@@ -275,11 +275,11 @@ Partial Public Class Form1
             Dim positionX As Integer = My.Computer.Screen.WorkingArea.Left + My.Computer.Screen.WorkingArea.Width
             Dim positionY As Integer = My.Computer.Screen.WorkingArea.Top + My.Computer.Screen.WorkingArea.Height
 
-            ' The stored offset is added to the working-area origin. Defaults for a 1920 x 1040
-            ' area at 0,0: left 9.6, top 5.2, width 1900.8, height 1029.6; they are rounded to
-            ' whole pixels when assigned.
-            Dim windowLeft As Double = (My.Computer.Screen.WorkingArea.Left + GetSetting("Operation Center x64 Platform", "Settings", "Window_left", (My.Computer.Screen.WorkingArea.Left + (positionX * 0.005))))
-            Dim windowTop As Double = (My.Computer.Screen.WorkingArea.Top + GetSetting("Operation Center x64 Platform", "Settings", "Window_top", (My.Computer.Screen.WorkingArea.Top + (positionY * 0.005))))
+            ' The stored position is absolute; only the defaults are offset from the working-area
+            ' origin. Defaults for a 1920 x 1040 area at 0,0: left 9.6, top 5.2, width 1900.8,
+            ' height 1029.6; they are rounded to whole pixels when assigned.
+            Dim windowLeft As Double = (GetSetting("Operation Center x64 Platform", "Settings", "Window_left", (My.Computer.Screen.WorkingArea.Left + (positionX * 0.005))))
+            Dim windowTop As Double = (GetSetting("Operation Center x64 Platform", "Settings", "Window_top", (My.Computer.Screen.WorkingArea.Top + (positionY * 0.005))))
             Dim windowWidth As String = GetSetting("Operation Center x64 Platform", "Settings", "Window_width", (My.Computer.Screen.WorkingArea.Width - (positionX * 0.01)))
             Dim windowHeight As String = GetSetting("Operation Center x64 Platform", "Settings", "Window_height", (My.Computer.Screen.WorkingArea.Height - (positionY * 0.01)))
 
