@@ -100,7 +100,7 @@ Partial Public Class Form1
             If (ListView2.SelectedItems.Count = 0) Then Exit Sub
             If (ListView2.SelectedItems.Count > 1) Then Exit Sub
             Me.Cursor = Cursors.WaitCursor
-            Type = Microsoft.VisualBasic.Left(ListView2.SelectedItems(0).SubItems(6).Text, 8)
+            Type = LCase(Microsoft.VisualBasic.Left(ListView2.SelectedItems(0).SubItems(6).Text, 8))
             For i = 0 To ListView2.Items.Count - 1
                 If LCase(Microsoft.VisualBasic.Left(ListView2.Items(i).SubItems(6).Text, 8)) = Type Then
                     ListView2.Items(i).Selected = True
@@ -111,7 +111,7 @@ Partial Public Class Form1
             If (ListView1.SelectedItems.Count = 0) Then Exit Sub
             If (ListView1.SelectedItems.Count > 1) Then Exit Sub
             Me.Cursor = Cursors.WaitCursor
-            Type = Microsoft.VisualBasic.Left(ListView1.SelectedItems(0).SubItems(6).Text, 8)
+            Type = LCase(Microsoft.VisualBasic.Left(ListView1.SelectedItems(0).SubItems(6).Text, 8))
             For z = 0 To ListView1.Items.Count - 1
                 If LCase(Microsoft.VisualBasic.Left(ListView1.Items(z).SubItems(6).Text, 8)) = Type Then
                     ListView1.Items(z).Selected = True
