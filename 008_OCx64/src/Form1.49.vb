@@ -336,15 +336,18 @@ Partial Public Class Form1
         If GetSetting("Operation Center x64 Platform", "Settings", "Show_Status", 1) = 1 Then
             SaveSetting("Operation Center x64 Platform", "Settings", "Show_Status", 0)
             StatusToolStripMenuItem.Checked = False
+            ToolStripButton40.Checked = False
             Status1.Visible = False
             Status2.Visible = False
         Else
             ' Unlike the toolbar button, this saves 1 explicitly. Both forms read back as shown.
             SaveSetting("Operation Center x64 Platform", "Settings", "Show_Status", 1)
             StatusToolStripMenuItem.Checked = True
+            ToolStripButton40.Checked = True
             Status1.Visible = True
             Status2.Visible = True
         End If
+        resizing(0)
     End Sub
 
     Private Sub TastenbelegungToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles TastenbelegungToolStripMenuItem1.Click
@@ -362,6 +365,7 @@ Partial Public Class Form1
                 Tastenbelegung.Visible = True
             End If
         End If
+        resizing(0)
     End Sub
 
     ''' <summary>
