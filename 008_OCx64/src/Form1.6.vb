@@ -336,102 +336,104 @@ Partial Public Class Form1
         Mover_BR.BackColor = Header.BackColor
 
         ' Mover_Tb'
+        Dim p As New Pen(Form2.backCol7.BackColor)
         Dim b As Bitmap = New Bitmap(20000, Mover_Tb.Height)
         Using g As Graphics = Graphics.FromImage(b)
-            g.DrawLine(New Pen(Form2.backCol7.BackColor), 0, 0, 20000, 0)
+            g.DrawLine(p, 0, 0, 20000, 0)
         End Using
-        Mover_Tb.BackgroundImage = b
+        replaceBackgroundImage(Mover_Tb, b)
 
         ' The line sits on the last row, Height - 1, so it hugs the outer bottom edge. The right
         ' strip does the same with Width - 1.
         b = New Bitmap(20000, Mover_Bb.Height)
         Using g As Graphics = Graphics.FromImage(b)
-            g.DrawLine(New Pen(Form2.backCol7.BackColor), 0, b.Height - 1, 20000, b.Height - 1)
+            g.DrawLine(p, 0, b.Height - 1, 20000, b.Height - 1)
         End Using
-        Mover_Bb.BackgroundImage = b
+        replaceBackgroundImage(Mover_Bb, b)
 
         b = New Bitmap(Mover_Lb.Width, 20000)
         Using g As Graphics = Graphics.FromImage(b)
-            g.DrawLine(New Pen(Form2.backCol7.BackColor), 0, 0, 0, 20000)
+            g.DrawLine(p, 0, 0, 0, 20000)
         End Using
-        Mover_Lb.BackgroundImage = b
+        replaceBackgroundImage(Mover_Lb, b)
 
         b = New Bitmap(Mover_Rb.Width, 20000)
         Using g As Graphics = Graphics.FromImage(b)
-            g.DrawLine(New Pen(Form2.backCol7.BackColor), b.Width - 1, 0, b.Width - 1, 20000)
+            g.DrawLine(p, b.Width - 1, 0, b.Width - 1, 20000)
         End Using
-        Mover_Rb.BackgroundImage = b
+        replaceBackgroundImage(Mover_Rb, b)
 
         b = New Bitmap(Mover_TL2b.Width, 500)
         Using g As Graphics = Graphics.FromImage(b)
-            g.DrawLine(New Pen(Form2.backCol7.BackColor), 0, 0, 0, 500)
-            g.DrawLine(New Pen(Form2.backCol7.BackColor), 0, 0, 500, 0)
+            g.DrawLine(p, 0, 0, 0, 500)
+            g.DrawLine(p, 0, 0, 500, 0)
         End Using
-        Mover_TL2b.BackgroundImage = b
+        replaceBackgroundImage(Mover_TL2b, b)
 
         ' Mover_BLb gets a second, 500 px wide bitmap further down, and that one replaces this.
         ' The same happens to Mover_BRb.
         b = New Bitmap(Mover_BLb.Width, 500)
         Using g As Graphics = Graphics.FromImage(b)
-            g.DrawLine(New Pen(Form2.backCol7.BackColor), 0, b.Height - 1, 500, b.Height - 1)
+            g.DrawLine(p, 0, b.Height - 1, 500, b.Height - 1)
         End Using
-        Mover_BLb.BackgroundImage = b
+        replaceBackgroundImage(Mover_BLb, b)
 
         b = New Bitmap(Mover_TR2b.Width, 500)
         Using g As Graphics = Graphics.FromImage(b)
-            g.DrawLine(New Pen(Form2.backCol7.BackColor), b.Width - 1, 0, b.Width - 1, 500)
-            g.DrawLine(New Pen(Form2.backCol7.BackColor), 0, 0, 500, 0)
+            g.DrawLine(p, b.Width - 1, 0, b.Width - 1, 500)
+            g.DrawLine(p, 0, 0, 500, 0)
         End Using
-        Mover_TR2b.BackgroundImage = b
+        replaceBackgroundImage(Mover_TR2b, b)
 
         b = New Bitmap(Mover_BRb.Width, 500)
         Using g As Graphics = Graphics.FromImage(b)
-            g.DrawLine(New Pen(Form2.backCol7.BackColor), 0, b.Height - 1, 500, b.Height - 1)
+            g.DrawLine(p, 0, b.Height - 1, 500, b.Height - 1)
         End Using
-        Mover_BRb.BackgroundImage = b
+        replaceBackgroundImage(Mover_BRb, b)
 
         b = New Bitmap(500, Mover_TLb.Height)
         Using g As Graphics = Graphics.FromImage(b)
-            g.DrawLine(New Pen(Form2.backCol7.BackColor), 0, 0, 500, 0)
+            g.DrawLine(p, 0, 0, 500, 0)
         End Using
-        Mover_TLb.BackgroundImage = b
+        replaceBackgroundImage(Mover_TLb, b)
 
         b = New Bitmap(500, Mover_TRb.Height)
         Using g As Graphics = Graphics.FromImage(b)
-            g.DrawLine(New Pen(Form2.backCol7.BackColor), 0, 0, 500, 0)
+            g.DrawLine(p, 0, 0, 500, 0)
         End Using
-        Mover_TRb.BackgroundImage = b
+        replaceBackgroundImage(Mover_TRb, b)
 
         b = New Bitmap(500, Mover_BLb.Height)
         Using g As Graphics = Graphics.FromImage(b)
-            g.DrawLine(New Pen(Form2.backCol7.BackColor), 0, b.Height - 1, 500, b.Height - 1)
+            g.DrawLine(p, 0, b.Height - 1, 500, b.Height - 1)
         End Using
-        Mover_BLb.BackgroundImage = b
+        replaceBackgroundImage(Mover_BLb, b)
 
         b = New Bitmap(500, Mover_BRb.Height)
         Using g As Graphics = Graphics.FromImage(b)
-            g.DrawLine(New Pen(Form2.backCol7.BackColor), 0, b.Height - 1, 500, b.Height - 1)
+            g.DrawLine(p, 0, b.Height - 1, 500, b.Height - 1)
         End Using
-        Mover_BRb.BackgroundImage = b
+        replaceBackgroundImage(Mover_BRb, b)
 
         b = New Bitmap(Mover_BL2b.Width, 500)
         Using g As Graphics = Graphics.FromImage(b)
-            g.DrawLine(New Pen(Form2.backCol7.BackColor), 0, 0, 0, 500)
+            g.DrawLine(p, 0, 0, 0, 500)
             ' The bottom line is placed at Mover_BL2's height rather than the bitmap's. It
             ' therefore falls inside the 500 px bitmap only while Mover_BL2 is at most 500 px
             ' tall.
-            g.DrawLine(New Pen(Form2.backCol7.BackColor), 0, Mover_BL2.Height - 1, b.Width - 1, Mover_BL2.Height - 1)
+            g.DrawLine(p, 0, Mover_BL2.Height - 1, b.Width - 1, Mover_BL2.Height - 1)
         End Using
-        Mover_BL2b.BackgroundImage = b
+        replaceBackgroundImage(Mover_BL2b, b)
 
         b = New Bitmap(Mover_BR2b.Width, 500)
         Using g As Graphics = Graphics.FromImage(b)
-            g.DrawLine(New Pen(Form2.backCol7.BackColor), b.Width - 1, 0, b.Width - 1, 500)
+            g.DrawLine(p, b.Width - 1, 0, b.Width - 1, 500)
             ' The same rule as the left corner applies: the line is drawn at Mover_BR2's height
             ' and is visible only up to 500 px.
-            g.DrawLine(New Pen(Form2.backCol7.BackColor), 0, Mover_BR2.Height - 1, b.Width - 1, Mover_BR2.Height - 1)
+            g.DrawLine(p, 0, Mover_BR2.Height - 1, b.Width - 1, Mover_BR2.Height - 1)
         End Using
-        Mover_BR2b.BackgroundImage = b
+        replaceBackgroundImage(Mover_BR2b, b)
+        p.Dispose()
 
         ' This pushes the inner strips flush to the outer edge. For example, Mover_R at 8 px wide
         ' with Mover_Rb at 1 px gives Left = 7.
@@ -1055,6 +1057,12 @@ Partial Public Class Form1
 
         End If
 
+    End Sub
+
+    Private Sub replaceBackgroundImage(target As Control, img As Image)
+        Dim old As Image = target.BackgroundImage
+        target.BackgroundImage = img
+        If old IsNot Nothing AndAlso old IsNot img Then old.Dispose()
     End Sub
 
 End Class
