@@ -85,9 +85,9 @@ Partial Public Class Form1
                 Exit For
             End If
         Next
-        ' Looks through the first 256 environment entries for WINDIR and ignores case. If it is
+        ' Looks through environment entries 1 to 255 for WINDIR and ignores case. If it is
         ' not found, WinDir keeps its previous text.
-        For i = 0 To 255
+        For i = 1 To 255
             If Microsoft.VisualBasic.Left(LCase(Environ(i)), 7) = "windir=" Then
                 Form2.WinDir.Text = Microsoft.VisualBasic.Right(Environ(i), Len(Environ(i)) - 7)
                 Exit For
@@ -131,12 +131,12 @@ Partial Public Class Form1
 
         Dim MainWindowXWidth As Integer = Screen.PrimaryScreen.WorkingArea.Left + Screen.PrimaryScreen.WorkingArea.Width
         Dim MainWindowYHeight As Integer = Screen.PrimaryScreen.WorkingArea.Top + Screen.PrimaryScreen.WorkingArea.Height
-        ' Saved Window_left and Window_top count from the working-area edge, and WorkingArea.Left
-        ' or Top is added when they are read. With a working area at 0,0 of 1920x1040, the
-        ' defaults give left 9.6, width 1900.8 and height 1029.6. Assigning these to the Integer
-        ' form properties rounds them to 10, 1901 and 1030.
-        Dim iMainLeft As Double = Screen.PrimaryScreen.WorkingArea.Left + GetSetting("Operation Center x64 Platform", "Settings", "Window_left", Screen.PrimaryScreen.WorkingArea.Left + MainWindowXWidth * 0.005)
-        Dim iMainTop As Double = Screen.PrimaryScreen.WorkingArea.Top + GetSetting("Operation Center x64 Platform", "Settings", "Window_top", Screen.PrimaryScreen.WorkingArea.Top + MainWindowYHeight * 0.005)
+        ' Saved Window_left and Window_top are absolute screen positions (the form's Left and
+        ' Top); only the defaults count from the working-area edge. With a working area at 0,0 of
+        ' 1920x1040, the defaults give left 9.6, width 1900.8 and height 1029.6. Assigning these
+        ' to the Integer form properties rounds them to 10, 1901 and 1030.
+        Dim iMainLeft As Double = GetSetting("Operation Center x64 Platform", "Settings", "Window_left", Screen.PrimaryScreen.WorkingArea.Left + MainWindowXWidth * 0.005)
+        Dim iMainTop As Double = GetSetting("Operation Center x64 Platform", "Settings", "Window_top", Screen.PrimaryScreen.WorkingArea.Top + MainWindowYHeight * 0.005)
         Dim iMainWidth As String = GetSetting("Operation Center x64 Platform", "Settings", "Window_width", Screen.PrimaryScreen.WorkingArea.Width - MainWindowXWidth * 0.01)
         Dim iMainHeight As String = GetSetting("Operation Center x64 Platform", "Settings", "Window_height", Screen.PrimaryScreen.WorkingArea.Height - MainWindowYHeight * 0.01)
         Left = iMainLeft
