@@ -121,6 +121,7 @@ Public Class Form20
         If lastDrives <> ldString Then
             lastDrives = ""
             ListBox1.Items.Clear()
+            driveSelected = 0
             For i = 0 To My.Computer.FileSystem.Drives.Count - 1
                 Drive = Strings.Left(My.Computer.FileSystem.Drives(i).ToString(), 2)
                 If My.Computer.FileSystem.Drives(i).VolumeLabel = "" Then
@@ -182,7 +183,11 @@ Public Class Form20
         End If
 
         If My.Computer.FileSystem.DirectoryExists(TextBox1.Text) = False Then
-            Application.Exit()
+            If Form2.lang.Text = "1" Then
+                MsgBox("The destination folder does not exist.", vbInformation, Me.Text)
+            Else
+                MsgBox("Der Zielordner existiert nicht.", vbInformation, Me.Text)
+            End If
             Exit Sub
         End If
 
@@ -190,6 +195,17 @@ Public Class Form20
         Dim dirInfoZiel As System.IO.DriveInfo
         dirInfo = My.Computer.FileSystem.GetDriveInfo(Strings.Left(ListBox1.Text, 2))
         dirInfoZiel = My.Computer.FileSystem.GetDriveInfo(Strings.Left(TextBox1.Text, 2))
+
+        Dim bereit As Boolean = False
+        bereit = dirInfo.IsReady And dirInfoZiel.IsReady
+        If Not bereit Then
+            If Form2.lang.Text = "1" Then
+                MsgBox("The selected drive is not ready.", vbCritical, Me.Text)
+            Else
+                MsgBox("Das ausgewählte Laufwerk ist nicht bereit.", vbCritical, Me.Text)
+            End If
+            Exit Sub
+        End If
 
         Dim totalSize As Long = 0, freeSpace As Long = 0
         ' The amount to copy is the space used on the source. For example, a 500 GB volume with
@@ -237,7 +253,7 @@ Public Class Form20
         Dim Zaehler As Integer
 
         ' Stops at the first entry that is not "." or "..", so Zaehler can only end up as 0 or 1.
-        Wert = Dir(TextBox1.Text & "*.*", FileAttribute.Hidden Or FileAttribute.ReadOnly Or FileAttribute.System Or FileAttribute.Directory)
+        Wert = Dir(Form2.DateiOpsZielpfad.Text & "*.*", FileAttribute.Hidden Or FileAttribute.ReadOnly Or FileAttribute.System Or FileAttribute.Directory)
         Zaehler = 0
         Do While Wert <> ""
             If Wert = "." Or Wert = ".." Then
