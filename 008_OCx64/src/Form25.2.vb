@@ -13,21 +13,24 @@ Partial Public Class Form25
         Dim dirpath As String
         Dim tmppath As String
         Dim oca1 As String
+        Dim readOk As Boolean
         dirpath = FileIO.SpecialDirectories.MyDocuments & "\Operation Center x64 Platform\Plug-Ins\"
 
         ListBox2.Items.Clear()
 
         tmppath = Dir$(dirpath & "*.ocpl*", vbNormal)
         Do Until tmppath = ""
+            Err.Clear()
             FileOpen(1, dirpath & tmppath, OpenMode.Input)
             ' The second line of each file is the name shown in the list, so the first line is
             ' read and discarded.
             oca1 = LineInput(1)
             oca1 = LineInput(1)
+            readOk = (Err.Number = 0)
             FileClose(1)
             ' The wildcard also matches other extensions that start with .ocpl, so only active
             ' (.ocpl) and deactivated (.ocpl_dea) files are listed.
-            If LCase(Strings.Right(tmppath, 5)) = ".ocpl" Or LCase(Strings.Right(tmppath, 9)) = ".ocpl_dea" Then
+            If readOk And (LCase(Strings.Right(tmppath, 5)) = ".ocpl" Or LCase(Strings.Right(tmppath, 9)) = ".ocpl_dea") Then
                 ListBox2.Items.Add(oca1)
             End If
 
