@@ -411,6 +411,27 @@ en:     If GetSetting("Operation Center x64 Platform", "Settings", "Color_Gradie
                 FileClose(19)
             End If
         End If
+        If thumbCacheUpdate = 1 Then
+            If CheckBox8.Checked Then
+                SaveSetting("Operation Center x64 Platform", "Settings", "No_TnCache", 0)
+            Else
+                Me.Cursor = Cursors.WaitCursor
+                SaveSetting("Operation Center x64 Platform", "Settings", "No_TnCache", 1)
+                Dim Pfad As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Operation Center x64 Platform\User\" & "Thumbnails\"
+                ' Dir with a pattern starts the listing, and each Dir() without arguments returns
+                ' the next match. An empty string ends it.
+                Dim text As String = Dir(Pfad & "*.info")
+                Do Until text = ""
+                    My.Computer.FileSystem.DeleteFile(Pfad & text)
+                    ' Every cached thumbnail has a companion "<name>.info" file. Removing the 5
+                    ' characters of ".info" gives the thumbnail's own file name. For example,
+                    ' "a.jpg.info" pairs with "a.jpg".
+                    My.Computer.FileSystem.DeleteFile(Pfad & Strings.Left(text, Len(text) - 5))
+                    text = Dir()
+                Loop
+                Me.Cursor = Cursors.Arrow
+            End If
+        End If
         ' A restart is needed. The warning appears only if a helper program is running whose work
         ' could be lost. The Temporary flags tell the shutdown logic to quit all parts and start
         ' over.
@@ -437,30 +458,9 @@ en:     If GetSetting("Operation Center x64 Platform", "Settings", "Color_Gradie
             Form1.Timer38.Enabled = False
             Form1.Timer38.Enabled = True
             Close()
-            ' Returning here skips the thumbnail cache, plugin reload and window layout steps,
-            ' which take effect after the restart.
+            ' Returning here skips the plugin reload and window layout steps, which take effect
+            ' after the restart.
             Exit Sub
-        End If
-        If thumbCacheUpdate = 1 Then
-            If CheckBox8.Checked Then
-                SaveSetting("Operation Center x64 Platform", "Settings", "No_TnCache", 0)
-            Else
-                Me.Cursor = Cursors.WaitCursor
-                SaveSetting("Operation Center x64 Platform", "Settings", "No_TnCache", 1)
-                Dim Pfad As String = My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\Operation Center x64 Platform\User\" & "Thumbnails\"
-                ' Dir with a pattern starts the listing, and each Dir() without arguments returns
-                ' the next match. An empty string ends it.
-                Dim text As String = Dir(Pfad & "*.info")
-                Do Until text = ""
-                    My.Computer.FileSystem.DeleteFile(Pfad & text)
-                    ' Every cached thumbnail has a companion "<name>.info" file. Removing the 5
-                    ' characters of ".info" gives the thumbnail's own file name. For example,
-                    ' "a.jpg.info" pairs with "a.jpg".
-                    My.Computer.FileSystem.DeleteFile(Pfad & Strings.Left(text, Len(text) - 5))
-                    text = Dir()
-                Loop
-                Me.Cursor = Cursors.Arrow
-            End If
         End If
         Label17.Visible = False
         If reloadPlugins = 1 Then Form1.LoadPlugins()
