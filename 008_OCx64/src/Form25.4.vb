@@ -168,7 +168,7 @@ Partial Public Class Form25
 
     Sub calcCache()
         On Error Resume Next
-        Dim bytes As Integer = 0
+        Dim bytes As Long = 0
         Dim datei As String, datei2 As String
         Dim cachecnt As Integer = 0
 
