@@ -790,6 +790,10 @@ Partial Public Class Form25
             LinkLabel10.VisitedLinkColor = Color.FromArgb(224, 224, 255)
             LinkLabel10.LinkColor = Color.FromArgb(224, 224, 255)
 
+            LinkLabel12.ActiveLinkColor = Color.FromArgb(224, 224, 255)
+            LinkLabel12.VisitedLinkColor = Color.FromArgb(224, 224, 255)
+            LinkLabel12.LinkColor = Color.FromArgb(224, 224, 255)
+
         End If
 
         ' Cleared before loadPlugInList refills the plug-in list.
