@@ -73,6 +73,7 @@ Public Class Form26
             End If
         End If
         Me.Cursor = Cursors.WaitCursor
+        Err.Clear()
         Dim get_line As String = ""
         If RadioButton1.Checked = True Then
             FileOpen(1, Form2.WorkDir.Text & TextBox2.Text & ".Bookmark", OpenMode.Output)
@@ -104,6 +105,12 @@ Public Class Form26
         ' opened by whichever radio branch is checked.
         Print(1, MyCheckSum.ToString)
         FileClose(1)
+        If Err.Number <> 0 Then
+            Me.Cursor = Cursors.Arrow
+            MsgBox(Err.Description, MsgBoxStyle.Critical, Me.Text)
+            TextBox2.Focus()
+            Exit Sub
+        End If
         Form1.EinlesenFavoriten()
         Me.Cursor = Cursors.Arrow
         Me.Close()
@@ -199,6 +206,7 @@ Public Class Form26
             Next
             If Len(Zeilentext_tmp_) > 0 Then Zeilentext = Zeilentext_tmp_
         End If
+        response.Close()
         ' The download timeout is 7 s by default, 12 s for setting 1 and 20 s for setting 2.
         Dim mywait As Integer = 7000
         If GetSetting("Operation Center x64 Platform", "Settings", "Longer_Timeout", 0) = 1 Then mywait = 12000
@@ -242,6 +250,8 @@ Public Class Form26
                         echttitel = echttitel & " "
                     ElseIf Strings.Right(Strings.Left(titel, i), 1) = "|" Then
                         echttitel = echttitel & " "
+                    ElseIf Strings.Right(Strings.Left(titel, i), 1) = """" Then
+                        echttitel = echttitel & " "
                     Else
                         echttitel = echttitel & Strings.Right(Strings.Left(titel, i), 1)
                     End If
@@ -281,8 +291,8 @@ Public Class Form26
                 echttitel = echttitel.Replace("Ã›", "Û")
                 echttitel = echttitel.Replace("Ã™", "Ù")
                 echttitel = echttitel.Replace("â€ž", Chr(132))
-                echttitel = echttitel.Replace("â€œ", Chr(148))
-                echttitel = echttitel.Replace("â€" & ChrW(157), Chr(147))
+                echttitel = echttitel.Replace("â€œ", Chr(147))
+                echttitel = echttitel.Replace("â€" & ChrW(157), Chr(148))
                 echttitel = echttitel.Replace("â€" + Chr(147), "–")
                 echttitel = echttitel.Replace("â€¢", "•")
                 echttitel = echttitel.Replace("&ndash;", "–")
