@@ -79,9 +79,9 @@ Public Class Form29
 
             If Form2.lang.Text = "1" Then
 
-                title = "Individuell umbenennen"
+                title = "Individual Rename"
                 style = MsgBoxStyle.YesNo + MsgBoxStyle.Question
-                Fehler = MsgBox("Einigen Dateien wurde ein identischer neuer Dateiname zugewiesen. Möchten Sie diese Einträge jetzt korrigieren? Falls nicht, werden diese Einträge bei der Umbenennung ignoriert.", style, title)
+                Fehler = MsgBox("Some files were assigned an identical new file name. Do you want to correct these entries now? If not, these entries will be ignored during renaming.", style, title)
 
             Else
 
@@ -214,22 +214,22 @@ Public Class Form29
     Private Sub ListView1_DoubleClick(sender As Object, e As EventArgs) Handles ListView1.DoubleClick
         On Error Resume Next
 
-        ' The extension test ignores case and looks only at the last four characters of the new
+        ' The extension test ignores case and looks only at the last four characters of the old
         ' name.
-        If LCase(Microsoft.VisualBasic.Right(ListView1.SelectedItems(0).Text, 4)) = ".zip" Then
+        If LCase(Microsoft.VisualBasic.Right(ListView1.SelectedItems(0).SubItems(1).Text, 4)) = ".zip" Then
 
             If Form2.Fenster.Text = "2" Then
-                Form1.extrahiereZIP(Form2.Location_b.Text + ListView1.SelectedItems(0).Text)
+                Form1.extrahiereZIP(Form2.Location_b.Text + ListView1.SelectedItems(0).SubItems(1).Text)
             Else
-                Form1.extrahiereZIP(Form2.Location.Text + ListView1.SelectedItems(0).Text)
+                Form1.extrahiereZIP(Form2.Location.Text + ListView1.SelectedItems(0).SubItems(1).Text)
             End If
 
         Else
 
             If Form2.Fenster.Text = "2" Then
-                Shell("explorer.exe " + Chr(34) + Form2.Location_b.Text + ListView1.SelectedItems(0).Text + Chr(34))
+                Shell("explorer.exe " + Chr(34) + Form2.Location_b.Text + ListView1.SelectedItems(0).SubItems(1).Text + Chr(34))
             Else
-                Shell("explorer.exe " + Chr(34) + Form2.Location.Text + ListView1.SelectedItems(0).Text + Chr(34))
+                Shell("explorer.exe " + Chr(34) + Form2.Location.Text + ListView1.SelectedItems(0).SubItems(1).Text + Chr(34))
             End If
 
         End If
@@ -353,6 +353,7 @@ Public Class Form29
         Dim dotfound As String = ""
 
         For x = 0 To ListView1.Items.Count - 1
+            dotfound = ""
             For i = Len(ListView1.Items(x).SubItems(1).Text) To 1 Step -1
 
                 ' Scans backwards for the last dot. For "photo.tar.gz" the dot is found at
