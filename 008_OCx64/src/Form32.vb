@@ -101,7 +101,11 @@ Public Class Form32
         OpenFileDialog1.FileName = ""
         ' Only the first selection starts at the shell folder; later ones keep the dialog's last
         ' location.
-        If selectedOnce = 0 Then OpenFileDialog1.InitialDirectory = "::{20D04FE0-3AEA-1069-A2D8-08002B30309D}"
+        If selectedOnce = 0 Then
+            OpenFileDialog1.InitialDirectory = "::{20D04FE0-3AEA-1069-A2D8-08002B30309D}"
+        Else
+            OpenFileDialog1.InitialDirectory = ""
+        End If
 
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             '******************************************
@@ -422,12 +426,11 @@ Public Class Form32
                             End If
                         End If
 
-                        ' Clears read-only and other attributes so the overwriting copy is not
-                        ' refused. When counter is -99, this step is skipped along with the
-                        ' prompt.
-                        IO.File.SetAttributes(destFolder & zielFile, CType(0, IO.FileAttributes))
                     End If
 
+                    ' Clears read-only and other attributes so the overwriting copy is not
+                    ' refused, also when counter is -99 and the prompt is skipped.
+                    IO.File.SetAttributes(destFolder & zielFile, CType(0, IO.FileAttributes))
                 End If
 
                 ' Under On Error Resume Next, Err may still hold an earlier failure. Clearing it
