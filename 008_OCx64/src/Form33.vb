@@ -52,14 +52,16 @@ Public Class Form33
         Using gr As Graphics = Graphics.FromImage(t)
             ' The bar's bottom edge stays at y = 440 and it grows upward. Example: height 201
             ' fills y 239 to 440.
-            If stat = 2 Then gr.FillRectangle(New SolidBrush(Color.FromArgb(255, 0, 0)), 6, 440 - cosByH, 270, cosByH)
-            If stat = 1 Then gr.FillRectangle(New SolidBrush(Color.FromArgb(255, 232, 0)), 6, 440 - cosByH, 270, cosByH)
-            If stat = 0 Then gr.FillRectangle(New SolidBrush(Color.FromArgb(0, 255, 0)), 6, 440 - cosByH, 270, cosByH)
+            Using br As New SolidBrush(If(stat = 2, Color.FromArgb(255, 0, 0), If(stat = 1, Color.FromArgb(255, 232, 0), Color.FromArgb(0, 255, 0))))
+                gr.FillRectangle(br, 6, 440 - cosByH, 270, cosByH)
+            End Using
             ' The outline is drawn after the fill so the battery picture sits over the bar.
             gr.DrawImage(Batt.Image, 0, 0, t.Width, t.Height)
         End Using
         ' Chooses Image or BackgroundImage the same way as the close button in initForm.
+        Dim oldImg As Image = If(Form64.isOn.Text = "1", Leinwand.Image, Leinwand.BackgroundImage)
         If Form64.isOn.Text = "1" Then Leinwand.Image = t Else Leinwand.BackgroundImage = t
+        If oldImg IsNot Nothing AndAlso oldImg IsNot t AndAlso oldImg IsNot Batt.Image Then oldImg.Dispose()
         If Label1.Text = szene Then Exit Sub
         Label1.Text = szene
     End Sub
@@ -78,7 +80,7 @@ Public Class Form33
         Line2.Height = 1
         Line3.Width = 1
         Line4.Width = 1
-        Dim tt As New ToolTip
+        Dim tt As New ToolTip(Me.components)
         If Form2.lang.Text = "1" Then
             tt.SetToolTip(closeButton, "Close")
             EnergieoptionenToolStripMenuItem.Text = "&Power Status"
