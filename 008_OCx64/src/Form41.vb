@@ -121,6 +121,14 @@ Public Class Form41
                     If Strings.Right(Microsoft.VisualBasic.Left(Form2.DateiOpsZielpfad.Text, myi), 1) = "\" Then MkDir(Microsoft.VisualBasic.Left(Form2.DateiOpsZielpfad.Text, myi))
                 Next
                 MkDir(Form2.DateiOpsZielpfad.Text)
+                If Not My.Computer.FileSystem.DirectoryExists(Form2.DateiOpsZielpfad.Text) Then
+                    If Form2.lang.Text = "1" Then
+                        MsgBox("The destination path """ & Form2.DateiOpsZielpfad.Text & """ could not be created.", MsgBoxStyle.Information, Me.Text)
+                    Else
+                        MsgBox("Der Zielpfad """ & Form2.DateiOpsZielpfad.Text & """ konnte nicht erstellt werden.", MsgBoxStyle.Information, Me.Text)
+                    End If
+                    Exit Sub
+                End If
             Else
                 Exit Sub
             End If
