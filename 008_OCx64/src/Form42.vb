@@ -298,7 +298,7 @@ Public Class Form42
             LinkLabel1.VisitedLinkColor = Color.FromArgb(224, 224, 255)
             LinkLabel1.LinkColor = Color.FromArgb(224, 224, 255)
         End If
-        ComboBox1.Text = GetSetting("Operation Center x64 Platform", "Settings", "Multi_Rename", "Dateinamen komplett großschreiben")
+        ComboBox1.Text = GetSetting("Operation Center x64 Platform", "Settings", "Multi_Rename", ComboBox1.Text)
         ' This runs after ComboBox1.Text is set. Setting that selection raises
         ' SelectedIndexChanged, which checks RadioButton2, so the saved option has to be applied
         ' afterwards to win. GetSetting returns a string; VB converts it for the comparison with
