@@ -82,9 +82,10 @@ Public Class Form45
                 ' Extensions are split off only for files, at the last dot, so a folder name
                 ' containing dots keeps them whole.
                 For l As Integer = Len(Destcopy) To 1 Step -1
+                    If Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Left(Destcopy, l), 1) = "\" Then Exit For
                     If Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Left(Destcopy, l), 1) = "." Then
                         outputFN = Microsoft.VisualBasic.Left(Destcopy, l - 1)
-                        If x = 1 Then
+                        If x = 1 AndAlso outputFN.EndsWith(" (" & Microsoft.VisualBasic.Right(Str(y), Len(Str(y)) - 1) & ")", StringComparison.Ordinal) Then
                             ' This strips the " (n)" found above from just before the extension,
                             ' so "Bild (3).jpg" gives outputFN "Bild" and endung "jpg", and the
                             ' copy becomes "Bild (2).jpg" or the next free number.
@@ -95,7 +96,7 @@ Public Class Form45
                     End If
                 Next l
             End If
-            If x = 1 Then
+            If x = 1 AndAlso outputFN.EndsWith(" (" & Microsoft.VisualBasic.Right(Str(y), Len(Str(y)) - 1) & ")", StringComparison.Ordinal) Then
                 outputFN = Microsoft.VisualBasic.Left(outputFN, Len(outputFN) - (Len(" (" & Microsoft.VisualBasic.Right(Str(y), Len(Str(y)) - 1) & ")")))
             Else
                 y = 2
@@ -208,6 +209,8 @@ Public Class Form45
 20:
         ' abbruch 2, set by setAbbruch, skips the cancel message but still reports the result like
         ' a normal finish.
+        If Me.Text = "Duplizieren (pausiert)" Then Me.Text = "Duplizieren"
+        If Me.Text = "Duplicate (paused)" Then Me.Text = "Duplicate"
         If abbruch = 1 Then
             If Me.Text = "Duplizieren" Then MsgBox("Abbruch durch Nutzer.", vbCritical, "Duplizieren")
             If Me.Text = "Duplicate" Then MsgBox("Cancelled by user.", vbCritical, "Duplicate")
