@@ -206,7 +206,7 @@ w72:
     Private Sub Form46_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         On Error Resume Next
         ' The check may delete this file. If it cannot be loaded, the designer image stays.
-        Boxshot.Image = Image.FromFile(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\" & "Operation Center x64 Platform\User\OC2024-x64-x86-Package")
+        Boxshot.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(My.Computer.FileSystem.SpecialDirectories.MyDocuments & "\" & "Operation Center x64 Platform\User\OC2024-x64-x86-Package")))
         If Form2.lang.Text = "1" Then
             Me.Text = "Self-Diagnosis"
             Button1.Text = "Cancel"
