@@ -9,7 +9,7 @@ Public Class Form52
         Me.BackColor = Form2.backCol3.BackColor
         closeButton.BackColor = Form2.backCol3.BackColor
         closeButton.BackgroundImage = Form1.PictureBox2.Image
-        Leinwand.Image = Image.FromFile(Microsoft.VisualBasic.FileIO.SpecialDirectories.MyDocuments & "\" & "Operation Center x64 Platform" & "\User\OC2024-x64-x86-Package")
+        Leinwand.Image = Image.FromStream(New System.IO.MemoryStream(System.IO.File.ReadAllBytes(Microsoft.VisualBasic.FileIO.SpecialDirectories.MyDocuments & "\" & "Operation Center x64 Platform" & "\User\OC2024-x64-x86-Package")))
         ' Only these light designs get dark text. The default "Dunkelgrau" and any other value get
         ' light text.
         If GetSetting("Operation Center x64 Platform", "Settings", "Design", "Dunkelgrau") = "Sandstein" Or GetSetting("Operation Center x64 Platform", "Settings", "Design", "Dunkelgrau") = "Hellgrau" Or GetSetting("Operation Center x64 Platform", "Settings", "Design", "Dunkelgrau") = "Weiß" Then
@@ -19,7 +19,7 @@ Public Class Form52
             Label1.ForeColor = Color.White
             Linklabel1.ForeColor = Color.FromArgb(&HE0, &HE0, &HFF)
         End If
-        Dim closeToolTip As New ToolTip
+        Dim closeToolTip As New ToolTip(Me.components)
         If Form2.lang.Text = "1" Then
             closeToolTip.SetToolTip(Me.closeButton, "Close")
         Else
@@ -29,6 +29,11 @@ Public Class Form52
         ' = -75. The pop-up sits 21 px left of and 75 px above Form1's bottom-right corner.
         Me.Left = Form1.Left + Form1.Width - Fix(posMeasure.Width * 1.2) - Me.Width + Fix(posMeasure.Width * 1.08)
         Me.Top = Form1.Top + Form1.Height - Fix(posMeasure.Height * 1.5) - Me.Height + Fix(posMeasure.Height * 1.01)
+    End Sub
+
+    Private Sub Form52_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        On Error Resume Next
+        If Leinwand.Image IsNot Nothing Then Leinwand.Image.Dispose() : Leinwand.Image = Nothing
     End Sub
 
     Private Sub Linklabel1_MouseDown(sender As Object, e As MouseEventArgs) Handles Linklabel1.MouseDown
