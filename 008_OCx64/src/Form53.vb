@@ -118,10 +118,14 @@ Public Class Form53
         End If
 
         SaveSetting("Operation Center x64 Platform", "Temporary", "Calc", TextBox1.Text)
-        ' The string becomes a Long on assignment; if that fails, On Error Resume Next leaves zahl
-        ' at 0.
+        ' The string becomes a Long on assignment; text that is not a whole number is refused
+        ' below instead of being taken as 0.
         zahl = GetSetting("Operation Center x64 Platform", "Temporary", "Calc", 0)
         DeleteSetting("Operation Center x64 Platform", "Temporary", "Calc")
+        If Not Long.TryParse(TextBox1.Text, zahl) Then
+            MsgBox(If(Form2.lang.Text = "1", "Invalid input.", "Ungültige Eingabe."), MsgBoxStyle.Information Or vbOKOnly, Text)
+            Exit Sub
+        End If
 
         ' Rounds bits up to whole bytes: 8 bits gives 1, 9 bits gives Fix(1) + 1 = 2. For 0 bits
         ' this yields 1, so the output tests zahl = 0 rather than ergbyte.
@@ -175,21 +179,21 @@ Public Class Form53
             End If
         End If
 
-        ' A row is skipped only when it formats as "0,00", which needs a comma as the decimal
-        ' separator.
-        If Format(ergbyte / 1024, "0.00") = "0,00" Then
+        ' A row is skipped only when it formats as zero with two decimals in the current
+        ' culture.
+        If Format(ergbyte / 1024, "0.00") = Format(0, "0.00") Then
         Else
             TextBox2.Text = TextBox2.Text & Format(ergbyte / 1024, "##,##0.00") & " KB" & vbCrLf
         End If
-        If Format(ergbyte / 1048576, "0.00") = "0,00" Then
+        If Format(ergbyte / 1048576, "0.00") = Format(0, "0.00") Then
         Else
             TextBox2.Text = TextBox2.Text & Format(ergbyte / 1048576, "##,##0.00") & " MB" & vbCrLf
         End If
-        If Format(ergbyte / 1073741824, "0.00") = "0,00" Then
+        If Format(ergbyte / 1073741824, "0.00") = Format(0, "0.00") Then
         Else
             TextBox2.Text = TextBox2.Text & Format(ergbyte / 1073741824, "##,##0.00") & " GB" & vbCrLf
         End If
-        If Format(ergbyte / 1099511627776, "0.00") = "0,00" Then
+        If Format(ergbyte / 1099511627776, "0.00") = Format(0, "0.00") Then
         Else
             TextBox2.Text = TextBox2.Text & Format(ergbyte / 1099511627776, "##,##0.00") & " TB" & vbCrLf
         End If
@@ -227,29 +231,33 @@ Public Class Form53
             End If
         End If
 
-        If Format(ergbyte, "##,##") = 1 Then
+        If Format(ergbyte, "##,##") = "1" Then
             If zahl = 0 Then
                 TextBox2.Text = TextBox2.Text & "0 " & maeh & "yte" & vbCrLf
             Else
                 TextBox2.Text = TextBox2.Text & Format(ergbyte, "##,##") & " " & maeh & "yte" & vbCrLf
             End If
         Else
-            TextBox2.Text = TextBox2.Text & Format(ergbyte, "##,##") & " " & maeh & "ytes" & vbCrLf
+            If zahl = 0 Then
+                TextBox2.Text = TextBox2.Text & "0 " & maeh & "ytes" & vbCrLf
+            Else
+                TextBox2.Text = TextBox2.Text & Format(ergbyte, "##,##") & " " & maeh & "ytes" & vbCrLf
+            End If
         End If
 
-        If Format(ergbyte / 1000, "0.00") = "0,00" Then
+        If Format(ergbyte / 1000, "0.00") = Format(0, "0.00") Then
         Else
             TextBox2.Text = TextBox2.Text & Format(ergbyte / 1000, "##,##0.00") & " KB" & vbCrLf
         End If
-        If Format(ergbyte / 1000000, "0.00") = "0,00" Then
+        If Format(ergbyte / 1000000, "0.00") = Format(0, "0.00") Then
         Else
             TextBox2.Text = TextBox2.Text & Format(ergbyte / 1000000, "##,##0.00") & " MB" & vbCrLf
         End If
-        If Format(ergbyte / 1000000000, "0.00") = "0,00" Then
+        If Format(ergbyte / 1000000000, "0.00") = Format(0, "0.00") Then
         Else
             TextBox2.Text = TextBox2.Text & Format(ergbyte / 1000000000, "##,##0.00") & " GB" & vbCrLf
         End If
-        If Format(ergbyte / 1000000000000, "0.00") = "0,00" Then
+        If Format(ergbyte / 1000000000000, "0.00") = Format(0, "0.00") Then
         Else
             TextBox2.Text = TextBox2.Text & Format(ergbyte / 1000000000000, "##,##0.00") & " TB" & vbCrLf
         End If
