@@ -57,10 +57,11 @@ Public Class Form12
             Form36.ListView1.SelectedItems(0).Text = TextBox2.Text
             If Form36.indexPanel.Visible Then
                 Dim bFound As Integer = 0
+                Err.Clear()
                 FileOpen(1, WorkDir & "~indexedsearch.tmp", OpenMode.Input)
                 ' Each index record is two lines, folder then file name, compared without regard
                 ' to case.
-                While Not EOF(1)
+                While Err.Number = 0 AndAlso Not EOF(1)
                     Dim line As String = LineInput(1)
                     Dim line1 As String = LineInput(1)
                     If LCase(line & line1) = LCase(Form36.ListView1.SelectedItems(0).SubItems(1).Text & Form36.ListView1.SelectedItems(0).Text) Then
