@@ -95,6 +95,7 @@ Public Class Form13
         ' another instance wrote it in this minute, so this one exits.
         If GetSetting("Operation Center x64 Platform", "Timestamp", "textbausteine", "") = Strings.Left(TimeString, 5) Then
             lastTS0 = 1
+            doNotSave = 1
             Application.Exit()
             Exit Sub
         End If
@@ -198,7 +199,7 @@ Public Class Form13
             DeleteSetting("Operation Center x64 Platform", "Settings", "textbausteine_w")
         End If
 
-        If (Me.Top + Me.Height) > (My.Computer.Screen.Bounds.Height - (Me.Height / 10)) Then
+        If Me.Top > (My.Computer.Screen.Bounds.Height - (Me.Height / 10)) Then
             DeleteSetting("Operation Center x64 Platform", "Settings", "textbausteine_t")
             DeleteSetting("Operation Center x64 Platform", "Settings", "textbausteine_h")
         End If
