@@ -21,6 +21,9 @@ Public Class Form2
         Else
             t = 1
             Me.Opacity = 1
+            ' No fade-in, but Timer1's first tick still applies the stored view mode once the
+            ' window has its full size.
+            Timer1.Enabled = True
         End If
         ' Turning the timer off and on again restarts the 3500 ms idle countdown.
         Timer3.Enabled = False
@@ -31,7 +34,7 @@ Public Class Form2
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
 
         On Error Resume Next
-        If t = 0 Then
+        If t = 0 Or t = 1 Then
             If GetSetting("Operation Center x64 Platform", "Settings", "View_Viewmode", "0") = "1" Then
                 sizeOrig()
             ElseIf GetSetting("Operation Center x64 Platform", "Settings", "View_Viewmode", "0") = "2" Then
