@@ -9,6 +9,7 @@ Public Class Form20
     ''' Init sets it to 3.
     ''' </summary>
     Dim ignoreFirstMouseMove As Integer
+    Private Shared vorschauTipp As ToolTip
 
     Private Sub Form20_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         On Error Resume Next
@@ -85,6 +86,8 @@ Public Class Form20
             ablageY = endY
             ablageH = beginY - endY
         End If
+        ' A drag with no width or no height counts as a click.
+        If ablageW = 0 Or ablageH = 0 Then ablageW = 0 : ablageH = 0
 
         ' After normalizing, W and H are never negative, so only the upper bound matters. Under 10
         ' pixels in both directions counts as a click.
@@ -101,6 +104,7 @@ Public Class Form20
                 ' destBM's size cuts off the rest.
                 noflikergrafix.DrawImage(srcBM, 0 - ablageX, 0 - ablageY)
             End Using
+            srcBM.Dispose()
             Form18.PictureBox2.Image = destBM
         End If
 
@@ -126,6 +130,8 @@ Public Class Form20
             Form21.Hide() : Form21.Show()
         Else
             Dim targetJob As New ToolTip
+            If vorschauTipp IsNot Nothing Then vorschauTipp.Dispose()
+            vorschauTipp = targetJob
             If Form1.lang.Text = "1" Then
                 targetJob.SetToolTip(Form18.PictureBox1, Form18.PictureBox2.Image.Width.ToString & "x" & Form18.PictureBox2.Image.Height.ToString & " pixels")
             Else
@@ -144,25 +150,28 @@ Public Class Form20
                 ' Thirteen rectangles at alpha 6 overlap, so the shadow is darkest in the middle
                 ' and fades outward. Each step shifts 0.2 % down and insets 0.2 % per side. For a
                 ' width of 1000 this runs from x 20, w 960 to x 44, w 912.
-                bitmapDick.FillRectangle(New SolidBrush(Color.FromArgb(6, 0, 0, 0)), CInt(Form18.PictureBox2.Image.Width * 0.02), CInt(Form18.PictureBox2.Image.Height * 0.002), CInt(Form18.PictureBox2.Image.Width * 0.96), Form18.PictureBox2.Image.Height)
-                bitmapDick.FillRectangle(New SolidBrush(Color.FromArgb(6, 0, 0, 0)), CInt(Form18.PictureBox2.Image.Width * 0.022), CInt(Form18.PictureBox2.Image.Height * 0.004), CInt(Form18.PictureBox2.Image.Width * 0.956), Form18.PictureBox2.Image.Height)
-                bitmapDick.FillRectangle(New SolidBrush(Color.FromArgb(6, 0, 0, 0)), CInt(Form18.PictureBox2.Image.Width * 0.024), CInt(Form18.PictureBox2.Image.Height * 0.006), CInt(Form18.PictureBox2.Image.Width * 0.952), Form18.PictureBox2.Image.Height)
-                bitmapDick.FillRectangle(New SolidBrush(Color.FromArgb(6, 0, 0, 0)), CInt(Form18.PictureBox2.Image.Width * 0.026), CInt(Form18.PictureBox2.Image.Height * 0.008), CInt(Form18.PictureBox2.Image.Width * 0.948), Form18.PictureBox2.Image.Height)
-                bitmapDick.FillRectangle(New SolidBrush(Color.FromArgb(6, 0, 0, 0)), CInt(Form18.PictureBox2.Image.Width * 0.028), CInt(Form18.PictureBox2.Image.Height * 0.01), CInt(Form18.PictureBox2.Image.Width * 0.944), Form18.PictureBox2.Image.Height)
-                bitmapDick.FillRectangle(New SolidBrush(Color.FromArgb(6, 0, 0, 0)), CInt(Form18.PictureBox2.Image.Width * 0.03), CInt(Form18.PictureBox2.Image.Height * 0.012), CInt(Form18.PictureBox2.Image.Width * 0.94), Form18.PictureBox2.Image.Height)
-                bitmapDick.FillRectangle(New SolidBrush(Color.FromArgb(6, 0, 0, 0)), CInt(Form18.PictureBox2.Image.Width * 0.032), CInt(Form18.PictureBox2.Image.Height * 0.014), CInt(Form18.PictureBox2.Image.Width * 0.936), Form18.PictureBox2.Image.Height)
-                bitmapDick.FillRectangle(New SolidBrush(Color.FromArgb(6, 0, 0, 0)), CInt(Form18.PictureBox2.Image.Width * 0.034), CInt(Form18.PictureBox2.Image.Height * 0.016), CInt(Form18.PictureBox2.Image.Width * 0.932), Form18.PictureBox2.Image.Height)
-                bitmapDick.FillRectangle(New SolidBrush(Color.FromArgb(6, 0, 0, 0)), CInt(Form18.PictureBox2.Image.Width * 0.036), CInt(Form18.PictureBox2.Image.Height * 0.018), CInt(Form18.PictureBox2.Image.Width * 0.928), Form18.PictureBox2.Image.Height)
-                bitmapDick.FillRectangle(New SolidBrush(Color.FromArgb(6, 0, 0, 0)), CInt(Form18.PictureBox2.Image.Width * 0.038), CInt(Form18.PictureBox2.Image.Height * 0.02), CInt(Form18.PictureBox2.Image.Width * 0.924), Form18.PictureBox2.Image.Height)
-                bitmapDick.FillRectangle(New SolidBrush(Color.FromArgb(6, 0, 0, 0)), CInt(Form18.PictureBox2.Image.Width * 0.04), CInt(Form18.PictureBox2.Image.Height * 0.022), CInt(Form18.PictureBox2.Image.Width * 0.92), Form18.PictureBox2.Image.Height)
-                bitmapDick.FillRectangle(New SolidBrush(Color.FromArgb(6, 0, 0, 0)), CInt(Form18.PictureBox2.Image.Width * 0.042), CInt(Form18.PictureBox2.Image.Height * 0.024), CInt(Form18.PictureBox2.Image.Width * 0.916), Form18.PictureBox2.Image.Height)
-                bitmapDick.FillRectangle(New SolidBrush(Color.FromArgb(6, 0, 0, 0)), CInt(Form18.PictureBox2.Image.Width * 0.044), CInt(Form18.PictureBox2.Image.Height * 0.026), CInt(Form18.PictureBox2.Image.Width * 0.912), Form18.PictureBox2.Image.Height)
+                Using schatten As New SolidBrush(Color.FromArgb(6, 0, 0, 0))
+                bitmapDick.FillRectangle(schatten, CInt(Form18.PictureBox2.Image.Width * 0.02), CInt(Form18.PictureBox2.Image.Height * 0.002), CInt(Form18.PictureBox2.Image.Width * 0.96), Form18.PictureBox2.Image.Height)
+                bitmapDick.FillRectangle(schatten, CInt(Form18.PictureBox2.Image.Width * 0.022), CInt(Form18.PictureBox2.Image.Height * 0.004), CInt(Form18.PictureBox2.Image.Width * 0.956), Form18.PictureBox2.Image.Height)
+                bitmapDick.FillRectangle(schatten, CInt(Form18.PictureBox2.Image.Width * 0.024), CInt(Form18.PictureBox2.Image.Height * 0.006), CInt(Form18.PictureBox2.Image.Width * 0.952), Form18.PictureBox2.Image.Height)
+                bitmapDick.FillRectangle(schatten, CInt(Form18.PictureBox2.Image.Width * 0.026), CInt(Form18.PictureBox2.Image.Height * 0.008), CInt(Form18.PictureBox2.Image.Width * 0.948), Form18.PictureBox2.Image.Height)
+                bitmapDick.FillRectangle(schatten, CInt(Form18.PictureBox2.Image.Width * 0.028), CInt(Form18.PictureBox2.Image.Height * 0.01), CInt(Form18.PictureBox2.Image.Width * 0.944), Form18.PictureBox2.Image.Height)
+                bitmapDick.FillRectangle(schatten, CInt(Form18.PictureBox2.Image.Width * 0.03), CInt(Form18.PictureBox2.Image.Height * 0.012), CInt(Form18.PictureBox2.Image.Width * 0.94), Form18.PictureBox2.Image.Height)
+                bitmapDick.FillRectangle(schatten, CInt(Form18.PictureBox2.Image.Width * 0.032), CInt(Form18.PictureBox2.Image.Height * 0.014), CInt(Form18.PictureBox2.Image.Width * 0.936), Form18.PictureBox2.Image.Height)
+                bitmapDick.FillRectangle(schatten, CInt(Form18.PictureBox2.Image.Width * 0.034), CInt(Form18.PictureBox2.Image.Height * 0.016), CInt(Form18.PictureBox2.Image.Width * 0.932), Form18.PictureBox2.Image.Height)
+                bitmapDick.FillRectangle(schatten, CInt(Form18.PictureBox2.Image.Width * 0.036), CInt(Form18.PictureBox2.Image.Height * 0.018), CInt(Form18.PictureBox2.Image.Width * 0.928), Form18.PictureBox2.Image.Height)
+                bitmapDick.FillRectangle(schatten, CInt(Form18.PictureBox2.Image.Width * 0.038), CInt(Form18.PictureBox2.Image.Height * 0.02), CInt(Form18.PictureBox2.Image.Width * 0.924), Form18.PictureBox2.Image.Height)
+                bitmapDick.FillRectangle(schatten, CInt(Form18.PictureBox2.Image.Width * 0.04), CInt(Form18.PictureBox2.Image.Height * 0.022), CInt(Form18.PictureBox2.Image.Width * 0.92), Form18.PictureBox2.Image.Height)
+                bitmapDick.FillRectangle(schatten, CInt(Form18.PictureBox2.Image.Width * 0.042), CInt(Form18.PictureBox2.Image.Height * 0.024), CInt(Form18.PictureBox2.Image.Width * 0.916), Form18.PictureBox2.Image.Height)
+                bitmapDick.FillRectangle(schatten, CInt(Form18.PictureBox2.Image.Width * 0.044), CInt(Form18.PictureBox2.Image.Height * 0.026), CInt(Form18.PictureBox2.Image.Width * 0.912), Form18.PictureBox2.Image.Height)
+                End Using
                 ' The image is drawn last, over the top of the shadow, so only the strip below it
                 ' stays visible.
                 bitmapDick.DrawImage(Form18.PictureBox2.Image, 0, 0)
             End Using
 
             Form18.PictureBox1.Image = CType(dickFarbe.Clone, Image)
+            dickFarbe.Dispose()
             Form18.Hide() : Form18.Show() : Form18.Timer1.Enabled = True
         End If
         Close()
@@ -188,7 +197,7 @@ Public Class Form20
 
             ' dpiMeasure is 1 pixel in the designer and scales with the font, so the frame width
             ' follows DPI.
-            Dim rot As New Pen(Color.White, dpiMeasure.Width)
+            Using rot As New Pen(Color.White, dpiMeasure.Width)
 
             If endX < beginX Then
                 activeX = endX
@@ -214,10 +223,13 @@ Public Class Form20
                     Label2.Text = activeW.ToString & " x " & activeH.ToString & " Pixel"
                 End If
             End If
+            End Using
         End Using
 
 ausgang:
+        Dim altesBG As Image = BackgroundImage
         BackgroundImage = CType(finalBG, Bitmap)
+        If altesBG IsNot Nothing Then altesBG.Dispose()
         Refresh()
     End Sub
 
