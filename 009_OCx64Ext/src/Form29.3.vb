@@ -23,8 +23,8 @@ Partial Public Class Form29
                     BigPicWidth = 900
                     BigPicHeight = 900 / (PictureBox2.Image.Width / PictureBox2.Image.Height)
                 Else
-                    BigPicWidth = 900
-                    BigPicHeight = 900 / (PictureBox2.Image.Width / PictureBox2.Image.Height)
+                    BigPicHeight = 900
+                    BigPicWidth = 900 * (PictureBox2.Image.Width / PictureBox2.Image.Height)
                 End If
             End If
             ' These effects preview at the size of PictureBox3's image instead. "Helligkeit"
@@ -144,6 +144,7 @@ Partial Public Class Form29
                             ' Strokes rise from the current row into rows already processed. Pen
                             ' width is Height/400, e.g. 2 pixels for a picture 800 pixels high.
                             g.DrawLine(zeichner, x, y, x + x_, y - Fix(Rnd() * y_))
+                            zeichner.Dispose()
                         End Using
                         ' Together with the loop's own step, the next stroke starts x_ + 2 pixels
                         ' further on, so not every pixel is sampled. For width 700, x_ is 1 to 10.
@@ -170,6 +171,7 @@ Partial Public Class Form29
                             ' pixels that are already overdrawn, so colour smears down the
                             ' picture.
                             g_.DrawLine(zeichner, x, y, x + x_, y + Fix(Rnd() * y_))
+                            zeichner.Dispose()
                         End Using
                         x = x + x_ + 1
                     Next
@@ -189,6 +191,7 @@ Partial Public Class Form29
                         Using g_ As Graphics = Graphics.FromImage(picture)
                             Dim zeichner As New Pen(farbe)
                             g_.DrawLine(zeichner, x, y, x + x_, y - Fix(Rnd() * y_))
+                            zeichner.Dispose()
                         End Using
                         x = x + x_ + 1
                     Next
@@ -254,6 +257,7 @@ Partial Public Class Form29
                         Using g_ As Graphics = Graphics.FromImage(picture)
                             Dim zeichner As New SolidBrush(farbe)
                             g_.FillRectangle(zeichner, x, y, Form30.TrackBar1.Value, Form30.TrackBar1.Value)
+                            zeichner.Dispose()
                         End Using
                     Next
                     ProgressBar1.Value = Fix(100 / picture.Height * y)
@@ -272,6 +276,7 @@ Partial Public Class Form29
                             ' each outline exactly fill its tile. The tile interior keeps its
                             ' original pixels.
                             g_.DrawRectangle(zeichner, x, y, Form30.TrackBar1.Value - 1, Form30.TrackBar1.Value - 1)
+                            zeichner.Dispose()
                         End Using
                     Next
                     ProgressBar1.Value = Fix(100 / picture.Height * y)
@@ -329,30 +334,26 @@ Partial Public Class Form29
                 Next
             ElseIf FilterSelected = "Rechte Hälfte spiegeln" Or FilterSelected = "Mirror right half"
                 For y As Integer = 0 To picture.Height - 1
-                    Dim j As Object = Fix((picture.Width - 1) / 2)
-                    ' x walks right from the middle while j walks left from it, so column middle +
-                    ' k is copied to column middle − k.
+                    ' x walks right from the middle, and column x is copied to column Width−1−x.
+                    ' With width 4, x runs 1 to 3 and fills columns 1 and 0.
                     For x As Double = Fix((picture.Width - 1) / 2) To (picture.Width - 1)
                         Dim farbe As Color = picture.GetPixel(Fix(x), y)
                         Dim r As Object = farbe.R
                         Dim g As Object = farbe.G
                         Dim b As Object = farbe.B
-                        If j > 0 Then picture.SetPixel(Fix(j), y, Color.FromArgb(r, g, b))
-                        j -= 1
+                        If picture.Width - 1 - Fix(x) <= Fix(x) Then picture.SetPixel(picture.Width - 1 - Fix(x), y, Color.FromArgb(r, g, b))
                     Next
                     ProgressBar1.Value = Fix(100 / picture.Height * y)
                     ProgressBar1.Refresh()
                 Next
             ElseIf FilterSelected = "Untere Hälfte spiegeln" Or FilterSelected = "Mirror bottom half"
                 For x As Integer = 0 To picture.Width - 1
-                    Dim j As Object = Fix((picture.Height - 1) / 2)
-                    For y As Double = (picture.Height - 1) / 2 To (picture.Height - 1)
+                    For y As Double = Fix((picture.Height - 1) / 2) To (picture.Height - 1)
                         Dim farbe As Color = picture.GetPixel(x, Fix(y))
                         Dim r As Object = farbe.R
                         Dim g As Object = farbe.G
                         Dim b As Object = farbe.B
-                        If j > 0 Then picture.SetPixel(x, Fix(j), Color.FromArgb(r, g, b))
-                        j -= 1
+                        If picture.Height - 1 - Fix(y) <= Fix(y) Then picture.SetPixel(x, picture.Height - 1 - Fix(y), Color.FromArgb(r, g, b))
                     Next
                     ProgressBar1.Value = Fix(100 / picture.Width * x)
                     ProgressBar1.Refresh()
