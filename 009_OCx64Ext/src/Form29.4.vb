@@ -131,7 +131,7 @@ Partial Public Class Form29
             Err.Clear()
             ' Every format saves PictureBox2.Image, the applied image, never the unapplied preview
             ' in PictureBox1.
-            If LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 4)) = ".bmp" Or LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 4)) = ".dib" Then Me.Cursor = Cursors.WaitCursor : Dim Bitmap As New Bitmap(PictureBox2.Image) : Bitmap.Save(SaveFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
+            If LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 4)) = ".bmp" Or LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 4)) = ".dib" Then Me.Cursor = Cursors.WaitCursor : Dim Bitmap As New Bitmap(PictureBox2.Image) : Bitmap.Save(SaveFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Bmp) : Bitmap.Dispose()
 
             If LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 4)) = ".jpg" Or LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 4)) = ".jpe" Or LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 5)) = ".jpeg" Then
                 ' Set to 1 before the dialog opens, so the save is dropped unless Form23 resets it
@@ -161,11 +161,13 @@ Partial Public Class Form29
                 myEncoderParameters.Param(0) = qualityParameter
                 Dim Bitmap As New Bitmap(PictureBox2.Image)
                 Bitmap.Save(SaveFileDialog1.FileName, jgpEncoder, myEncoderParameters)
+                Bitmap.Dispose()
             End If
-            If LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 4)) = ".png" Then Me.Cursor = Cursors.WaitCursor : Dim Bitmap As New Bitmap(PictureBox2.Image) : Bitmap.Save(SaveFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Png)
+            If LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 4)) = ".png" Then Me.Cursor = Cursors.WaitCursor : Dim Bitmap As New Bitmap(PictureBox2.Image) : Bitmap.Save(SaveFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Png) : Bitmap.Dispose()
             ' A save counts as good only if it raised no error and left a file of non-zero length.
             ' Otherwise Changes stays set.
             If Err.Number > 0 Then ok = 1
+            If LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 4)) <> ".bmp" And LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 4)) <> ".dib" And LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 4)) <> ".jpg" And LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 4)) <> ".jpe" And LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 5)) <> ".jpeg" And LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 4)) <> ".png" Then ok = 1
             If My.Computer.FileSystem.FileExists(SaveFileDialog1.FileName) = False Then ok = 1
             If FileLen(SaveFileDialog1.FileName) = 0 Then ok = 1
             Me.Cursor = Cursors.Arrow
