@@ -43,6 +43,7 @@ Public Class Form35
                     mxy(x0 + a, y0 + a) = bitmap2.GetPixel(x0 + a, y0 + a)
                 Next
             Next
+            bitmap2.Dispose()
         End If
         If TrackBar1.Value = 3 Then
             Dim bitmap3 As Bitmap = New Bitmap(Matrix_30x30.Image), a = 15
@@ -51,6 +52,7 @@ Public Class Form35
                     mxy(x0 + a, y0 + a) = bitmap3.GetPixel(x0 + a, y0 + a)
                 Next
             Next
+            bitmap3.Dispose()
         End If
         If TrackBar1.Value = 4 Then
             Dim bitmap4 As Bitmap = New Bitmap(Matrix_40x40.Image), a = 20
@@ -59,6 +61,7 @@ Public Class Form35
                     mxy(x0 + a, y0 + a) = bitmap4.GetPixel(x0 + a, y0 + a)
                 Next
             Next
+            bitmap4.Dispose()
         End If
         If TrackBar1.Value = 5 Then
             Dim bitmap5 As Bitmap = New Bitmap(Matrix_50x50.Image), a = 25
@@ -67,6 +70,7 @@ Public Class Form35
                     mxy(x0 + a, y0 + a) = bitmap5.GetPixel(x0 + a, y0 + a)
                 Next
             Next
+            bitmap5.Dispose()
         End If
         If TrackBar1.Value = 6 Then
             Dim bitmap6 As Bitmap = New Bitmap(Matrix_60x60.Image), a = 30
@@ -75,6 +79,7 @@ Public Class Form35
                     mxy(x0 + a, y0 + a) = bitmap6.GetPixel(x0 + a, y0 + a)
                 Next
             Next
+            bitmap6.Dispose()
         End If
     End Sub
 
