@@ -195,7 +195,7 @@ Partial Public Class Form36
         If Not (Len(TextBox3.Text) > 0 And Len(TextBox4.Text) > 0) Then GoTo continue2
         'Unzulässige Eingaben abfangen
 
-        If CInt(TextBox3.Text) > CInt(TextBox4.Text) Then
+        If Val(TextBox3.Text) > Val(TextBox4.Text) Then
             If Form1.lang.Text = "1" Then
                 MsgBox("Incorrect Input: The maximum size must not be less than the minimum size.", MsgBoxStyle.Critical, Me.Text)
             Else
