@@ -13,7 +13,7 @@ Partial Public Class Form36
         On Error Resume Next
         DriveWatcher = ""
         Dim AddDrive As String
-        Dim custPath As String
+        Dim custPath As String = Strings.Left(selPath, 1)
         Dim kurz As String
         Dim lang As String
         Dim d As Object
