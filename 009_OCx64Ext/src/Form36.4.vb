@@ -167,7 +167,7 @@ ende:
                 End Using
                 Form1.tempField.Image = bitm.Clone
             Else
-                Form1.tempField.Image = Image.FromStream(pictureStream)
+                Form1.tempField.Image = New Bitmap(Image.FromStream(pictureStream))
             End If
             pictureStream.Close()
             Dim drawr As Integer = 1
