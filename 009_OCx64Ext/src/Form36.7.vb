@@ -22,12 +22,15 @@ Partial Public Class Form36
     End Class
 
     Private Sub AnwendungAlsLesezeichenSpeichernToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AnwendungAlsLesezeichenSpeichernToolStripMenuItem.Click
-        On Error Resume Next
+        On Error GoTo Fehler
         Dim X$, y$, i%
         Dim z As Integer = 0
+        If ListView1.SelectedItems.Count = 0 Then Exit Sub
+        On Error Resume Next
         ' FileLen raises an error for a missing file. With Resume Next, z then stays 0, so a
         ' missing or empty bookmark counts as new.
         z = FileLen(WorkDir & ListView1.SelectedItems.Item(0).Text & ".Bookmark")
+        On Error GoTo Fehler
         If z > 0 Then
             If Form1.lang.Text = "1" Then
                 Dim sg = MsgBox("A bookmark using this name already exists. Do you want to replace the existing bookmark?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Add Bookmark")
@@ -74,6 +77,15 @@ Partial Public Class Form36
         FileClose(1)
 
         Me.Cursor = Windows.Forms.Cursors.Arrow
+        Exit Sub
+Fehler:
+        FileClose(1)
+        Me.Cursor = Windows.Forms.Cursors.Arrow
+        If Form1.lang.Text = "1" Then
+            MsgBox(Err.Description, MsgBoxStyle.Critical, "Add Bookmark")
+        Else
+            MsgBox(Err.Description, MsgBoxStyle.Critical, "Lesezeichen hinzufügen")
+        End If
     End Sub
 
 End Class
