@@ -656,6 +656,7 @@ Public Class Form40
             Dim i1
             For i1 = 0 To hitCount - 1
                 charCount = 0
+                Array.Clear(myBlocked, 0, myBlocked.Length)
                 For i2 = 1 To Len(miss(i1))
                     If Strings.Right(Strings.Left(miss(i1), i2), 1) = "*" Then
                         charCount += 1
@@ -880,7 +881,7 @@ Public Class Form40
                                 Else
                                     Dim defURL = ""
                                     If Strings.Right(href, 1) = "/" Then
-                                        defURL = Strings.Left(adr, Len(adr) - 1)
+                                        defURL = Strings.Left(adr, InStrRev(adr, "/"))
                                     Else
                                         For n = Len(adr) To 1 Step -1
                                             If Strings.Right(Strings.Left(adr, n), 1) = "/" Then
@@ -898,7 +899,7 @@ Public Class Form40
                                 End If
                                 For n = 0 To Form41.listBlocked.Items.Count - 1
                                     If LCase(Strings.Left(href, Len(Form41.listBlocked.Items.Item(n).ToString))) = LCase(Form41.listBlocked.Items.Item(n).ToString) Then
-                                        thisDomain = ""
+                                        GoTo 10
                                     End If
                                 Next
                                 ' Only URLs starting with thisDomain, ignoring case, are kept.
@@ -1032,7 +1033,7 @@ Public Class Form40
                                 Else
                                     Dim defURL = ""
                                     If Strings.Right(href, 1) = "/" Then
-                                        defURL = Strings.Left(adr, Len(adr) - 1)
+                                        defURL = Strings.Left(adr, InStrRev(adr, "/"))
                                     Else
                                         For n = Len(adr) To 1 Step -1
                                             If Strings.Right(Strings.Left(adr, n), 1) = "/" Then
@@ -1066,7 +1067,6 @@ Public Class Form40
             End If
         Loop
         Form41.listDone.Items.Add(adr)
-        anzahlDateien += 1
     End Sub
     ''' <summary>
     ''' Status updates only in the selection step, not while the crawl is filling the list.
