@@ -148,7 +148,7 @@ Public Class Form50
                 End If
                 LFName = pathMultArr(0).ToString
                 If vcZ = 1 Then
-                    If LCase(pathMult(1)) = LCase(pathMult(2)) Then
+                    If LCase(pathMult(1).Split("|")(0)) = LCase(pathMult(2).Split("|")(0)) Then
                     Else
                         GoTo 5
                     End If
@@ -185,7 +185,9 @@ Public Class Form50
             pathMultArr = tempContent.Split("|")
             ' Each line is read as "name|folder". The folder is expected to end in a backslash,
             ' since the two are joined directly.
+            file = Nothing
             file = My.Computer.FileSystem.GetFileInfo(pathMultArr(1).ToString + pathMultArr(0).ToString)
+            If file Is Nothing OrElse Not file.Exists Then Continue Do
             If file.Extension = "" Then
                 If Form1.lang.Text = "1" Then Ptype = "File" Else Ptype = "Datei"
             Else
