@@ -457,17 +457,20 @@ Public Class Form51
             End If
 
             Dim FS1 As New System.IO.FileStream(ListView1.SelectedItems.Item(0).SubItems(1).Text & ListView1.SelectedItems.Item(0).Text, IO.FileMode.Open, System.IO.FileAccess.Read)
-            Dim nP As New Bitmap(System.Drawing.Image.FromStream(FS1).Width, System.Drawing.Image.FromStream(FS1).Height)
+            Dim src As System.Drawing.Image = System.Drawing.Image.FromStream(FS1)
+            Dim nP As New Bitmap(src.Width, src.Height)
             ' For GIFs the displayed frame is drawn into a new bitmap, so the image shown no
             ' longer depends on FS1 once it is closed.
             If LCase(Strings.Right(ListView1.SelectedItems.Item(0).Text, 4)) = ".gif" Then
                 Using g As Graphics = Graphics.FromImage(nP)
-                    g.DrawImage(System.Drawing.Image.FromStream(FS1), 0, 0, nP.Width, nP.Height)
+                    g.DrawImage(src, 0, 0, nP.Width, nP.Height)
                 End Using
                 Form2.PictureBox1.Image = nP.Clone
+                src.Dispose()
             Else
-                Form2.PictureBox1.Image = System.Drawing.Image.FromStream(FS1)
+                Form2.PictureBox1.Image = src
             End If
+            nP.Dispose()
             FS1.Close()
 
             ' The points give the destinations of the upper-left, upper-right and lower-left
@@ -480,6 +483,7 @@ Public Class Form51
                 Using g As Graphics = Graphics.FromImage(newImage)
                     g.DrawImage(Form2.PictureBox1.Image, points)
                 End Using
+                Form2.PictureBox1.Image.Dispose()
                 Form2.PictureBox1.Image = newImage
             End If
             ' The bitmap swaps width and height. For a 400×300 source, the target is 300×400, UL
@@ -492,6 +496,7 @@ Public Class Form51
                 Using g As Graphics = Graphics.FromImage(newImage)
                     g.DrawImage(Form2.PictureBox1.Image, points)
                 End Using
+                Form2.PictureBox1.Image.Dispose()
                 Form2.PictureBox1.Image = newImage
             End If
             ' UL maps to (0,W) and UR to (0,0), so the top row becomes the left column running
@@ -503,6 +508,7 @@ Public Class Form51
                 Using g As Graphics = Graphics.FromImage(newImage)
                     g.DrawImage(Form2.PictureBox1.Image, points)
                 End Using
+                Form2.PictureBox1.Image.Dispose()
                 Form2.PictureBox1.Image = newImage
             End If
 
