@@ -202,7 +202,8 @@ Public Class Form54
         '#######################
         sortList.Items.Clear()
         ' Besides normal files, read-only, hidden and system files are listed. Folder and filter
-        ' are joined with no separator, so TextBox1 must end in a backslash.
+        ' are joined with no separator, so a backslash is added when TextBox1 ends in no separator.
+        If TextBox1.Text <> "" And Strings.Right(TextBox1.Text, 1) <> "\" And Strings.Right(TextBox1.Text, 1) <> "/" Then TextBox1.Text = TextBox1.Text & "\"
         resultFile = Dir$(TextBox1.Text & TextBox2.Text, FileAttribute.ReadOnly + FileAttribute.Hidden + FileAttribute.System)
         Do While resultFile <> ""
           ' sortList is Sorted, so the temp file receives the paths in alphabetical order.
@@ -230,7 +231,15 @@ Public Class Form54
       Else
         Step0.Enabled = False
         FileOpen(9, WorkDir & "~export.tmp", OpenMode.Input)
+        Err.Clear()
         FileOpen(10, SaveFileDialog1.FileName, OpenMode.Output)
+        If Err.Number <> 0 Then
+          Me.Cursor = Cursors.Arrow
+          MsgBox(Err.Description, MsgBoxStyle.Critical, Me.Text)
+          FileClose(9)
+          Step0.Enabled = True
+          Exit Sub
+        End If
 
         ' A plain text list has no header and writes each full path unchanged.
         If ComboBox1.Text = "Reine Textliste" Or ComboBox1.Text = "Pure text list" Then
@@ -299,9 +308,9 @@ Public Class Form54
               End If
             Next Ffile
 10:         If CheckBox2.Checked Then
-              ExportFile = Strings.Right(contFile, Len(contFile) - Len(SEPloc)) & ";" & SEPloc & ";"
+              ExportFile = csvField(Strings.Right(contFile, Len(contFile) - Len(SEPloc))) & ";" & csvField(SEPloc) & ";"
             Else
-              ExportFile = contFile & ";"
+              ExportFile = csvField(contFile) & ";"
             End If
             If CheckBox3.Checked Then
               ' "n0" groups thousands by the current culture: 1234567 becomes "1,234,567" in en-US
@@ -334,7 +343,7 @@ Public Class Form54
                 If contDir = "EXE-Datei" Then contDir = "Anwendung"
                 If contDir = "LNK-Datei" Then contDir = "Verknüpfung"
               End If
-              ExportFile = ExportFile & contDir & ";"
+              ExportFile = ExportFile & csvField(contDir) & ";"
             End If
             If CheckBox5.Checked Then
               ' In the custom format "/" is replaced by the culture's date separator, so de-DE
@@ -348,7 +357,7 @@ Public Class Form54
             If CheckBox6.Checked Then
               ' Folder and file name are passed separately, split at SEPloc.
               extFile = Form36.getDescrFromFile(SEPloc, Strings.Right(contFile, Len(contFile) - Len(SEPloc)))
-              ExportFile = ExportFile & extFile & ";"
+              ExportFile = ExportFile & csvField(extFile) & ";"
             End If
             PrintLine(10, ExportFile)
           End If
@@ -447,4 +456,11 @@ Public Class Form54
   Private Sub Form54_Load(sender As Object, e As EventArgs) Handles Me.Load
 
   End Sub
+
+  Private Function csvField(ByVal s As String) As String
+    If InStr(s, ";") > 0 Or InStr(s, """") > 0 Or InStr(s, vbCr) > 0 Or InStr(s, vbLf) > 0 Then
+      Return """" & Replace(s, """", """""") & """"
+    End If
+    Return s
+  End Function
 End Class
