@@ -1,4 +1,4 @@
-Imports System.Media, System.Drawing.Printing, System.Runtime.InteropServices, System.Drawing.Drawing2D
+Imports System.Media, System.Drawing.Printing, System.Runtime.InteropServices, System.Drawing.Drawing2D, System.Globalization
 
 Partial Public Class Form59
     Dim quitNow
@@ -159,18 +159,18 @@ Wieder:
                 End If
                 If Row >= 2 Then
                     Dim av_month As String = ""
-                    ' Day numbers that do not exist in the month, such as 30.2, fail TryParse and
-                    ' are skipped. The string is built day.month.year and parsed with the current
-                    ' culture, so the loop relies on that culture reading it day first.
+                    ' Day numbers that do not exist in the month, such as 30.2, fail TryParseExact and
+                    ' are skipped. The string is built day.month.year and parsed with that fixed
+                    ' pattern, independent of the current culture.
                     For av_Day = 1 To 31
                         Dim dest_date As String = av_Day.ToString & "." & Column.ToString & "." & y
                         Dim dab As DateTime
-                        If Date.TryParse(dest_date, dab) Then
+                        If Date.TryParseExact(dest_date, "d.M.yyyy", CultureInfo.InvariantCulture, DateTimeStyles.None, dab) Then
                             ' Weekday with vbSunday gives 1 for Sunday and 7 for Saturday. Row 2
                             ' prints Monday to Friday and blanks weekends, Row 3 does the reverse,
                             ' so each day shows in exactly one layer.
                             If Row = 2 Then
-                                If Weekday(CDate(dest_date), vbSunday) = 7 Or Weekday(CDate(dest_date), vbSunday) = 1 Then
+                                If Weekday(dab, vbSunday) = 7 Or Weekday(dab, vbSunday) = 1 Then
                                     av_month = av_month & "    "
                                 Else
                                     Dim sp As String = ""
@@ -181,7 +181,7 @@ Wieder:
                                     av_month = av_month & sp & av_Day.ToString & "  "
                                 End If
                             Else
-                                If Weekday(CDate(dest_date), vbSunday) = 7 Or Weekday(CDate(dest_date), vbSunday) = 1 Then
+                                If Weekday(dab, vbSunday) = 7 Or Weekday(dab, vbSunday) = 1 Then
                                     Dim sp As String = ""
                                     If av_Day < 10 Then sp = " "
                                     av_month = av_month & sp & av_Day.ToString & "  "
@@ -189,7 +189,7 @@ Wieder:
                                     av_month = av_month & "    "
                                 End If
                             End If
-                            If Weekday(CDate(dest_date), vbSunday) = 1 Then
+                            If Weekday(dab, vbSunday) = 1 Then
                                 ' A week line ends on Sunday. A short first week is left-padded to
                                 ' 28 characters so its days fall under the right headers. Example:
                                 ' a month starting on Thursday has four cells (16 characters),
@@ -324,7 +324,9 @@ Wieder:
             Next
         Next
 
+        Dim old_Image As Image = Leinwand.Image
         Leinwand.Image = bmp_annual
+        If old_Image IsNot Nothing Then old_Image.Dispose()
 
         If GetSetting("Operation Center x64 Platform", "Settings", "Font_Size", 8) >= 9 Then
             Label2.Font = New Font(Label2.Font.Name, 9)
@@ -753,7 +755,7 @@ Wieder:
         Dim dd, dv As String
         Dim full_Date As Integer
         ' Reorders the month-first entry to day first: "04.15.1900" becomes "15.04.1900".
-        ' Convert.ToDateTime then reads it with the current culture's date order.
+        ' Date.ParseExact then reads it with the fixed day-first pattern.
         dd = Strings.Right(Strings.Left(the_Easter, 5), 2) & "." & Strings.Left(the_Easter, 2) & "." & Strings.Right(the_Easter, 4)
         ' Reorders the Advent entry the same way with dashes: "12.02.1900" becomes "02-12-1900".
         dv = Strings.Right(Strings.Left(xmasEve, 5), 2) & "-" & Strings.Left(xmasEve, 2) & "-" & Strings.Right(xmasEve, 4)
@@ -762,15 +764,15 @@ Wieder:
         '''Negativer Tag + 39 = Donnerstag (Christi Himmelfahrt)
         '''Negativer Tag + 49 = Sonntag (Pentecôte)
 
-        Dim akartfreitag As Date = Convert.ToDateTime(dd)
+        Dim akartfreitag As Date = Date.ParseExact(dd, "dd.MM.yyyy", CultureInfo.InvariantCulture)
         ' aostersonntag keeps the table date unchanged, since it is Easter Sunday itself.
-        Dim aostersonntag As Date = Convert.ToDateTime(dd)
-        Dim aostermontag As Date = Convert.ToDateTime(dd)
-        Dim aauffahrt As Date = Convert.ToDateTime(dd)
-        Dim apfingstsonntag As Date = Convert.ToDateTime(dd)
-        Dim apfingstmontag As Date = Convert.ToDateTime(dd)
-        Dim afronleichnam As Date = Convert.ToDateTime(dd)
-        Dim doSunday As Date = Convert.ToDateTime(dd)
+        Dim aostersonntag As Date = Date.ParseExact(dd, "dd.MM.yyyy", CultureInfo.InvariantCulture)
+        Dim aostermontag As Date = Date.ParseExact(dd, "dd.MM.yyyy", CultureInfo.InvariantCulture)
+        Dim aauffahrt As Date = Date.ParseExact(dd, "dd.MM.yyyy", CultureInfo.InvariantCulture)
+        Dim apfingstsonntag As Date = Date.ParseExact(dd, "dd.MM.yyyy", CultureInfo.InvariantCulture)
+        Dim apfingstmontag As Date = Date.ParseExact(dd, "dd.MM.yyyy", CultureInfo.InvariantCulture)
+        Dim afronleichnam As Date = Date.ParseExact(dd, "dd.MM.yyyy", CultureInfo.InvariantCulture)
+        Dim doSunday As Date = Date.ParseExact(dd, "dd.MM.yyyy", CultureInfo.InvariantCulture)
 
         akartfreitag = akartfreitag.AddDays(-2)
 
@@ -782,10 +784,10 @@ Wieder:
         apfingstmontag = apfingstmontag.AddDays(50)
         afronleichnam = afronleichnam.AddDays(60)
 
-        Dim aadvent1 As Date = Convert.ToDateTime(dv)
-        Dim aadvent2 As Date = Convert.ToDateTime(dv)
-        Dim aadvent3 As Date = Convert.ToDateTime(dv)
-        Dim aadvent4 As Date = Convert.ToDateTime(dv)
+        Dim aadvent1 As Date = Date.ParseExact(dv, "dd-MM-yyyy", CultureInfo.InvariantCulture)
+        Dim aadvent2 As Date = Date.ParseExact(dv, "dd-MM-yyyy", CultureInfo.InvariantCulture)
+        Dim aadvent3 As Date = Date.ParseExact(dv, "dd-MM-yyyy", CultureInfo.InvariantCulture)
+        Dim aadvent4 As Date = Date.ParseExact(dv, "dd-MM-yyyy", CultureInfo.InvariantCulture)
 
         ' The Advent Sundays are a week apart. For 1900: 02.12, 09.12, 16.12 and 23.12.
         aadvent2 = aadvent2.AddDays(7)
