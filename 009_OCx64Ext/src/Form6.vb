@@ -12,17 +12,17 @@ Public Class Form6
     Public Sub MD5SubArea()
         On Error Resume Next
         Me.Hide()
-        If GetSetting("Operation Center x64 Platform", "Temporary", "md5_param", "") = 1 Then
+        If Val(GetSetting("Operation Center x64 Platform", "Temporary", "md5_param", "")) = 1 Then
             GoTo 20
-        ElseIf GetSetting("Operation Center x64 Platform", "Temporary", "md5_param", "") = 2 Then
+        ElseIf Val(GetSetting("Operation Center x64 Platform", "Temporary", "md5_param", "")) = 2 Then
             GoTo 10
-        ElseIf GetSetting("Operation Center x64 Platform", "Temporary", "md5_param", "") = 3 Then
+        ElseIf Val(GetSetting("Operation Center x64 Platform", "Temporary", "md5_param", "")) = 3 Then
             Form8.Drucken()
             Exit Sub
-        ElseIf GetSetting("Operation Center x64 Platform", "Temporary", "md5_param", "") = 4 Then
+        ElseIf Val(GetSetting("Operation Center x64 Platform", "Temporary", "md5_param", "")) = 4 Then
             Form8.DruckenImg()
             Exit Sub
-        ElseIf GetSetting("Operation Center x64 Platform", "Temporary", "md5_param", "") = 5 Then
+        ElseIf Val(GetSetting("Operation Center x64 Platform", "Temporary", "md5_param", "")) = 5 Then
             Form8.DruckenImg()
             Exit Sub
         Else
