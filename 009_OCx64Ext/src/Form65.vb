@@ -47,6 +47,7 @@ Public Class Form65
 
         For i = 0 To Form51.ListView1.Items.Count - 1
             Dim md5 As New MD5CryptoServiceProvider()
+            Err.Clear()
 
             ' The folder in subitem 1 is joined directly to the file name, so it must end with a
             ' separator.
@@ -59,9 +60,10 @@ Public Class Form65
             For Each b As Byte In hash
                 sb.Append(String.Format("{0:X2}", b))
             Next
-            Form51.ListView1.Items(i).SubItems(6).Text = sb.ToString
+            Form51.ListView1.Items(i).SubItems(6).Text = If(Err.Number = 0, sb.ToString, "")
 
             Dim sha As New SHA256CryptoServiceProvider()
+            Err.Clear()
             stream = New System.IO.FileStream(Form51.ListView1.Items(i).SubItems(1).Text & Form51.ListView1.Items(i).Text, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Read)
             sha.ComputeHash(stream)
             stream.Close()
@@ -70,7 +72,7 @@ Public Class Form65
             For Each b As Byte In hash
                 sb.Append(String.Format("{0:X2}", b))
             Next
-            Form51.ListView1.Items(i).SubItems(7).Text = sb.ToString
+            Form51.ListView1.Items(i).SubItems(7).Text = If(Err.Number = 0, sb.ToString, "")
 
             ' Lets Cancel or a close request set abbruch; it is checked only between files.
             Application.DoEvents()
