@@ -143,6 +143,7 @@ Public Class Form9
     Public Sub EinlesenLaufwerke()
         On Error Resume Next
         Dim LW As String
+        Dim lastLW As String = Microsoft.VisualBasic.Strings.Left(ComboBox1.Text, 2)
         DriveWatcher = ""
         ComboBox1.Items.Clear()
 
@@ -160,9 +161,15 @@ Public Class Form9
             ComboBox1.Items.Add(LW)
         Next
 
-        ' The selection is reset to the first drive every time the list is rebuilt, including
-        ' rebuilds triggered by Timer1.
+        ' After a rebuild, including rebuilds triggered by Timer1, the previously selected drive
+        ' stays selected if it is still present; otherwise the first drive is selected.
         ComboBox1.SelectedIndex = 0
+        For z = 0 To ComboBox1.Items.Count - 1
+            If Len(lastLW) > 0 And Microsoft.VisualBasic.Strings.Left(ComboBox1.Items(z).ToString, 2) = lastLW Then
+                ComboBox1.SelectedIndex = z
+                Exit For
+            End If
+        Next
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
@@ -262,7 +269,9 @@ Public Class Form9
                       FileAttribute.Directory)
 
         While Verzeichnis <> ""
-            If My.Computer.FileSystem.DirectoryExists(DirLocation + Verzeichnis) Then
+            If Verzeichnis = "." Or Verzeichnis = ".." Then
+                ' Continue
+            ElseIf My.Computer.FileSystem.DirectoryExists(DirLocation + Verzeichnis) Then
                 ListBox1.Items.Add(Verzeichnis)
             Else
                 ListBox2.Items.Add(Verzeichnis)
@@ -477,7 +486,19 @@ ResetSave:
             End If
 
 
+            Err.Clear()
             FSrc = New FileStream(sTemp, FileMode.Open, FileAccess.Read)
+            ' A file that cannot be opened gets no (empty) copy; the user is told and the next
+            ' file is saved.
+            If Err.Number <> 0 Then
+                If Form1.lang.Text = "1" Then
+                    MsgBox("The file " + sTemp + " could not be read.", vbCritical + vbOKOnly, Me.Text)
+                Else
+                    MsgBox("Die Datei " + sTemp + " konnte nicht gelesen werden.", vbCritical + vbOKOnly, Me.Text)
+                End If
+
+                Continue For
+            End If
             ' FileMode.Create truncates an existing file of the same name, which is what the
             ' overwrite prompt above warns about.
             FDest = New FileStream(sTgPath + ListView1.SelectedItems.Item(n).Text, FileMode.Create)
@@ -888,7 +909,7 @@ ResetSaveAll:
                             My.Computer.FileSystem.CreateDirectory(sTgPath + Microsoft.VisualBasic.Strings.Left(sAttr, n3))
                             vfAttr = 0
 
-                            vfAttr = GetAttr(Microsoft.VisualBasic.Strings.Left(ComboBox1.Text, 3) + Microsoft.VisualBasic.Strings.Left(sAttr, n3))
+                            vfAttr = GetAttr(Microsoft.VisualBasic.Strings.Left(sTemp, 3) + Microsoft.VisualBasic.Strings.Left(sAttr, n3))
                         End If
 
                         ' Subtracting 16 removes the Directory bit (FileAttribute.Directory = 16)
@@ -901,7 +922,19 @@ ResetSaveAll:
                 End If
 
 
+                Err.Clear()
                 FSrc = New FileStream(sTemp, FileMode.Open, FileAccess.Read)
+                ' A file that cannot be opened gets no (empty) copy; the user is told and the
+                ' rescue goes on with the next file.
+                If Err.Number <> 0 Then
+                    If Form1.lang.Text = "1" Then
+                        MsgBox("The file " + sTemp + " could not be read.", vbCritical + vbOKOnly, Me.Text)
+                    Else
+                        MsgBox("Die Datei " + sTemp + " konnte nicht gelesen werden.", vbCritical + vbOKOnly, Me.Text)
+                    End If
+
+                    GoTo 20
+                End If
                 FDest = New FileStream(sTgPath + Microsoft.VisualBasic.Strings.Right(sTemp, Len(sTemp) - 3), FileMode.Create)
                 cnt2 = FileLen(sTemp)
 
