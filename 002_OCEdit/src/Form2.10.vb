@@ -210,7 +210,7 @@ Partial Public Class Form2
 		' The file and the setting are written before the helper starts, so it finds both when it
 		' runs.
 		SaveSetting("Operation Center x64 Platform", "Temporary", "md5_param", 3)
-		Call Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /md5", AppWinStyle.NormalFocus)
+		Call Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /md5", AppWinStyle.NormalFocus)
 		Me.Cursor = Cursors.Arrow
 	End Sub
 

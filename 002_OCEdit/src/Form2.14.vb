@@ -125,9 +125,9 @@ Partial Public Class Form2
         ' closing events.
         SaveSetting("Operation Center x64 Platform", "Temporary", "is_UTF8", 1)
         If isViewOnly = 1 Then
-            Shell((My.Application.Info.DirectoryPath & "\OCEdit.exe ") + dateiName + "/v", AppWinStyle.NormalFocus)
+            Shell(("""" & My.Application.Info.DirectoryPath & "\OCEdit.exe"" ") + dateiName + "/v", AppWinStyle.NormalFocus)
         Else
-            Shell((My.Application.Info.DirectoryPath & "\OCEdit.exe ") + dateiName, AppWinStyle.NormalFocus)
+            Shell(("""" & My.Application.Info.DirectoryPath & "\OCEdit.exe"" ") + dateiName, AppWinStyle.NormalFocus)
         End If
         changed = 0
         End

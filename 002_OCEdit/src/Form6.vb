@@ -17,9 +17,9 @@ Public Class Form6
 
         ' A lang value of "1" opens the English help page; any other value opens the German one.
         If Form3.lang.Text = "1" Then
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 44EN", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 44EN", AppWinStyle.NormalFocus)
         Else
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 44", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 44", AppWinStyle.NormalFocus)
         End If
 
         Cursor = Cursors.Arrow

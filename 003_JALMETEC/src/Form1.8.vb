@@ -18,8 +18,8 @@ Partial Public Class Form1
         ' stored widths.
         If startUpCompleted = 0 Then Exit Sub
 
-        ' A change to column 0, 1 or 2 writes all four widths, 0 to 3, together.
-        If e.ColumnIndex < 3 Then
+        ' A change to column 0, 1, 2 or 3 writes all four widths, 0 to 3, together.
+        If e.ColumnIndex <= 3 Then
             SaveSetting("Operation Center x64 Platform", "Settings", "FTP_Window2_Col0", ListView2.Columns(0).Width)
             SaveSetting("Operation Center x64 Platform", "Settings", "FTP_Window2_Col1", ListView2.Columns(1).Width)
             SaveSetting("Operation Center x64 Platform", "Settings", "FTP_Window2_Col2", ListView2.Columns(2).Width)

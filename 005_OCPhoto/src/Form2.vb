@@ -658,7 +658,7 @@ Public Class Form2
                                 Dim adrPar As String = ""
                                 If Strings.Right(gotAfile, 1) = "/" Then
                                     'is always a path
-                                    adrPar = Strings.Left(adr, Len(adr) - 1)
+                                    adrPar = Strings.Left(adr, InStrRev(adr, "/"))
                                 Else
                                     For pos = Len(adr) To 1 Step -1
                                         If Strings.Right(Strings.Left(adr, pos), 1) = "/" Then

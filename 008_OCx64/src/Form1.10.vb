@@ -518,12 +518,14 @@ Partial Public Class Form1
         End If
         If cat_q = 1 Then
             Dim Text As String
+            Err.Clear()
             If Form2.Fenster.Text = "2" Then
                 FileOpen(1, Form2.Location_b.Text & "Categorization.oc", OpenMode.Input)
             Else
                 FileOpen(1, Form2.Location.Text & "Categorization.oc", OpenMode.Input)
             End If
-            Do While Not EOF(1)
+            If Err.Number <> 0 Then cat_q = 0
+            Do While cat_q = 1 AndAlso Not EOF(1)
                 Text = LineInput(1)
                 If Form2.Fenster.Text = "2" Then
                     For i = 0 To ListView2.Items.Count - 1

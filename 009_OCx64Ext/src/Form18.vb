@@ -27,8 +27,7 @@ Public Class Form18
             Err.Clear()
             Cursor = Cursors.WaitCursor
             ' The format comes from the lowercased extension, so "Shot.PNG" saves as PNG. A name
-            ' matching no branch writes nothing, and the checks below report an error when no file
-            ' exists.
+            ' matching no branch writes nothing, and the checks below report an error.
             If LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 4)) = ".bmp" Or LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 4)) = ".dib" Then
                 bmp.Save(SaveFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Bmp)
             End If
@@ -80,9 +79,11 @@ Public Class Form18
                 bmp.Save(SaveFileDialog1.FileName, System.Drawing.Imaging.ImageFormat.Png)
             End If
             Cursor = Cursors.Arrow
+            bmp.Dispose()
             Dim ErrX2 As Integer
             ErrX2 = 0
             If Err.Number > 0 Then ErrX2 = 1
+            If LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 4)) <> ".bmp" And LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 4)) <> ".dib" And LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 4)) <> ".jpg" And LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 4)) <> ".jpe" And LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 5)) <> ".jpeg" And LCase(Microsoft.VisualBasic.Right(SaveFileDialog1.FileName, 4)) <> ".png" Then ErrX2 = 1
             ' A missing or empty file counts as a failure even when no error was raised.
             If Not My.Computer.FileSystem.FileExists(SaveFileDialog1.FileName) Then ErrX2 = 1
             If FileLen(SaveFileDialog1.FileName) = 0 Then ErrX2 = 1

@@ -226,8 +226,10 @@ Partial Public Class Form36
         Dim chk As Integer = 0
         ' First pass only counts records to size the progress bar. Each record is two lines,
         ' folder then file name, and the full path is their plain concatenation, so the folder
-        ' line must end with a separator.
+        ' line must end with a separator. Without an index file the scan is skipped.
+        Err.Clear()
         FileOpen(9, WorkDir & "~indexedsearch.tmp", OpenMode.Input)
+        If Err.Number <> 0 Then GoTo 50
         Do Until EOF(9)
             zgpfad = LineInput(9)
             zgpfad1 = LineInput(9)
