@@ -64,6 +64,22 @@ Public Class Part001Tests
     End Sub
 
     <Fact>
+    Public Sub Unzip_DamagedArchive_ReportsAnError()
+        Using s As New Scratch()
+            Dim dest As String = Path.Combine(s.Home, "dest") & "/"
+            Directory.CreateDirectory(dest)
+            Dim bad As String = MakeZip(s, "bad.zip", "a.txt")
+            Dim bytes As Byte() = File.ReadAllBytes(bad)
+            bytes(0) = 0 ' the entry's local header no longer reads
+            File.WriteAllBytes(bad, bytes)
+            s.SetSetting("Temporary", "ZIP_Source", bad)
+            s.SetSetting("Temporary", "ZIP_Destination", dest)
+            s.Start("OCCmpr.exe", "/unzip")
+            Assert.True(s.Shown("Beim Extrahieren trat ein Fehler auf."), s.Output.ToString())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Unzip_WithoutSource_ReportsAnError()
         Using s As New Scratch()
             s.Start("OCCmpr.exe", "/unzip")
@@ -103,6 +119,14 @@ Public Class Part001Tests
             s.Run("OCCmpr.exe", "/preview")
             Assert.Equal("done", s.GetSetting("Temporary", "ZIP_Preview"))
             Assert.Equal({"a.txt", "b\x.txt"}, File.ReadAllLines(Path.Combine(s.User, "~zip_preview.tmp")))
+
+            ' An archive cut to half its length does not open: no "done", so no empty list is shown as its contents.
+            Dim cut As String = MakeZip(s, "cut.zip", "a.txt", "b.txt")
+            Dim bytes As Byte() = File.ReadAllBytes(cut)
+            File.WriteAllBytes(cut, bytes.Take(bytes.Length \ 2).ToArray())
+            s.SetSetting("Temporary", "ZIP_Preview", cut)
+            s.Run("OCCmpr.exe", "/preview")
+            Assert.NotEqual("done", s.GetSetting("Temporary", "ZIP_Preview"))
         End Using
     End Sub
 

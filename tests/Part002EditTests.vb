@@ -109,6 +109,27 @@ Public Class Part002EditTests
     End Sub
 
     <Fact>
+    Public Sub J24_FindInCsv_ContinuedFromTheStart_SearchesTheFirstRow()
+        Using e As New Part002Editor()
+            Dim f = e.Datei_("t.csv", "a;ziel" & vbCrLf & "b;c" & vbCrLf)
+            e.Open(f, "^t.csv.* Bearbeiten$")
+            e.Click(160, 51)                         ' toolbar search
+            e.Type("ziel")
+            e.Keys("Return")
+            Assert.True(e.Dialog("^Suchen$"))
+            Dim asked = Function()
+                            SyncLock e.S.Output
+                                Return Text.RegularExpressions.Regex.Matches(e.S.Output.ToString(), "Dokumentenende").Count
+                            End SyncLock
+                        End Function
+            Dim once As Integer = asked()
+            e.Keys("Return")                         ' Ja: continue from the beginning, where the hit is
+            Threading.Thread.Sleep(3000)
+            Assert.Equal(once, asked())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J24_EmptySearch_DoesNothing()
         Using e As New Part002Editor()
             Dim f = e.Datei_("g.txt", "a" & vbLf & "b")

@@ -25,6 +25,21 @@ Public Class Part002FormatTests
     End Sub
 
     <Fact>
+    Public Sub J42_DateAndTime_NothingChosen_KeepsTheSelection()
+        Using e As New Part002Editor()
+            Dim f = e.Datei_("d.txt", "bleibt")
+            e.Open(f)
+            e.Keys("ctrl+End")
+            e.Type("!")
+            e.Keys("ctrl+a")
+            e.Menu(Part002Editor.Einfuegen, 1)
+            Assert.True(e.Dialog("Datum"))
+            e.Keys("Return")
+            Assert.Equal("bleibt!", e.SaveAndRead(f))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J43_Picture_AsksTheExtensionForItsOrientation()
         Using e As New Part002Editor()
             Dim png = Path.Combine(e.S.Home, "p.png")
@@ -95,6 +110,18 @@ Public Class Part002FormatTests
             e.Keys("ctrl+a")
             e.Click(60, 167)
             Assert.Equal("GROSS", e.SaveAndRead(f).TrimEnd(CChar(vbLf)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J48_Case_FirstLetterAfterABracketOrHyphen()
+        Using e As New Part002Editor()
+            e.S.SetSetting("Settings", "Editor_Prof", "1")
+            Dim f = e.Datei_("k.txt", "(hallo welt) e-mail")
+            e.Open(f)
+            e.Keys("ctrl+a")
+            e.Click(60, 187)
+            Assert.Equal("(Hallo Welt) E-Mail", e.SaveAndRead(f).TrimEnd(CChar(vbLf)))
         End Using
     End Sub
 End Class

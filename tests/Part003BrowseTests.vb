@@ -42,6 +42,25 @@ Public Class Part003BrowseTests
     End Sub
 
     <Fact>
+    Public Sub Sort_ReversedBySizeStaysReversedOverRefreshes()
+        Using f As New Part003Ftp()
+            Assert.True(f.Ready({"a.txt", "bb.txt", "ccc.txt"}, {"s.txt"}), f.Names())
+            f.Click(350, 245)
+            Threading.Thread.Sleep(1200)
+            f.Click(350, 245)
+            For n As Integer = 1 To 2
+                Threading.Thread.Sleep(1200)
+                f.SelectRows(L, 1)
+                f.Keys("ctrl+r")
+                Assert.True(f.Shown("^3 Objekte, darunter 3 Dateien"), f.Names())
+            Next
+            Threading.Thread.Sleep(1200)
+            f.DoubleClick(L, Part003Ftp.Row(0))
+            Assert.True(Scratch.WaitFor(Function() f.S.WindowsPrograms().Contains("ccc.txt")), f.Names())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub RefreshAndSelectAll_ShowTheNewFileAndTheSelectionStatus()
         Using f As New Part003Ftp()
             Assert.True(f.Ready({"a.txt"}, {"s.txt"}), f.Names())

@@ -85,6 +85,18 @@ Public Class Part003LoginTests
     End Sub
 
     <Fact>
+    Public Sub TestLogin_UsesThePortOfThePortField()
+        Using f As New Part003Ftp()
+            f.Start()
+            f.Fill("ftp://127.0.0.1")
+            f.Click(200, 74)
+            f.Type(f.Port.ToString())
+            f.Click(96, 197)
+            Assert.True(Scratch.WaitFor(Function() f.FtpLog().Contains("USER 'user' logged in")), f.Names())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Help_F1StartsTheHelpOnTopic10()
         Using f As New Part003Ftp()
             f.Start()

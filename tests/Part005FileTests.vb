@@ -112,6 +112,32 @@ Public Class Part005FileTests
     End Sub
 
     <Fact>
+    Public Sub Description_SearchResultOfTwoFolders_005_23()
+        Using f As New Part005Photo
+            Directory.CreateDirectory(Path.Combine(f.Pics, "tief"))
+            File.Copy(f.Datei("c.gif"), Path.Combine(f.Pics, "tief", "e.gif"))
+            f.Open()
+            f.Opt(Part005Photo.Suchen)
+            Assert.True(f.Sees("^Fotos suchen$"))
+            f.Keys("Return")
+            Assert.True(f.Status("^Das Suchergebnis.* 6 Fotos"))
+            f.Tile(0)
+            For i As Integer = 1 To 5
+                f.Tile(i, True)
+            Next
+            f.Opt(Part005Photo.Beschreibung)
+            Assert.True(f.Sees("^Beschreibung bearbeiten$"))
+            f.Type("Am Strand")
+            f.Keys("Return")
+            ' Each photo's description goes into the file of its own folder.
+            Dim oc As String = f.Datei("Descriptions.oc")
+            Dim ocTief As String = Path.Combine(f.Pics, "tief", "Descriptions.oc")
+            Assert.True(Scratch.WaitFor(Function() File.Exists(ocTief) AndAlso File.ReadAllText(ocTief).Contains("e.gif" & vbCrLf & "Am Strand") AndAlso File.Exists(oc) AndAlso File.ReadAllText(oc).Contains("a1.jpg" & vbCrLf & "Am Strand"), 20000))
+            Assert.DoesNotContain("e.gif", File.ReadAllText(oc))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Edit_005_24()
         Using f As New Part005Photo
             f.Open()

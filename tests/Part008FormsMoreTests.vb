@@ -297,6 +297,24 @@ Public Class Part008FormsMoreTests
         End Using
     End Sub
 
+    ' 008.221 Individual order: a file without an extension gets none; c after a.txt and b.txt becomes "Foto (3)".
+    <Fact>
+    Public Sub MultiRename_IndividualOrderNoExtension()
+        Using s As New Scratch(True), e As New Part008FormsTests.Ender(s)
+            Part008FormsTests.Links(s, "c")
+            Dim w As String = OpenRename(s)
+            Part008FormsTests.ClickIn(s, w, 134, 66)
+            s.Xdo("type Foto")
+            Part008FormsTests.ClickIn(s, w, 40, 110)
+            Dim o As String = s.WaitWindow("^Individuelle Reihenfolge festlegen$")
+            Assert.NotNull(o)
+            Part008FormsTests.ClickIn(s, o, 585, 311)
+            Dim f As String = Path.Combine(s.Home, "links", "Foto (3)")
+            Assert.True(Scratch.WaitFor(Function() File.Exists(f), 10000))
+            Assert.Equal("c", File.ReadAllText(f))
+        End Using
+    End Sub
+
     ' 008.226 View a file from a USB device: a picture picked in the dialog opens in the viewer (Form1.Betrachten),
     ' any other file in OCEdit's view mode. (Mono lists "/" only, so no drive matches the picked path's "/t" and the
     ' USB check does not apply.)

@@ -464,6 +464,24 @@ Public Class Part008FormsTests
         End Using
     End Sub
 
+    ' 008.222 Copy a volume: a target folder gone before OK is reported, and the program stays open.
+    <Fact>
+    Public Sub CopyVolume_TargetGoneIsReported()
+        Using l As FileStream = Lock008(), s As New Scratch(True), e As New Ender(s)
+            Dim z As String = Path.Combine(s.Home, "ziel")
+            Directory.CreateDirectory(z)
+            s.SetSetting("Settings", "Copy_Drive_Pfad", z & "\")
+            Dim p As Process = StartOC(s, True, drive:=True)
+            CloseTrialNotice(s)
+            Menu(s, 263, 79)
+            Assert.NotNull(s.WaitWindow("^Laufwerk kopieren$"))
+            Directory.Delete(z)
+            Keys(s, "Return")
+            Assert.True(s.Shown("Der Zielordner existiert nicht", 10000))
+            Assert.False(p.HasExited)
+        End Using
+    End Sub
+
     ' 008.223 Label a volume opens.
     <Fact>
     Public Sub LabelVolume_Opens()
@@ -552,6 +570,19 @@ Public Class Part008FormsTests
             Assert.True(Scratch.WaitFor(Function() File.Exists(Path.Combine(s.Home, "links", "a (2).txt")), 15000))
             Assert.True(File.Exists(Path.Combine(s.Home, "links", "Fotos (2)", "b.jpg")))
             Assert.False(Directory.Exists(Path.Combine(s.Home, "links", "Fotos (3)")))
+        End Using
+    End Sub
+
+    ' 008.214 Duplicate: a " (n)" inside the name stays, so "Bild (3) x.txt" gives "Bild (3) x (2).txt".
+    <Fact>
+    Public Sub Duplicate_NumberInsideTheNameKept()
+        Using l As FileStream = Lock008(), s As New Scratch(True), e As New Ender(s)
+            Links(s, "Bild (3) x.txt")
+            StartOC(s, True)
+            CloseTrialNotice(s)
+            Click(s, 50, 219)
+            Menu(s, 46, 102)
+            Assert.True(Scratch.WaitFor(Function() File.Exists(Path.Combine(s.Home, "links", "Bild (3) x (2).txt")), 15000))
         End Using
     End Sub
 

@@ -108,6 +108,39 @@ Public Class Part008MainLastTests
         End Using
     End Sub
 
+    ' 008.80 "Als Desktophintergrund" on a picture that cannot be read: the wallpaper written before stays and 009 is
+    ' not asked to set a missing file.
+    <Fact>
+    Public Sub QuickTask_Wallpaper_UnreadablePictureKeepsTheOldOne()
+        Using s As New Scratch(True)
+            Directory.CreateDirectory(Part008MainTests.A(s))
+            File.WriteAllText(Path.Combine(Part008MainTests.A(s), "a-bild.bmp"), "kein Bild")
+            Dim alt As String = Path.Combine(s.User, "Operation Center Wallpaper.png")
+            File.WriteAllText(alt, "alt")
+            Part008MainTests.StartOC(s)
+            Click(s, RowX, Part008MainTests.Row2)
+            Assert.NotNull(s.WaitWindow("^Als Desktophintergrund$", 10000))
+            Click(s, 1167, 592)
+            Assert.False(s.Shown("/wallpaper", 15000))
+            Assert.Equal("alt", File.ReadAllText(alt))
+        End Using
+    End Sub
+
+    ' 008.80 Quick tasks follow the selection: after the picture, a contact card offers copy and move, no longer the
+    ' picture's "Als Desktophintergrund".
+    <Fact>
+    Public Sub QuickTask_ContactAfterPicture_OffersItsOwnTasks()
+        Using s As New Scratch(True)
+            Directory.CreateDirectory(Part008MainTests.A(s))
+            File.WriteAllText(Path.Combine(Part008MainTests.A(s), "b-kontakt.vcf"), "BEGIN:VCARD" & vbCrLf & "VERSION:3.0" & vbCrLf & "N:Muster;Erika;;;" & vbCrLf & "FN:Erika Muster" & vbCrLf & "END:VCARD" & vbCrLf)
+            StartWithBildSelected(s)
+            Assert.NotNull(s.WaitWindow("^Als Desktophintergrund$", 10000))
+            Click(s, RowX, Part008MainTests.Row3)
+            Assert.NotNull(s.WaitWindow("^In anderes Fenster kopieren$", 10000))
+            Assert.True(Scratch.WaitFor(Function() s.Xdo("search --onlyvisible --name ""^Als Desktophintergrund$""") = "", 10000))
+        End Using
+    End Sub
+
     ' 008.81 Resize: dragging the divider between the panes to the left widens pane 2 and keeps its share.
     <Fact>
     Public Sub Resize_DividerDragWidensPaneTwo()

@@ -111,6 +111,20 @@ Public Class Part009EditorTests
     End Sub
 
     <Fact>
+    Public Sub PEditor_MirrorRightHalf_FillsTheLeftEdge()
+        Using x As New Part009Ext()
+            Editor(x, 4, 2, Function(a, b) {({255, 0, 0}), ({0, 255, 0}), ({0, 0, 255}), ({255, 255, 255})}(a))
+            x.ClickOn("^Spiegeln$")
+            Threading.Thread.Sleep(1000)
+            x.Click(998, 156)
+            Dim neu As String = Path.Combine(x.S.Home, "rechts.bmp")
+            ApplyAndSaveAs(x, neu)
+            Assert.True(Scratch.WaitFor(Function() File.Exists(neu), 15000), x.Names())
+            Assert.Equal({255, 255, 255}, FirstPixel(neu))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PEditor_ColourCorrection_RaisesTheStoredChannel()
         Using x As New Part009Ext()
             x.S.SetSetting("Settings", "Korrektur_G", "10")
@@ -148,6 +162,31 @@ Public Class Part009EditorTests
             x.ClickOn("^OK$")
             Assert.True(Scratch.WaitFor(Function() File.Exists(jpg) AndAlso New FileInfo(jpg).Length > 0, 15000), x.Names())
             Assert.Equal(&HFF, File.ReadAllBytes(jpg)(0))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PEditor_SaveAsAnUnknownType_ReportsTheError_AndCloseStillAsks()
+        Using x As New Part009Ext()
+            Editor(x, 30, 20, Function(a, b) {255, 0, 0})
+            Dim gif As String = Path.Combine(x.S.Home, "alt.gif")
+            File.WriteAllText(gif, "alt")
+            RotateRight(x)
+            Threading.Thread.Sleep(1500)
+            x.ClickOn("^Speichern unter...$")
+            Assert.True(x.Shown("^File name:$"), x.Names())
+            x.Type(gif)
+            x.Xdo("key Return")
+            ' The file exists: replace it?
+            Assert.True(x.Shown("^OK$"), x.Names())
+            x.ClickOn("^OK$")
+            Threading.Thread.Sleep(2000)
+            ' No format is written for this type, so the save reports its error and the change stays unsaved.
+            Assert.True(x.Shown("^OK$"), x.Names())
+            x.ClickOn("^OK$")
+            Threading.Thread.Sleep(1000)
+            x.ClickOn("^Schlie.*en$")
+            Assert.True(x.Shown("^No$"), x.Names())
         End Using
     End Sub
 
@@ -207,6 +246,25 @@ Public Class Part009EditorTests
             Threading.Thread.Sleep(1000)
             x.ClickOn("^Verwerfen und schlie.*en$")
             Assert.True(x.App.WaitForExit(15000), x.Names())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Capture_AFlatDragCountsAsAClick_AndTheWholeScreenIsSaved()
+        Using x As New Part009Ext()
+            x.StartAndClick("/capture", "^&Bildausschnitt$", "Bildausschnitt oder klicken")
+            Threading.Thread.Sleep(1000)
+            x.Xdo("mousemove 200 200 sleep 0.3 mousedown 1 sleep 0.3 mousemove 300 200 sleep 0.3 mousemove 400 200 sleep 0.3 mouseup 1")
+            Assert.True(x.Shown("^In Datei speichern$"), x.Names())
+            Threading.Thread.Sleep(1000)
+            x.ClickOn("^In Datei speichern$")
+            Assert.True(x.Shown("^File name:$"), x.Names())
+            Dim png As String = Path.Combine(x.S.Home, "flach.png")
+            x.Type(png)
+            x.Xdo("key Return")
+            Assert.True(Scratch.WaitFor(Function() File.Exists(png) AndAlso New FileInfo(png).Length > 24, 15000), x.Names())
+            Dim b As Byte() = File.ReadAllBytes(png)
+            Assert.Equal(1280, b(18) * 256 + b(19))
         End Using
     End Sub
 

@@ -142,11 +142,33 @@ Public Class Part009WindowTests
     End Sub
 
     <Fact>
+    Public Sub MultipleFiles_ListsBothFilesOfTheFirstPair()
+        Using x As New Part009Ext()
+            ' "(kopie).txt" sorts before every other line of the search list, so it is the first pair.
+            Dim root As String = Path.Combine(x.S.Home, "d")
+            Directory.CreateDirectory(Path.Combine(root, "a"))
+            Directory.CreateDirectory(Path.Combine(root, "b"))
+            File.WriteAllText(Path.Combine(root, "a", "(kopie).txt"), "1")
+            File.WriteAllText(Path.Combine(root, "b", "(kopie).txt"), "2")
+            x.Start("/multiplefiles" & root & "/")
+            Assert.True(x.Shown("^&Starten$"), x.Names())
+            Threading.Thread.Sleep(1000)
+            x.Click(703, 555)
+            Assert.True(x.Shown("^Mehrfach vorhandene Dateien auffinden$"), x.Names())
+            Threading.Thread.Sleep(2000)
+            x.Click(60, 287, 2)
+            Assert.True(Scratch.WaitFor(Function() x.S.WindowsPrograms().Contains("(kopie).txt"), 10000), x.S.WindowsPrograms())
+            Assert.Contains("a\(kopie).txt", x.S.WindowsPrograms())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Export_WritesTheListWithSubfoldersAndSizes_AndOpensIt()
         Using x As New Part009Ext()
             Directory.CreateDirectory(Path.Combine(x.S.Home, "d", "sub"))
             File.WriteAllText(Path.Combine(x.S.Home, "d", "a.txt"), "1")
             File.WriteAllText(Path.Combine(x.S.Home, "d", "sub", "b.txt"), "22")
+            File.WriteAllText(Path.Combine(x.S.Home, "d", "x;y.txt"), "333")
             x.Start("/export" & x.S.Home & "/d/")
             Assert.True(x.Shown("^Export starten$"), x.Names())
             Threading.Thread.Sleep(1000)
@@ -161,7 +183,9 @@ Public Class Part009WindowTests
             Dim lines As String() = File.ReadAllLines(csv)
             Assert.Equal("Name;Größe;", lines(0))
             Assert.Contains(lines, Function(l) l.EndsWith("sub\b.txt;2;"))
-            Assert.Equal(3, lines.Length)
+            ' A ";" in a name is kept inside a quoted field, not split into another column.
+            Assert.Contains(lines, Function(l) l.StartsWith("""") AndAlso l.EndsWith("x;y.txt"";3;"))
+            Assert.Equal(4, lines.Length)
         End Using
     End Sub
 
@@ -171,8 +195,12 @@ Public Class Part009WindowTests
             Dim site As String = Path.Combine(x.S.Home, "site"), dl As String = Path.Combine(x.S.Home, "dl")
             Directory.CreateDirectory(site)
             Directory.CreateDirectory(dl)
-            File.WriteAllText(Path.Combine(site, "index.html"), "<html><body><a href=""seite2.html"">2</a><img src=""bild.png""></body></html>")
+            File.WriteAllText(Path.Combine(site, "index.html"), "<html><body><a href=""seite2.html"">2</a><a href=""sub/"">3</a><img src=""bild.png""></body></html>")
             File.WriteAllText(Path.Combine(site, "seite2.html"), "<html><body>zwei</body></html>")
+            ' A link to a folder ("sub/") is read from that folder, and so are the links of its page.
+            Directory.CreateDirectory(Path.Combine(site, "sub"))
+            File.WriteAllText(Path.Combine(site, "sub", "index.html"), "<html><body><a href=""drei.html"">3</a></body></html>")
+            File.WriteAllText(Path.Combine(site, "sub", "drei.html"), "<html><body>drei</body></html>")
             File.WriteAllBytes(Path.Combine(site, "bild.png"), Convert.FromBase64String("iVBORw0KGgoAAAANSUhEUgAAAAEAAAABCAYAAAAfFcSJAAAADUlEQVR42mP8z8DwHwAFBQIAX8jx0gAAAABJRU5ErkJggg=="))
             Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
             l.Start()
@@ -192,6 +220,7 @@ Public Class Part009WindowTests
                     Assert.True(x.Shown("^Download abgeschlossen.$"), x.Names())
                     Assert.True(File.Exists(Path.Combine(dl, "seite2.html")))
                     Assert.True(File.Exists(Path.Combine(dl, "bild.png")))
+                    Assert.True(File.Exists(Path.Combine(dl, "sub", "drei.html")))
                 Finally
                     srv.Kill()
                 End Try
