@@ -40,9 +40,9 @@ Partial Public Class Form1
         If Form3.lang.Text = "1" Then
             ' Shell starts the help program and returns without waiting for it, so the wait cursor
             ' shows only while the process is being launched.
-            Shell(My.Application.Info.DirectoryPath + "\ochelp.exe 10EN", AppWinStyle.NormalFocus)
+            Shell("""" + My.Application.Info.DirectoryPath + "\ochelp.exe"" 10EN", AppWinStyle.NormalFocus)
         Else
-            Shell(My.Application.Info.DirectoryPath + "\ochelp.exe 10", AppWinStyle.NormalFocus)
+            Shell("""" + My.Application.Info.DirectoryPath + "\ochelp.exe"" 10", AppWinStyle.NormalFocus)
         End If
 
 

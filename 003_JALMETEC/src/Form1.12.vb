@@ -8,7 +8,7 @@ Partial Public Class Form1
         Me.Cursor = Cursors.WaitCursor
         ' Shell does not wait for the editor, so the wait cursor shows only while it starts,
         ' and no file is passed to it.
-        Shell(My.Application.Info.DirectoryPath & "\OCEdit.exe", AppWinStyle.NormalFocus, 0)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCEdit.exe""", AppWinStyle.NormalFocus, 0)
         Me.Cursor = Cursors.Arrow
     End Sub
 
@@ -464,7 +464,7 @@ Partial Public Class Form1
 
             ' A Wait argument of 0 makes Shell return at once, so the cursor is reset before
             ' extraction finishes.
-            Shell(My.Application.Info.DirectoryPath & "\OCCmpr.exe /unzip", AppWinStyle.NormalFocus, 0)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCCmpr.exe"" /unzip", AppWinStyle.NormalFocus, 0)
             Me.Cursor = Cursors.Arrow
         End If
     End Sub

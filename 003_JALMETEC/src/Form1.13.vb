@@ -482,7 +482,7 @@ Partial Public Class Form1
         On Error Resume Next
         SaveSetting("Operation Center x64 Platform", "Settings", "ZIP_Pfad", dn)
         Me.Cursor = Cursors.WaitCursor
-        Shell(My.Application.Info.DirectoryPath & "\OCCmpr.exe /test", vbHide, False)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCCmpr.exe"" /test", vbHide, False)
         Me.Cursor = Cursors.Arrow
     End Sub
 

@@ -433,8 +433,8 @@ Partial Public Class Form1
         If startExtSignalTimer + 7000 < (System.DateTime.UtcNow - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds Then
             ' p = 1 and p = 0 pass different switches to the hidden helper; any other value starts
             ' nothing.
-            If p = 1 Then Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /msge", vbHide)
-            If p = 0 Then Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /msgf", vbHide)
+            If p = 1 Then Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /msge", vbHide)
+            If p = 0 Then Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /msgf", vbHide)
         End If
     End Sub
 

@@ -29,9 +29,9 @@ Partial Public Class Form1
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         If GetSetting("Operation Center x64 Platform", "Settings", "Internal_Editor", 1) = 1 Then
             If iseInternalType = 1 Then
-                Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /peditor" & Form3.locationLocal.Text & ListView1.SelectedItems(0).Text, AppWinStyle.NormalFocus)
+                Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /peditor" & Form3.locationLocal.Text & ListView1.SelectedItems(0).Text, AppWinStyle.NormalFocus)
             Else
-                Shell(My.Application.Info.DirectoryPath & "\OCEdit.exe " & Form3.locationLocal.Text & ListView1.SelectedItems(0).Text, AppWinStyle.NormalFocus)
+                Shell("""" & My.Application.Info.DirectoryPath & "\OCEdit.exe"" " & Form3.locationLocal.Text & ListView1.SelectedItems(0).Text, AppWinStyle.NormalFocus)
             End If
         Else
             Shell("explorer.exe " & Chr(34) & Form3.locationLocal.Text & ListView1.SelectedItems(0).Text & Chr(34), AppWinStyle.NormalFocus)
@@ -94,7 +94,7 @@ Partial Public Class Form1
             If LCase(Strings.Right(tpath, 4)) = ".jpg" Or LCase(Strings.Right(tpath, 4)) = ".jpe" Or LCase(Strings.Right(tpath, 5)) = ".jpeg" Or LCase(Strings.Right(tpath, 4)) = ".png" Or LCase(Strings.Right(tpath, 4)) = ".tif" Or LCase(Strings.Right(tpath, 5)) = ".tiff" Then
                 DeleteSetting("Operation Center x64 Platform", "Temporary", "Check_Orientation_res")
                 SaveSetting("Operation Center x64 Platform", "Temporary", "Check_Orientation_of", tpath)
-                Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /chkorientation", AppWinStyle.Hide)
+                Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /chkorientation", AppWinStyle.Hide)
                 t1 = (System.DateTime.UtcNow - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds
                 Do While GetSetting("Operation Center x64 Platform", "Temporary", "Check_Orientation_res", 99999) = 99999
                     If t1 + 5000 < (System.DateTime.UtcNow - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds Then Exit Do
@@ -153,7 +153,7 @@ Partial Public Class Form1
             End If
             Form5.ShowDialog()
         Else
-            Shell(My.Application.Info.DirectoryPath & "\OCEdit.exe " & location & "/v", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCEdit.exe"" " & location & "/v", AppWinStyle.NormalFocus)
         End If
     End Sub
 

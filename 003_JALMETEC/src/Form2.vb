@@ -370,9 +370,9 @@ Public Class Form2
         On Error Resume Next
         Me.Cursor = Cursors.WaitCursor
         If Form3.lang.Text = "1" Then
-            Shell(My.Application.Info.DirectoryPath & "\ochelp.exe 10EN", vbNormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\ochelp.exe"" 10EN", vbNormalFocus)
         Else
-            Shell(My.Application.Info.DirectoryPath & "\ochelp.exe 10", vbNormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\ochelp.exe"" 10", vbNormalFocus)
         End If
         Me.Cursor = Cursors.Arrow
     End Sub

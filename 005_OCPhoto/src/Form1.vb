@@ -62,7 +62,7 @@ Public Class Form1
     Cursor = Cursors.WaitCursor
     ' Started by F1 through the hidden menu's shortcut; the path is relative to the application
     ' folder.
-    Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 09", AppWinStyle.NormalFocus)
+    Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 09", AppWinStyle.NormalFocus)
     Cursor = Cursors.Arrow
   End Sub
 

@@ -57,7 +57,7 @@ Public Class Form12
                     ' other files keep qualitaet at 0.
                     DeleteSetting("Operation Center x64 Platform", "Temporary", "Check_Orientation_res")
                     SaveSetting("Operation Center x64 Platform", "Temporary", "Check_Orientation_of", Form4.Sammelkorb_work.Items(i).ToString)
-                    Shell(My.Application.Info.DirectoryPath + "\OCx64-x86-Ext.exe" + " " + "/chkorientation", AppWinStyle.Hide)
+                    Shell("""" + My.Application.Info.DirectoryPath + "\OCx64-x86-Ext.exe""" + " " + "/chkorientation", AppWinStyle.Hide)
                     Dim timeField1 As Double = (DateTime.UtcNow - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds
                     ' Polls the registry for up to 5000 ms until the external helper replaces the
                     ' 99999 default with a result. If no result arrives, the read below falls back

@@ -170,9 +170,9 @@ Public Class Form20
         Me.Cursor = Cursors.WaitCursor
         If Form4.lang.Text = "1" Then
             ' The EN suffix selects the English help topic.
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 50EN", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 50EN", AppWinStyle.NormalFocus)
         Else
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 50", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 50", AppWinStyle.NormalFocus)
         End If
         Me.Cursor = Cursors.Arrow
     End Sub

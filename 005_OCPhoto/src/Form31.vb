@@ -211,7 +211,7 @@ Public Class Form31
 
         Me.Cursor = Cursors.WaitCursor
         ' This is reached through F1 on the hidden shortcut menu. "EN" selects the English help.
-        If Form4.lang.Text = "1" Then Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 50EN", AppWinStyle.NormalFocus) Else Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 50", AppWinStyle.NormalFocus)
+        If Form4.lang.Text = "1" Then Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 50EN", AppWinStyle.NormalFocus) Else Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 50", AppWinStyle.NormalFocus)
         Me.Cursor = Cursors.Arrow
 
     End Sub

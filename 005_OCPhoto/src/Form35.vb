@@ -224,7 +224,7 @@ schumm:
         On Error Resume Next
         Me.Cursor = Cursors.WaitCursor
         ' 41 is passed to the help program as its command-line argument.
-        Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 41", AppWinStyle.NormalFocus)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 41", AppWinStyle.NormalFocus)
         Me.Cursor = Cursors.Arrow
     End Sub
 

@@ -157,7 +157,7 @@ Public Class Form5
             ' as this one's.
             DeleteSetting("Operation Center x64 Platform", "Temporary", "Check_Orientation_res")
             SaveSetting("Operation Center x64 Platform", "Temporary", "Check_Orientation_of", file)
-            Shell(My.Application.Info.DirectoryPath + "\OCx64-x86-Ext.exe /chkorientation", AppWinStyle.Hide, False)
+            Shell("""" + My.Application.Info.DirectoryPath + "\OCx64-x86-Ext.exe"" /chkorientation", AppWinStyle.Hide, False)
             startDate = New DateTime(2016, 1, 1, 0, 0, 0)
             elapsed = DateTime.UtcNow - startDate
             dimResultTime = elapsed.TotalMilliseconds

@@ -11,9 +11,9 @@ Public Class Form62
         On Error Resume Next
         Me.Cursor = Cursors.WaitCursor
         If Form4.lang.Text = "1" Then
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe " & "77EN", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" " & "77EN", AppWinStyle.NormalFocus)
         Else
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe " & "77", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" " & "77", AppWinStyle.NormalFocus)
         End If
         Me.Cursor = Cursors.Arrow
     End Sub

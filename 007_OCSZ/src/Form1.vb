@@ -285,7 +285,7 @@ Public Class Form1
         End If
         If cleanTicks Mod 360 = 0 And cleanRepeats < 3 And GetSetting("Operation Center x64 Platform", "Temporary", "Can_Clean_Msg", 0) = 0 Then
             cleanRepeats = cleanRepeats + 1
-            Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /sysclean0", AppWinStyle.Hide)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /sysclean0", AppWinStyle.Hide)
         End If
         cleanTicks = cleanTicks + 1
     End Sub
@@ -298,7 +298,7 @@ Public Class Form1
     Private Sub LinkLabel2_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         On Error Resume Next
         LinkLabel2.Visible = False
-        Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /sysclean", AppWinStyle.NormalFocus)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /sysclean", AppWinStyle.NormalFocus)
     End Sub
 
     ''' <summary>

@@ -291,7 +291,7 @@ Public Class Form2
         Me.Cursor = Cursors.WaitCursor
         ' Shell starts the help program without waiting for it to exit, so the wait cursor is
         ' cleared at once.
-        Shell(My.Application.Info.DirectoryPath & "\" & "OCHelp.exe", vbNormalFocus)
+        Shell("""" & My.Application.Info.DirectoryPath & "\" & "OCHelp.exe""", vbNormalFocus)
         Me.Cursor = Cursors.Arrow
     End Sub
 End Class

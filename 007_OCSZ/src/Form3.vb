@@ -240,7 +240,7 @@ Public Class Form3
                 End If
 
 
-                Shell(My.Application.Info.DirectoryPath & "\JALMETEC.exe """ & Replace(ipath, """", "") & """", vbNormalFocus)
+                Shell("""" & My.Application.Info.DirectoryPath & "\JALMETEC.exe"" """ & Replace(ipath, """", "") & """", vbNormalFocus)
             Else
                 If LCase(Strings.Left(ipath, 7)) = "http://" Or LCase(Strings.Left(ipath, 8)) = "https://" Then
                     Shell("explorer """ & Replace(ipath, """", "") & """", vbNormalFocus)
@@ -275,7 +275,7 @@ Public Class Form3
 
                             'Ordner als letztes öffnen
                             SaveSetting("Operation Center x64 Platform", "Settings", "LastDirectory", ipath)
-                            Shell(My.Application.Info.DirectoryPath & "\OCx64-x86.exe", vbNormalFocus)
+                            Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86.exe""", vbNormalFocus)
                         Else
                             If FileIO.FileSystem.FileExists(ipath) Then
                                 Shell("explorer """ & Replace(ipath, """", "") & """", vbNormalFocus)

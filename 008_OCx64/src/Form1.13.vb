@@ -553,7 +553,7 @@ Redo1:
                 If LCase(Strings.Right(dn, 4)) = ".jpg" Or LCase(Strings.Right(dn, 4)) = ".jpe" Or LCase(Strings.Right(dn, 5)) = ".jpeg" Or LCase(Strings.Right(dn, 4)) = ".png" Or LCase(Strings.Right(dn, 4)) = ".tif" Or LCase(Strings.Right(dn, 5)) = ".tiff" Then
                     DeleteSetting("Operation Center x64 Platform", "Temporary", "Check_Orientation_res")
                     SaveSetting("Operation Center x64 Platform", "Temporary", "Check_Orientation_of", dn)
-                    Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /chkorientation", AppWinStyle.Hide)
+                    Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /chkorientation", AppWinStyle.Hide)
                     Percent = (DateTime.UtcNow() - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds
                     Do While GetSetting("Operation Center x64 Platform", "Temporary", "Check_Orientation_res", 99999) = 99999
                         If Percent + 5000 < (DateTime.UtcNow() - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds Then
@@ -963,7 +963,7 @@ LeaveLoop:
             Else
                 SaveSetting("Operation Center x64 Platform", "Temporary", "docx_image_width_limiter", RichTextBox1.Width)
             End If
-            Shell(My.Application.Info.DirectoryPath & "\OCPreviewExt.exe /xmldoc_preview", AppWinStyle.Hide)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCPreviewExt.exe"" /xmldoc_preview", AppWinStyle.Hide)
             Percent_before_preview_XMLDoc = (DateTime.UtcNow() - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds
             Do While GetSetting("Operation Center x64 Platform", "Temporary", "xmldoc_preview", "") <> ""
                 If GetSetting("Operation Center x64 Platform", "Temporary", "xmldoc_preview", "") = "no" Then
@@ -1024,7 +1024,7 @@ PEP_JustLeave2:
             ' Documents folder. After 8000 ms without "done", nothing is shown and Panel27 is not
             ' shown again.
             SaveSetting("Operation Center x64 Platform", "Temporary", "ZIP_Preview", dn)
-            Shell(My.Application.Info.DirectoryPath & "\OCCmpr.exe /preview", AppWinStyle.Hide)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCCmpr.exe"" /preview", AppWinStyle.Hide)
             Percent_before_preview_zip = (DateTime.UtcNow() - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds
             Do While (GetSetting("Operation Center x64 Platform", "Temporary", "ZIP_Preview", "") <> "done")
                 If Percent_before_preview_zip + 8000 < (DateTime.UtcNow() - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds Then

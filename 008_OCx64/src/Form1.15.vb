@@ -104,7 +104,7 @@ Partial Public Class Form1
         ' receives them.
         SaveSetting("Operation Center x64 Platform", "Temporary", "ZIP_Destination", Destin)
         Err.Clear()
-        Shell(My.Application.Info.DirectoryPath + "\OCCmpr.exe /unzip", AppWinStyle.NormalFocus)
+        Shell("""" + My.Application.Info.DirectoryPath + "\OCCmpr.exe"" /unzip", AppWinStyle.NormalFocus)
         Me.Cursor = Cursors.Arrow
     End Sub
 

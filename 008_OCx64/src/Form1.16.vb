@@ -372,8 +372,8 @@ Partial Public Class Form1
         ' Nothing, which late binding adds as 0, so nothing is held back.
         If startExtSignalTimer + 7000 < (DateTime.UtcNow - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds Then
             ' p = 1 passes /msge and p = 0 passes /msgf. Any other value starts nothing.
-            If p = 1 Then Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /msge", AppWinStyle.Hide)
-            If p = 0 Then Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /msgf", AppWinStyle.Hide)
+            If p = 1 Then Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /msge", AppWinStyle.Hide)
+            If p = 0 Then Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /msgf", AppWinStyle.Hide)
         End If
 
     End Sub

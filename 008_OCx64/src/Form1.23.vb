@@ -359,7 +359,7 @@ Partial Public Class Form1
 
             ' The ftp test comes before the http prefixing at 357, so ftp addresses keep their
             ' scheme; the address is appended without quotes.
-            Shell(My.Application.Info.DirectoryPath & "\JALMETEC.exe " & ToolStripTextBox1.Text, vbNormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\JALMETEC.exe"" " & ToolStripTextBox1.Text, vbNormalFocus)
             Me.Cursor = Cursors.Arrow
             Exit Sub
         End If

@@ -99,7 +99,7 @@ Partial Public Class Form1
                     DeleteSetting("Operation Center x64 Platform", "Settings", "Print_as_draft")
                     SaveSetting("Operation Center x64 Platform", "Temporary", "md5_param", 4)
                     SaveSetting("Operation Center x64 Platform", "Temporary", "printimg", drucker_pfad_ueberpruefung)
-                    Call Shell(My.Application.Info.DirectoryPath + "\OCx64-x86-Ext.exe /md5", 1)
+                    Call Shell("""" + My.Application.Info.DirectoryPath + "\OCx64-x86-Ext.exe"" /md5", 1)
                 Else
                     Dim drucker_start As Integer
                     Dim drucker_text_pruefung As Integer
@@ -132,7 +132,7 @@ Partial Public Class Form1
                             End If
                             ' Window style 0 starts the converter hidden. Its output is expected
                             ' as ~preview.tmp in WorkDir.
-                            Call Shell(My.Application.Info.DirectoryPath + "\OCPreviewExt.exe /xmldoc_preview", 0)
+                            Call Shell("""" + My.Application.Info.DirectoryPath + "\OCPreviewExt.exe"" /xmldoc_preview", 0)
                             Dim xmldoc_preview_wait As Integer = 0
                             Dim sglUhrTicks As Double
                             ' The stopwatch counts milliseconds from a fixed start; only the
@@ -191,7 +191,7 @@ startpreview:
                     ' md5_param 3 makes the helper print the file already placed in WorkDir as
                     ' ~print.txt or ~print.rtf.
                     SaveSetting("Operation Center x64 Platform", "Temporary", "md5_param", 3)
-                    Call Shell(My.Application.Info.DirectoryPath + "\OCx64-x86-Ext.exe /md5", 1)
+                    Call Shell("""" + My.Application.Info.DirectoryPath + "\OCx64-x86-Ext.exe"" /md5", 1)
                 End If
             End If
         End If

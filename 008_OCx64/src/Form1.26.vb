@@ -156,9 +156,9 @@ Partial Public Class Form1
             ' stored.
             If GetSetting("Operation Center x64 Platform", "Settings", "Internal_Editor", 1) = 1 Then
                 If istBild = 1 Then
-                    Shell(My.Application.Info.DirectoryPath + "\OCx64-x86-Ext.exe /peditor" + Form2.Location_b.Text + ListView2.SelectedItems(0).Text, AppWinStyle.NormalFocus)
+                    Shell("""" + My.Application.Info.DirectoryPath + "\OCx64-x86-Ext.exe"" /peditor" + Form2.Location_b.Text + ListView2.SelectedItems(0).Text, AppWinStyle.NormalFocus)
                 Else
-                    Shell(My.Application.Info.DirectoryPath + "\OCEdit.exe " + Form2.Location_b.Text + ListView2.SelectedItems(0).Text, AppWinStyle.NormalFocus)
+                    Shell("""" + My.Application.Info.DirectoryPath + "\OCEdit.exe"" " + Form2.Location_b.Text + ListView2.SelectedItems(0).Text, AppWinStyle.NormalFocus)
                 End If
             Else
                 Shell(("explorer.exe " + Chr(34) + Form2.Location_b.Text + ListView2.SelectedItems(0).Text + Chr(34)), AppWinStyle.NormalFocus)
@@ -192,9 +192,9 @@ Partial Public Class Form1
         Me.Cursor = Cursors.WaitCursor
         If GetSetting("Operation Center x64 Platform", "Settings", "Internal_Editor", 1) = 1 Then
             If istBild = 1 Then
-                Shell(My.Application.Info.DirectoryPath + "\OCx64-x86-Ext.exe /peditor" + Form2.Location.Text + ListView1.SelectedItems(0).Text, AppWinStyle.NormalFocus)
+                Shell("""" + My.Application.Info.DirectoryPath + "\OCx64-x86-Ext.exe"" /peditor" + Form2.Location.Text + ListView1.SelectedItems(0).Text, AppWinStyle.NormalFocus)
             Else
-                Shell(My.Application.Info.DirectoryPath + "\OCEdit.exe " + Form2.Location.Text + ListView1.SelectedItems(0).Text, AppWinStyle.NormalFocus)
+                Shell("""" + My.Application.Info.DirectoryPath + "\OCEdit.exe"" " + Form2.Location.Text + ListView1.SelectedItems(0).Text, AppWinStyle.NormalFocus)
             End If
         Else
             Shell(("explorer.exe " + Chr(34) + Form2.Location.Text + ListView1.SelectedItems(0).Text + Chr(34)), AppWinStyle.NormalFocus)
@@ -410,7 +410,7 @@ Partial Public Class Form1
             End If
             Timer5.Enabled = True
         Else
-            Shell(My.Application.Info.DirectoryPath & "\OCEdit.exe " & dn & "/v", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCEdit.exe"" " & dn & "/v", AppWinStyle.NormalFocus)
         End If
     End Sub
 

@@ -142,9 +142,9 @@ Partial Public Class Form1
                 Exit Sub
             End If
             If Form2.Fenster.Text = "2" Then
-                VB.Shell(My.Application.Info.DirectoryPath & "\OCPhoto.exe " & Form2.Location_b.Text, AppWinStyle.NormalFocus, False)
+                VB.Shell("""" & My.Application.Info.DirectoryPath & "\OCPhoto.exe"" " & Form2.Location_b.Text, AppWinStyle.NormalFocus, False)
             Else
-                VB.Shell(My.Application.Info.DirectoryPath & "\OCPhoto.exe " & Form2.Location.Text, AppWinStyle.NormalFocus, False)
+                VB.Shell("""" & My.Application.Info.DirectoryPath & "\OCPhoto.exe"" " & Form2.Location.Text, AppWinStyle.NormalFocus, False)
             End If
             Me.Cursor = System.Windows.Forms.Cursors.Arrow
         End If
@@ -203,7 +203,7 @@ Partial Public Class Form1
                 DeleteSetting("Operation Center x64 Platform", "Temporary", "Check_Orientation_res")
                 SaveSetting("Operation Center x64 Platform", "Temporary", "Check_Orientation_of", walldir)
 
-                VB.Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /chkorientation", vbHide, False)
+                VB.Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /chkorientation", vbHide, False)
 
                 ' 2016-01-01 is only a reference point; only the difference of the two times
                 ' matters.
@@ -325,7 +325,7 @@ Partial Public Class Form1
             replacedImage.Dispose()
 
             ' The helper starts only after the new wallpaper file has been saved.
-            VB.Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /wallpaper", AppWinStyle.NormalFocus, False)
+            VB.Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /wallpaper", AppWinStyle.NormalFocus, False)
 
             Me.Cursor = Cursors.Arrow
 

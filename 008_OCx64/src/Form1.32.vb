@@ -56,7 +56,7 @@ Partial Public Class Form1
         Else
             SaveSetting("Operation Center x64 Platform", "Settings", "LastDirectory_FTP", Form2.Location.Text)
         End If
-        Shell(My.Application.Info.DirectoryPath & "\JALMETEC.exe", AppWinStyle.NormalFocus)
+        Shell("""" & My.Application.Info.DirectoryPath & "\JALMETEC.exe""", AppWinStyle.NormalFocus)
         Me.Cursor = Cursors.Arrow
     End Sub
 

@@ -240,7 +240,7 @@ Partial Public Class Form1
 
         ' Only the command line is stored and Timer3 started. Nothing is launched inside this
         ' handler itself.
-        execStr = My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /ascii"
+        execStr = """" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /ascii"
 
         Timer3.Enabled = True
 
@@ -253,7 +253,7 @@ Partial Public Class Form1
 
         checkHideMenu()
 
-        execStr = My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /eclp"
+        execStr = """" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /eclp"
 
         Timer3.Enabled = True
 
@@ -295,7 +295,7 @@ Partial Public Class Form1
 
         checkHideMenu()
 
-        execStr = My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /pc"
+        execStr = """" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /pc"
 
         Timer3.Enabled = True
 
@@ -349,7 +349,7 @@ Partial Public Class Form1
         End If
 
         ' The drive letter follows the switch directly, e.g. "/speicherbelegungC".
-        execStr = My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /speicherbelegung" & pdrive
+        execStr = """" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /speicherbelegung" & pdrive
 
         Timer3.Enabled = True
 
@@ -474,7 +474,7 @@ Partial Public Class Form1
         FileClose(2)
 
         ' The helper starts only after FileClose, so the list file is complete when it reads it.
-        Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /slideshow", AppWinStyle.NormalFocus)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /slideshow", AppWinStyle.NormalFocus)
 
         Me.Cursor = Cursors.Arrow
 
@@ -529,7 +529,7 @@ Partial Public Class Form1
 
         checkHideMenu()
 
-        Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe", AppWinStyle.NormalFocus)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe""", AppWinStyle.NormalFocus)
 
         Me.Cursor = Cursors.Arrow
 

@@ -120,7 +120,7 @@ Partial Public Class Form1
         Cursor = Cursors.WaitCursor
         ' Shell is called with Wait False and returns at once, so the wait cursor shows only while
         ' the process is being started.
-        Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /datenrettung", AppWinStyle.NormalFocus, False)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /datenrettung", AppWinStyle.NormalFocus, False)
         Cursor = Cursors.Arrow
     End Sub
 
@@ -135,7 +135,7 @@ Partial Public Class Form1
         On Error Resume Next
         Call checkHideMenu()
         Cursor = Cursors.WaitCursor
-        Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /download", AppWinStyle.NormalFocus, False)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /download", AppWinStyle.NormalFocus, False)
         Cursor = Cursors.Arrow
     End Sub
 
@@ -143,7 +143,7 @@ Partial Public Class Form1
         On Error Resume Next
         Call checkHideMenu()
         Cursor = Cursors.WaitCursor
-        Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /audiorec", AppWinStyle.NormalFocus, False)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /audiorec", AppWinStyle.NormalFocus, False)
         Cursor = Cursors.Arrow
     End Sub
 
@@ -151,7 +151,7 @@ Partial Public Class Form1
         On Error Resume Next
         Call checkHideMenu()
         Cursor = Cursors.WaitCursor
-        Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /capture", AppWinStyle.NormalFocus, False)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /capture", AppWinStyle.NormalFocus, False)
         Cursor = Cursors.Arrow
     End Sub
 
@@ -195,7 +195,7 @@ Partial Public Class Form1
         On Error Resume Next
         Cursor = Cursors.WaitCursor
         Call checkHideMenu()
-        Shell(My.Application.Info.DirectoryPath & "\OCEdit.exe", AppWinStyle.NormalFocus, False)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCEdit.exe""", AppWinStyle.NormalFocus, False)
         Cursor = Cursors.Arrow
     End Sub
 
@@ -323,7 +323,7 @@ Partial Public Class Form1
         ' md5_param is written to the registry before the helper is started with /md5. The shown
         ' code passes nothing else to it.
         SaveSetting("Operation Center x64 Platform", "Temporary", "md5_param", 3)
-        Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /md5", AppWinStyle.NormalFocus, False)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /md5", AppWinStyle.NormalFocus, False)
     End Sub
 
     Private Sub BeendenToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BeendenToolStripMenuItem.Click

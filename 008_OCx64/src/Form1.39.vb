@@ -160,7 +160,7 @@ Partial Public Class Form1
         Cursor = Cursors.WaitCursor
         ' Shell returns once the process has started, so the wait cursor only covers the launch.
         ' If the file is missing, the error is skipped and the cursor is still reset.
-        Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /search1", AppWinStyle.NormalFocus)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /search1", AppWinStyle.NormalFocus)
         Cursor = Cursors.Arrow
     End Sub
 
@@ -182,7 +182,7 @@ Partial Public Class Form1
     Public Sub SucheAnwendungen()
         On Error Resume Next
         Cursor = Cursors.WaitCursor
-        Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /search2", AppWinStyle.NormalFocus)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /search2", AppWinStyle.NormalFocus)
         Cursor = Cursors.Arrow
     End Sub
 

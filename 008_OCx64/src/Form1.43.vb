@@ -260,9 +260,9 @@ Partial Public Class Form1
         If Form2.Fenster.Text = "2" Then
             ' The folder is appended directly after the switch with no space, e.g.
             ' "/multiplefilesC:\Data\". The command is launched once Timer3 runs.
-            execStr = My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /multiplefiles" & Form2.Location_b.Text
+            execStr = """" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /multiplefiles" & Form2.Location_b.Text
         Else
-            execStr = My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /multiplefiles" & Form2.Location.Text
+            execStr = """" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /multiplefiles" & Form2.Location.Text
         End If
         Timer3.Enabled = True
     End Sub

@@ -71,9 +71,9 @@ Partial Public Class Form1
         ' The bundled tool is started with the folder of the active pane, where "2" means the
         ' second pane.
         If Form2.Fenster.Text = "2" Then
-            Shell(My.Application.Info.DirectoryPath & "\OCPhoto.exe " & Form2.Location_b.Text, vbNormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCPhoto.exe"" " & Form2.Location_b.Text, vbNormalFocus)
         Else
-            Shell(My.Application.Info.DirectoryPath & "\OCPhoto.exe " & Form2.Location.Text, vbNormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCPhoto.exe"" " & Form2.Location.Text, vbNormalFocus)
         End If
 
         Cursor = Cursors.Arrow
@@ -133,7 +133,7 @@ Partial Public Class Form1
             SaveSetting("Operation Center x64 Platform", "Settings", "Feedback_Reminder", 0)
         End If
 
-        Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /feedback", vbNormalFocus)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /feedback", vbNormalFocus)
 
 
         Cursor = Cursors.Arrow
@@ -659,7 +659,7 @@ Partial Public Class Form1
         'Menüs ausblenden
         Call checkHideMenu()
 
-        Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /power", vbMinimizedFocus)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /power", vbMinimizedFocus)
 
 
         Cursor = Cursors.Arrow
@@ -796,7 +796,7 @@ Partial Public Class Form1
         Call checkHideMenu()
 
         Cursor = Cursors.WaitCursor
-        Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /website", vbNormalFocus)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /website", vbNormalFocus)
 
         Cursor = Cursors.Arrow
 

@@ -285,7 +285,7 @@ Partial Public Class Form1
         If Form2.Fenster.Text = "2" Then tmp = Microsoft.VisualBasic.Left(Form2.Location_b.Text, 1) Else tmp = Microsoft.VisualBasic.Left(Form2.Location.Text, 1)
         ' The command is stored in execStr and Timer3 is started. The helper is launched from the
         ' timer, so the wait cursor stays on until then.
-        execStr = My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /bereinigen" & tmp
+        execStr = """" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /bereinigen" & tmp
         Timer3.Enabled = True
     End Sub
 
@@ -387,7 +387,7 @@ Partial Public Class Form1
         End If
 
         Cursor = Cursors.WaitCursor
-        Call Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /feedback", AppWinStyle.NormalFocus)
+        Call Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /feedback", AppWinStyle.NormalFocus)
         Cursor = Cursors.Arrow
     End Sub
 
@@ -399,7 +399,7 @@ Partial Public Class Form1
         ' As with cleanup, only the drive letter is passed, for example "/checkdriveC".
         If Form2.Fenster.Text = "2" Then tmp = Microsoft.VisualBasic.Left(Form2.Location_b.Text, 1) Else tmp = Microsoft.VisualBasic.Left(Form2.Location.Text, 1)
 
-        Call Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /checkdrive" & tmp, AppWinStyle.NormalFocus)
+        Call Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /checkdrive" & tmp, AppWinStyle.NormalFocus)
         Cursor = Cursors.Arrow
     End Sub
 

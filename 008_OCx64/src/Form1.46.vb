@@ -147,9 +147,9 @@ Partial Public Class Form1
         If Form2.Fenster.Text = "2" Then
             ' The folder follows "/export" with no space; with the program in C:\App and Location
             ' "D:\Data\" this gives "C:\App\OCx64-x86-Ext.exe /exportD:\Data\".
-            execStr = My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /export" & Form2.Location_b.Text
+            execStr = """" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /export" & Form2.Location_b.Text
         Else
-            execStr = My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /export" & Form2.Location.Text
+            execStr = """" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /export" & Form2.Location.Text
         End If
         ' execStr is left for Timer3, which is started here.
         Timer3.Enabled = True

@@ -341,7 +341,7 @@ Partial Public Class Form1
         checkHideMenu()
         ' This only stores the command line and enables Timer3. Nothing is started in this handler
         ' itself.
-        execStr = My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /calendar"
+        execStr = """" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /calendar"
         Timer3.Enabled = True
     End Sub
 
@@ -349,7 +349,7 @@ Partial Public Class Form1
         On Error Resume Next
         Cursor = Cursors.WaitCursor
         checkHideMenu()
-        execStr = My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /symbole"
+        execStr = """" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /symbole"
         Timer3.Enabled = True
     End Sub
 

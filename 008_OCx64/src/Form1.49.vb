@@ -169,7 +169,7 @@ Partial Public Class Form1
         On Error Resume Next
         SaveSetting("Operation Center x64 Platform", "Settings", "ZIP_Pfad", dn)
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
-        Shell(My.Application.Info.DirectoryPath & "\OCCmpr.exe /test", vbHide)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCCmpr.exe"" /test", vbHide)
         Me.Cursor = System.Windows.Forms.Cursors.Arrow
     End Sub
 
@@ -327,7 +327,7 @@ Partial Public Class Form1
         On Error Resume Next
         Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
         checkHideMenu()
-        execStr = My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /notizzettel"
+        execStr = """" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /notizzettel"
         Timer3.Enabled = True
     End Sub
 

@@ -94,7 +94,7 @@ Partial Public Class Form1
                 checkHideMenu()
                 ' execStr is assigned before Timer3 is enabled, so it already holds the
                 ' command line when the timer first ticks.
-                execStr = My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /calendar"
+                execStr = """" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /calendar"
                 Timer3.Enabled = True
             End If
         End If

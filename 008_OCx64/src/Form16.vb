@@ -123,7 +123,7 @@ Public Class Form16
     Private Sub HilfeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HilfeToolStripMenuItem.Click
         On Error Resume Next
         Me.Cursor = Cursors.WaitCursor
-        Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe", AppWinStyle.NormalFocus, False, -1)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe""", AppWinStyle.NormalFocus, False, -1)
         Me.Cursor = Cursors.Arrow
     End Sub
 

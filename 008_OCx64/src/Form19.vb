@@ -116,9 +116,9 @@ Public Class Form19
 
         ' Same title test as in Timer1_Tick, so help matches the hash shown.
         If Me.Text = "SHA256 zeigen" Or Me.Text = "Show SHA256" Then
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 68", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 68", AppWinStyle.NormalFocus)
         Else
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 43", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 43", AppWinStyle.NormalFocus)
         End If
         Cursor = Cursors.Arrow
     End Sub

@@ -359,9 +359,9 @@ ops1:       If Form1.FolderBrowserDialog1.ShowDialog <> Windows.Forms.DialogResu
         Cursor = Cursors.WaitCursor
         If Form2.lang.Text = "1" Then
             ' The English help uses the same topic argument with the suffix "EN".
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 30EN", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 30EN", AppWinStyle.NormalFocus)
         Else
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 30", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 30", AppWinStyle.NormalFocus)
         End If
         Cursor = Cursors.Arrow
     End Sub

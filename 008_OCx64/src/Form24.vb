@@ -464,7 +464,7 @@ gleich:
         ' launch.
         Me.Cursor = Cursors.WaitCursor
         ' The help program is started from the application folder with a topic argument.
-        Call Shell(My.Application.Info.DirectoryPath + "\OCHelp.exe 41", AppWinStyle.NormalFocus)
+        Call Shell("""" + My.Application.Info.DirectoryPath + "\OCHelp.exe"" 41", AppWinStyle.NormalFocus)
         Me.Cursor = Cursors.Arrow
     End Sub
 

@@ -315,9 +315,9 @@ Partial Public Class Form25
         ' The wait cursor covers only the launch of the help program, not its runtime.
         Cursor = Cursors.WaitCursor
         If Form2.lang.Text = "1" Then
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 40EN", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 40EN", AppWinStyle.NormalFocus)
         Else
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 40", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 40", AppWinStyle.NormalFocus)
         End If
         Cursor = Cursors.Arrow
     End Sub

@@ -177,7 +177,7 @@ Partial Public Class Form25
         ' OCSZ_Quick is written before the helper starts, so the value is already stored when it
         ' runs.
         SaveSetting("Operation Center x64 Platform", "Temporary", "OCSZ_Quick", 1)
-        Shell(My.Application.Info.DirectoryPath + "\OCSZ.exe", AppWinStyle.NormalFocus)
+        Shell("""" + My.Application.Info.DirectoryPath + "\OCSZ.exe""", AppWinStyle.NormalFocus)
         Me.Cursor = Cursors.Arrow
 
     End Sub
@@ -290,7 +290,7 @@ Partial Public Class Form25
 
                 ' OCFix is started whether or not a helper process was found. The process check
                 ' only decides whether the restart warning appears.
-                Shell(My.Application.Info.DirectoryPath + "\OCFix.exe" + " /resetall", AppWinStyle.NormalFocus)
+                Shell("""" + My.Application.Info.DirectoryPath + "\OCFix.exe""" + " /resetall", AppWinStyle.NormalFocus)
             End If
         Else
             If Form2.lang.Text = "1" Then
@@ -333,7 +333,7 @@ Partial Public Class Form25
                     End If
                 End If
 
-                Shell(My.Application.Info.DirectoryPath + "\OCFix.exe" + " /reset", AppWinStyle.NormalFocus)
+                Shell("""" + My.Application.Info.DirectoryPath + "\OCFix.exe""" + " /reset", AppWinStyle.NormalFocus)
             End If
         End If
 

@@ -313,9 +313,9 @@ Public Class Form26
         Me.Cursor = Cursors.WaitCursor
         If Form2.lang.Text = "1" Then
             ' Opens help topic 39; the EN suffix selects English.
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 39EN", AppWinStyle.NormalFocus, False)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 39EN", AppWinStyle.NormalFocus, False)
         Else
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 39", AppWinStyle.NormalFocus, False)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 39", AppWinStyle.NormalFocus, False)
         End If
         Me.Cursor = Cursors.Arrow
     End Sub

@@ -167,9 +167,9 @@ Public Class Form27
 
         Me.Cursor = Cursors.WaitCursor
         If Form2.lang.Text = "1" Then
-            Shell(My.Application.Info.DirectoryPath + "\OCHelp.exe 38EN", AppWinStyle.NormalFocus)
+            Shell("""" + My.Application.Info.DirectoryPath + "\OCHelp.exe"" 38EN", AppWinStyle.NormalFocus)
         Else
-            Shell(My.Application.Info.DirectoryPath + "\OCHelp.exe 38", AppWinStyle.NormalFocus)
+            Shell("""" + My.Application.Info.DirectoryPath + "\OCHelp.exe"" 38", AppWinStyle.NormalFocus)
         End If
         Me.Cursor = Cursors.Arrow
 

@@ -452,9 +452,9 @@ Public Class Form29
 
         Cursor = Cursors.WaitCursor
         If Form2.lang.Text = "1" Then
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 32EN")
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 32EN")
         Else
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 32")
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 32")
         End If
         Cursor = Cursors.Arrow
 

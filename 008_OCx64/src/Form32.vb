@@ -159,7 +159,7 @@ Public Class Form32
             If LCase(Microsoft.VisualBasic.Right(OpenFileDialog1.FileName, 4)) = ".ico" Then extension = 1
 
             If extension = 2 Then
-                Shell(My.Application.Info.DirectoryPath & "\OCEdit.exe " & OpenFileDialog1.FileName & "/v", 1)
+                Shell("""" & My.Application.Info.DirectoryPath & "\OCEdit.exe"" " & OpenFileDialog1.FileName & "/v", 1)
             Else
                 betrachtenText = "Betrachten"
                 If Form2.lang.Text = "1" Then
@@ -505,9 +505,9 @@ Public Class Form32
         Me.Cursor = Cursors.WaitCursor
 
         If Form2.lang.Text = "1" Then
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 65EN", 1)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 65EN", 1)
         Else
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 65", 1)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 65", 1)
         End If
 
         Me.Cursor = Cursors.Arrow

@@ -174,7 +174,7 @@ Public Class Form38
     Private Sub HilfeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HilfeToolStripMenuItem.Click
         On Error Resume Next
         Me.Cursor = Cursors.WaitCursor
-        Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 33", 1)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 33", 1)
         Me.Cursor = Cursors.Arrow
     End Sub
 

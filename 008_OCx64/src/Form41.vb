@@ -220,9 +220,9 @@ Public Class Form41
         Me.Cursor = Cursors.WaitCursor
         If Form2.lang.Text = "1" Then
             ' The help program receives a topic argument, with the "EN" suffix for English.
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 01EN", vbNormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 01EN", vbNormalFocus)
         Else
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 01", vbNormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 01", vbNormalFocus)
         End If
         Me.Cursor = Cursors.Arrow
     End Sub

@@ -217,7 +217,7 @@ nicht_da:
         On Error Resume Next
 
         Me.Cursor = Cursors.WaitCursor
-        Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 31", 1, False, -1)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 31", 1, False, -1)
 
         Me.Cursor = Cursors.Arrow
     End Sub

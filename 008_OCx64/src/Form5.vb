@@ -108,7 +108,7 @@ Public Class Form5
 
         ' ZIP: the staged folder goes to OCCmpr, which packs it into Settings\ZIP_Pfad.
         If packen And abbruch = 0 And fehler = 0 Then
-            Shell(My.Application.Info.DirectoryPath & "\OCCmpr.exe /zip", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCCmpr.exe"" /zip", AppWinStyle.NormalFocus)
         End If
 
         If abbruch = 1 Then

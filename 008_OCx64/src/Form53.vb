@@ -294,7 +294,7 @@ Public Class Form53
     Private Sub HilfeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HilfeToolStripMenuItem.Click
         On Error Resume Next
         Cursor = Cursors.WaitCursor
-        Call Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe " & "45", vbNormalFocus)
+        Call Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" " & "45", vbNormalFocus)
         Cursor = Cursors.Arrow
     End Sub
 

@@ -30,7 +30,7 @@ Public Class Form54
         ' written before the launch.
         If oCode = 0 Then
             SaveSetting("Operation Center x64 Platform", "Temporary", "OCSZ_Quick", 1)
-            Shell(My.Application.Info.DirectoryPath & "\OCSZ.exe", 1)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCSZ.exe""", 1)
         End If
         ' resizing(0) runs once when the dialog closes, and only if CheckBox3 was changed after
         ' loading.

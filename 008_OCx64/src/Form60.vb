@@ -116,9 +116,9 @@ Public Class Form60
         On Error Resume Next
         Cursor = Cursors.WaitCursor
         If Form2.lang.Text = "1" Then
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 71EN", 1)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 71EN", 1)
         Else
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 71", 1)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 71", 1)
         End If
         Cursor = Cursors.Arrow
     End Sub

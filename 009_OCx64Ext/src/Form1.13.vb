@@ -17,7 +17,7 @@ Partial Class Form1
                 Threading.Thread.Sleep(100)
                 warten += 1
             Loop
-            Shell(My.Application.Info.DirectoryPath & "\OCx64-x86.exe", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86.exe""", AppWinStyle.NormalFocus)
         End If
 
         If Parameter = "/power" Then

@@ -17,8 +17,8 @@ Public Class Form1
         ' startExtSignals ran, so quick operations finish silently. p = 1 plays the success signal
         ' and p = 0 the failure signal.
         If startExtSignalTimer + 7000 < (DateTime.UtcNow - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds Then
-            If p = 1 Then Shell(My.Application.Info.DirectoryPath + "\OCx64-x86-Ext.exe /msge", AppWinStyle.Hide)
-            If p = 0 Then Shell(My.Application.Info.DirectoryPath + "\OCx64-x86-Ext.exe /msgf", AppWinStyle.Hide)
+            If p = 1 Then Shell("""" + My.Application.Info.DirectoryPath + "\OCx64-x86-Ext.exe"" /msge", AppWinStyle.Hide)
+            If p = 0 Then Shell("""" + My.Application.Info.DirectoryPath + "\OCx64-x86-Ext.exe"" /msgf", AppWinStyle.Hide)
         End If
     End Sub
 

@@ -92,9 +92,9 @@ Public Class Form12
         On Error Resume Next
         Cursor = Cursors.WaitCursor
         If Form1.lang.Text = "1" Then
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 47EN", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 47EN", AppWinStyle.NormalFocus)
         Else
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 47", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 47", AppWinStyle.NormalFocus)
         End If
         Cursor = Cursors.Arrow
     End Sub

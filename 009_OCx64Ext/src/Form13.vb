@@ -314,7 +314,7 @@ Public Class Form13
     Private Sub HelpToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HelpToolStripMenuItem.Click
         On Error Resume Next
         Me.Cursor = Cursors.WaitCursor
-        Shell(My.Application.Info.DirectoryPath + "\ochelp.exe 14", AppWinStyle.NormalFocus)
+        Shell("""" + My.Application.Info.DirectoryPath + "\ochelp.exe"" 14", AppWinStyle.NormalFocus)
         Me.Cursor = Cursors.Arrow
     End Sub
 

@@ -212,7 +212,7 @@ Public Class Form18
         'Allgemeine Fehlerbehandlung einschalten
         On Error Resume Next
         Cursor = Cursors.WaitCursor
-        Shell(My.Application.Info.DirectoryPath & "\ochelp.exe 18", AppWinStyle.NormalFocus)
+        Shell("""" & My.Application.Info.DirectoryPath & "\ochelp.exe"" 18", AppWinStyle.NormalFocus)
         Cursor = Cursors.Arrow
     End Sub
 
@@ -298,7 +298,7 @@ Public Class Form18
         Dim ms As New IO.MemoryStream
         PictureBox2.Image.Save(ms, System.Drawing.Imaging.ImageFormat.Png)
         IO.File.WriteAllBytes(tDir & "~scedit.png", ms.ToArray())
-        Shell(CurrPath & "OCx64-x86-Ext.exe /peditorsc", vbNormalFocus)
+        Shell("""" & CurrPath & "OCx64-x86-Ext.exe"" /peditorsc", vbNormalFocus)
         Cursor = Cursors.Arrow
     End Sub
 

@@ -162,7 +162,7 @@ Public Class Form21
     Private Sub HelpToolStripMenuItem_Click(sender As Object, e As System.EventArgs) Handles HelpToolStripMenuItem.Click
         On Error Resume Next
         Me.Cursor = Cursors.WaitCursor
-        Shell(My.Application.Info.DirectoryPath & "\ochelp.exe 18", vbNormalFocus)
+        Shell("""" & My.Application.Info.DirectoryPath & "\ochelp.exe"" 18", vbNormalFocus)
         Me.Cursor = Cursors.Arrow
     End Sub
 

@@ -49,7 +49,7 @@ Partial Public Class Form29
         Cursor = Cursors.WaitCursor
         ' DirectoryPath has no trailing separator, hence the leading backslash; Shell returns
         ' immediately, so the wait cursor only covers the launch.
-        Shell(My.Application.Info.DirectoryPath + "\ochelp.exe 19", AppWinStyle.NormalFocus, False)
+        Shell("""" + My.Application.Info.DirectoryPath + "\ochelp.exe"" 19", AppWinStyle.NormalFocus, False)
         Cursor = Cursors.Arrow
     End Sub
 

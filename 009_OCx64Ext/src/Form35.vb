@@ -378,7 +378,7 @@ Public Class Form35
         Me.Cursor = Cursors.WaitCursor
         ' Shell returns without waiting for the help program, so the cursor is restored right
         ' away.
-        Shell(My.Application.Info.DirectoryPath & "\ochelp.exe 19", AppWinStyle.NormalFocus)
+        Shell("""" & My.Application.Info.DirectoryPath & "\ochelp.exe"" 19", AppWinStyle.NormalFocus)
         Me.Cursor = Cursors.Arrow
     End Sub
 

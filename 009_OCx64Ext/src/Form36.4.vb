@@ -139,7 +139,7 @@ Partial Public Class Form36
                 SaveSetting("Operation Center x64 Platform", "Temporary", "Check_Orientation_of", ListView1.SelectedItems(0).SubItems(1).Text & ListView1.SelectedItems(0).Text)
                 ' The path goes to the helper through the registry, and its answer comes back the
                 ' same way.
-                Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe " & Strings.Chr(47) & "chkorientation", AppWinStyle.Hide)
+                Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" " & Strings.Chr(47) & "chkorientation", AppWinStyle.Hide)
                 ' Time in milliseconds since a fixed point, used only as the start of the 5-second
                 ' wait below.
                 Dim tim As Double = (DateTime.UtcNow - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds
@@ -227,7 +227,7 @@ ende:
         Else
             ' Files that are not pictures open in OCEdit with "/v" appended.
             Cursor = Cursors.WaitCursor
-            Shell(My.Application.Info.DirectoryPath & "\OCEdit.exe " & ListView1.SelectedItems(0).SubItems(1).Text & ListView1.SelectedItems(0).Text & "/v", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCEdit.exe"" " & ListView1.SelectedItems(0).SubItems(1).Text & ListView1.SelectedItems(0).Text & "/v", AppWinStyle.NormalFocus)
             Cursor = Cursors.Arrow
         End If
     End Sub
@@ -286,9 +286,9 @@ ende:
         ' associated program.
         If GetSetting("Operation Center x64 Platform", "Settings", "Internal_Editor", 1) = 1 Then
             If dba = 1 Then
-                Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe " & Strings.Chr(47) & "peditor" & ListView1.SelectedItems(0).SubItems(1).Text & ListView1.SelectedItems(0).Text, AppWinStyle.NormalFocus)
+                Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" " & Strings.Chr(47) & "peditor" & ListView1.SelectedItems(0).SubItems(1).Text & ListView1.SelectedItems(0).Text, AppWinStyle.NormalFocus)
             Else
-                Shell(My.Application.Info.DirectoryPath & "\OCEdit.exe " & ListView1.SelectedItems(0).SubItems(1).Text & ListView1.SelectedItems(0).Text, AppWinStyle.NormalFocus)
+                Shell("""" & My.Application.Info.DirectoryPath & "\OCEdit.exe"" " & ListView1.SelectedItems(0).SubItems(1).Text & ListView1.SelectedItems(0).Text, AppWinStyle.NormalFocus)
             End If
         Else
             Shell("explorer.exe " & Chr(34) & ListView1.SelectedItems(0).SubItems(1).Text & ListView1.SelectedItems(0).Text & Chr(34), AppWinStyle.NormalFocus)
@@ -322,9 +322,9 @@ ende:
         End If
         If Form1.lang.Text = "1" Then
             ' Help topic 47, with "EN" appended for the English help.
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe " & "47EN", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" " & "47EN", AppWinStyle.NormalFocus)
         Else
-            Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe " & "47", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" " & "47", AppWinStyle.NormalFocus)
         End If
         If suche = 0 Then
             Me.Cursor = Cursors.Arrow

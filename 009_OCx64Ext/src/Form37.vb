@@ -309,7 +309,7 @@ Public Class Form37
     Private Sub HelpToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HelpToolStripMenuItem.Click
         On Error Resume Next
         Cursor = Cursors.WaitCursor
-        Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 48", AppWinStyle.NormalFocus)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 48", AppWinStyle.NormalFocus)
         Cursor = Cursors.Arrow
     End Sub
 

@@ -946,9 +946,9 @@ Public Class Form4
         On Error Resume Next
         Cursor = Cursors.WaitCursor
         If Form1.lang.Text = "1" Then
-            Shell(My.Application.Info.DirectoryPath & "\ochelp.exe 22EN", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\ochelp.exe"" 22EN", AppWinStyle.NormalFocus)
         Else
-            Shell(My.Application.Info.DirectoryPath & "\ochelp.exe 22", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\ochelp.exe"" 22", AppWinStyle.NormalFocus)
         End If
         Cursor = Cursors.Arrow
     End Sub

@@ -388,7 +388,7 @@ Public Class Form40
                 End If
                 Timer1.Enabled = False
                 DeleteSetting("Operation Center x64 Platform", "Timestamp", "website")
-                Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /website", 1, False, -1)
+                Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /website", 1, False, -1)
                 Application.Exit()
                 Exit Sub
             End If
@@ -406,7 +406,7 @@ Public Class Form40
             End If
             Timer1.Enabled = False
             DeleteSetting("Operation Center x64 Platform", "Timestamp", "website")
-            Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /website", 1, False, -1)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /website", 1, False, -1)
             Application.Exit()
             Exit Sub
         End If
@@ -482,7 +482,7 @@ Public Class Form40
             End If
             Timer1.Enabled = False
             DeleteSetting("Operation Center x64 Platform", "Timestamp", "website")
-            Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /website", 1, False, -1)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /website", 1, False, -1)
             Application.Exit()
         Else
             Timer2.Enabled = True
@@ -1086,7 +1086,7 @@ Public Class Form40
     Private Sub HilfeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HilfeToolStripMenuItem.Click
         On Error Resume Next
         Cursor = Cursors.WaitCursor
-        Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 58", 1, False, -1)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 58", 1, False, -1)
         Cursor = Cursors.Arrow
     End Sub
 

@@ -91,7 +91,7 @@ Public Class Form5
         ' call help function
         On Error Resume Next
         Me.Cursor = Cursors.WaitCursor
-        Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 48", AppWinStyle.NormalFocus)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 48", AppWinStyle.NormalFocus)
         ' Shell does not wait for the help program, so the cursor is reset at once.
         Me.Cursor = Cursors.Arrow
     End Sub

@@ -396,7 +396,7 @@ Public Class Form51
     Private Sub HilfeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HilfeToolStripMenuItem.Click
         On Error Resume Next
         Me.Cursor = Cursors.WaitCursor
-        Shell(My.Application.Info.DirectoryPath & "\OCHelp.exe 46", AppWinStyle.NormalFocus)
+        Shell("""" & My.Application.Info.DirectoryPath & "\OCHelp.exe"" 46", AppWinStyle.NormalFocus)
         Me.Cursor = Cursors.Arrow
     End Sub
 
@@ -441,7 +441,7 @@ Public Class Form51
                 ' end the wait below.
                 DeleteSetting("Operation Center x64 Platform", "Temporary", "Check_Orientation_res")
                 SaveSetting("Operation Center x64 Platform", "Temporary", "Check_Orientation_of", ListView1.SelectedItems.Item(0).SubItems(1).Text & ListView1.SelectedItems.Item(0).Text)
-                Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /chkorientation", AppWinStyle.Hide)
+                Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /chkorientation", AppWinStyle.Hide)
 
                 ' Milliseconds since a fixed reference date. Only the difference matters, giving a
                 ' limit of 5000 ms for the helper to answer.
@@ -520,7 +520,7 @@ Public Class Form51
             Form2.ShowDialog()
         Else
             Me.Cursor = Cursors.WaitCursor
-            Shell(My.Application.Info.DirectoryPath & "\OCEdit.exe " & ListView1.SelectedItems.Item(0).SubItems(1).Text & ListView1.SelectedItems.Item(0).Text & "/v", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\OCEdit.exe"" " & ListView1.SelectedItems.Item(0).SubItems(1).Text & ListView1.SelectedItems.Item(0).Text & "/v", AppWinStyle.NormalFocus)
             Me.Cursor = Cursors.Arrow
         End If
 
@@ -547,9 +547,9 @@ Public Class Form51
         ' editor. Any other value hands the file to Explorer.
         If GetSetting("Operation Center x64 Platform", "Settings", "Internal_Editor", 1) = 1 Then
             If iconType = 1 Then
-                Shell(My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe /peditor" & ListView1.SelectedItems.Item(0).SubItems(1).Text & ListView1.SelectedItems.Item(0).Text, AppWinStyle.NormalFocus)
+                Shell("""" & My.Application.Info.DirectoryPath & "\OCx64-x86-Ext.exe"" /peditor" & ListView1.SelectedItems.Item(0).SubItems(1).Text & ListView1.SelectedItems.Item(0).Text, AppWinStyle.NormalFocus)
             Else
-                Shell(My.Application.Info.DirectoryPath & "\OCEdit.exe " & ListView1.SelectedItems.Item(0).SubItems(1).Text & ListView1.SelectedItems.Item(0).Text, AppWinStyle.NormalFocus)
+                Shell("""" & My.Application.Info.DirectoryPath & "\OCEdit.exe"" " & ListView1.SelectedItems.Item(0).SubItems(1).Text & ListView1.SelectedItems.Item(0).Text, AppWinStyle.NormalFocus)
             End If
         Else
             Shell("explorer.exe " & Chr(34) & ListView1.SelectedItems.Item(0).SubItems(1).Text & ListView1.SelectedItems.Item(0).Text & Chr(34), AppWinStyle.NormalFocus)

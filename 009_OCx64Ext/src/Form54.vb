@@ -434,7 +434,7 @@ Public Class Form54
   Private Sub HelpToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HelpToolStripMenuItem.Click
     On Error Resume Next
     Me.Cursor = Cursors.WaitCursor
-    Shell(My.Application.Info.DirectoryPath & "\ochelp.exe 64", AppWinStyle.NormalFocus)
+    Shell("""" & My.Application.Info.DirectoryPath & "\ochelp.exe"" 64", AppWinStyle.NormalFocus)
     Me.Cursor = Cursors.Arrow
   End Sub
 

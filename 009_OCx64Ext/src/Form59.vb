@@ -876,9 +876,9 @@ Wieder:
         Cursor = Cursors.WaitCursor
         If Form1.lang.Text = "1" Then
             ' The help program gets a topic argument, with an EN suffix for the English interface.
-            Shell(My.Application.Info.DirectoryPath & "\" & "OCHelp.exe 69EN", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\" & "OCHelp.exe"" 69EN", AppWinStyle.NormalFocus)
         Else
-            Shell(My.Application.Info.DirectoryPath & "\" & "OCHelp.exe 69", AppWinStyle.NormalFocus)
+            Shell("""" & My.Application.Info.DirectoryPath & "\" & "OCHelp.exe"" 69", AppWinStyle.NormalFocus)
         End If
         Cursor = Cursors.Arrow
     End Sub

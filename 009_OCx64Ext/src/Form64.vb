@@ -62,7 +62,7 @@ Public Class Form64
     Private Sub HelpToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HelpToolStripMenuItem.Click
         On Error Resume Next
         Cursor = Cursors.WaitCursor
-        Shell(My.Application.Info.DirectoryPath & "\ochelp.exe 18", AppWinStyle.NormalFocus)
+        Shell("""" & My.Application.Info.DirectoryPath & "\ochelp.exe"" 18", AppWinStyle.NormalFocus)
         Cursor = Cursors.Arrow
     End Sub
 End Class

@@ -17,7 +17,7 @@ Public Class Form7
             Else
                 SysPath = SysPath & "\"
             End If
-            Shell(SysPath & "Platform\App\ochelp.exe" & " " & "23", AppWinStyle.NormalFocus)
+            Shell("""" & SysPath & "Platform\App\ochelp.exe""" & " " & "23", AppWinStyle.NormalFocus)
         End If
     End Sub
 
@@ -176,7 +176,7 @@ Public Class Form7
             Else
                 SysPath = SysPath & "\"
             End If
-            Shell(SysPath & "Platform\App\ochelp.exe" & " " & "23", AppWinStyle.NormalFocus)
+            Shell("""" & SysPath & "Platform\App\ochelp.exe""" & " " & "23", AppWinStyle.NormalFocus)
         End If
     End Sub
 

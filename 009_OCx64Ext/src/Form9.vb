@@ -1033,14 +1033,14 @@ ResetSaveAll:
     Private Sub HelpToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HelpToolStripMenuItem.Click
         On Error Resume Next
         Cursor = System.Windows.Forms.Cursors.WaitCursor
-        Shell(My.Application.Info.DirectoryPath + "\ochelp.exe 55", AppWinStyle.NormalFocus, False)
+        Shell("""" + My.Application.Info.DirectoryPath + "\ochelp.exe"" 55", AppWinStyle.NormalFocus, False)
         Cursor = System.Windows.Forms.Cursors.Arrow
     End Sub
 
     Private Sub HelpToolStripMenuItem2_Click(sender As Object, e As EventArgs)
         On Error Resume Next
         Cursor = System.Windows.Forms.Cursors.WaitCursor
-        Shell(My.Application.Info.DirectoryPath + "\ochelp.exe 55", AppWinStyle.NormalFocus, False)
+        Shell("""" + My.Application.Info.DirectoryPath + "\ochelp.exe"" 55", AppWinStyle.NormalFocus, False)
         Cursor = System.Windows.Forms.Cursors.Arrow
     End Sub
 
