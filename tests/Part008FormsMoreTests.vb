@@ -277,17 +277,23 @@ Public Class Part008FormsMoreTests
         End Using
     End Sub
 
+    ' The rename dialog with the base name "Foto", then its individual order dialog.
+    Private Shared Function OpenOrder(s As Scratch) As String
+        Dim w As String = OpenRename(s)
+        Part008FormsTests.ClickIn(s, w, 134, 66)
+        s.Xdo("type Foto")
+        Part008FormsTests.ClickIn(s, w, 40, 110)
+        Dim o As String = s.WaitWindow("^Individuelle Reihenfolge festlegen$")
+        Assert.NotNull(o)
+        Return o
+    End Function
+
     ' 008.221 Individual order: with a base name, the order dialog numbers the files in the pane's order; b.txt
     ' moved up (Button3) becomes number 1.
     <Fact>
     Public Sub MultiRename_IndividualOrder()
         Using s As New Scratch(True), e As New Part008FormsTests.Ender(s)
-            Dim w As String = OpenRename(s)
-            Part008FormsTests.ClickIn(s, w, 134, 66)
-            s.Xdo("type Foto")
-            Part008FormsTests.ClickIn(s, w, 40, 110)
-            Dim o As String = s.WaitWindow("^Individuelle Reihenfolge festlegen$")
-            Assert.NotNull(o)
+            Dim o As String = OpenOrder(s)
             Part008FormsTests.ClickIn(s, o, 40, 78)
             Part008FormsTests.ClickIn(s, o, 52, 311)
             Part008FormsTests.ClickIn(s, o, 585, 311)
@@ -302,12 +308,7 @@ Public Class Part008FormsMoreTests
     Public Sub MultiRename_IndividualOrderNoExtension()
         Using s As New Scratch(True), e As New Part008FormsTests.Ender(s)
             Part008FormsTests.Links(s, "c")
-            Dim w As String = OpenRename(s)
-            Part008FormsTests.ClickIn(s, w, 134, 66)
-            s.Xdo("type Foto")
-            Part008FormsTests.ClickIn(s, w, 40, 110)
-            Dim o As String = s.WaitWindow("^Individuelle Reihenfolge festlegen$")
-            Assert.NotNull(o)
+            Dim o As String = OpenOrder(s)
             Part008FormsTests.ClickIn(s, o, 585, 311)
             Dim f As String = Path.Combine(s.Home, "links", "Foto (3)")
             Assert.True(Scratch.WaitFor(Function() File.Exists(f), 10000))

@@ -255,17 +255,22 @@ Public Class Part009EditorTests
             x.StartAndClick("/capture", "^&Bildausschnitt$", "Bildausschnitt oder klicken")
             Threading.Thread.Sleep(1000)
             x.Xdo("mousemove 200 200 sleep 0.3 mousedown 1 sleep 0.3 mousemove 300 200 sleep 0.3 mousemove 400 200 sleep 0.3 mouseup 1")
-            Assert.True(x.Shown("^In Datei speichern$"), x.Names())
-            Threading.Thread.Sleep(1000)
-            x.ClickOn("^In Datei speichern$")
-            Assert.True(x.Shown("^File name:$"), x.Names())
-            Dim png As String = Path.Combine(x.S.Home, "flach.png")
-            x.Type(png)
-            x.Xdo("key Return")
-            Assert.True(Scratch.WaitFor(Function() File.Exists(png) AndAlso New FileInfo(png).Length > 24, 15000), x.Names())
-            Dim b As Byte() = File.ReadAllBytes(png)
-            Assert.Equal(1280, b(18) * 256 + b(19))
+            SaveCaptureOfTheWholeScreen(x, "flach.png")
         End Using
+    End Sub
+
+    ' Saves the shown capture as a PNG through "In Datei speichern" and checks that it has the screen's width.
+    Private Shared Sub SaveCaptureOfTheWholeScreen(x As Part009Ext, name As String)
+        Assert.True(x.Shown("^In Datei speichern$"), x.Names())
+        Threading.Thread.Sleep(1000)
+        x.ClickOn("^In Datei speichern$")
+        Assert.True(x.Shown("^File name:$"), x.Names())
+        Dim png As String = Path.Combine(x.S.Home, name)
+        x.Type(png)
+        x.Xdo("key Return")
+        Assert.True(Scratch.WaitFor(Function() File.Exists(png) AndAlso New FileInfo(png).Length > 24, 15000), x.Names())
+        Dim b As Byte() = File.ReadAllBytes(png)
+        Assert.Equal(1280, b(18) * 256 + b(19))
     End Sub
 
     <Fact>
@@ -276,16 +281,7 @@ Public Class Part009EditorTests
             x.ClickOn("^Ok$")
             Assert.Equal("1", x.S.GetSetting("Settings", "Capture_Delay"))
             x.ClickOn("^&Ganzer Bildschirm$")
-            Assert.True(x.Shown("^In Datei speichern$"), x.Names())
-            Threading.Thread.Sleep(1000)
-            x.ClickOn("^In Datei speichern$")
-            Assert.True(x.Shown("^File name:$"), x.Names())
-            Dim png As String = Path.Combine(x.S.Home, "ganz.png")
-            x.Type(png)
-            x.Xdo("key Return")
-            Assert.True(Scratch.WaitFor(Function() File.Exists(png) AndAlso New FileInfo(png).Length > 24, 15000), x.Names())
-            Dim b As Byte() = File.ReadAllBytes(png)
-            Assert.Equal(1280, b(18) * 256 + b(19))
+            SaveCaptureOfTheWholeScreen(x, "ganz.png")
         End Using
     End Sub
 

@@ -122,6 +122,17 @@ Public Class Part009WindowTests
         End Using
     End Sub
 
+    ' Searches the folder for files of the same name and opens the first one listed.
+    Private Shared Sub FindAndOpenTheFirst(x As Part009Ext, folder As String)
+        x.Start("/multiplefiles" & folder & "/")
+        Assert.True(x.Shown("^&Starten$"), x.Names())
+        Threading.Thread.Sleep(1000)
+        x.Click(703, 555)
+        Assert.True(x.Shown("^Mehrfach vorhandene Dateien auffinden$"), x.Names())
+        Threading.Thread.Sleep(2000)
+        x.Click(60, 287, 2)
+    End Sub
+
     <Fact>
     Public Sub MultipleFiles_ListsTheSameNamesAndOpensOne()
         Using x As New Part009Ext()
@@ -130,13 +141,7 @@ Public Class Part009WindowTests
             File.WriteAllText(Path.Combine(x.S.Home, "a", "gleich.txt"), "1")
             File.WriteAllText(Path.Combine(x.S.Home, "b", "gleich.txt"), "2")
             File.WriteAllText(Path.Combine(x.S.Home, "a", "einzeln.txt"), "3")
-            x.Start("/multiplefiles" & x.S.Home & "/")
-            Assert.True(x.Shown("^&Starten$"), x.Names())
-            Threading.Thread.Sleep(1000)
-            x.Click(703, 555)
-            Assert.True(x.Shown("^Mehrfach vorhandene Dateien auffinden$"), x.Names())
-            Threading.Thread.Sleep(2000)
-            x.Click(60, 287, 2)
+            FindAndOpenTheFirst(x, x.S.Home)
             Assert.True(Scratch.WaitFor(Function() x.S.WindowsPrograms().Contains("gleich.txt"), 10000), x.S.WindowsPrograms())
         End Using
     End Sub
@@ -150,13 +155,7 @@ Public Class Part009WindowTests
             Directory.CreateDirectory(Path.Combine(root, "b"))
             File.WriteAllText(Path.Combine(root, "a", "(kopie).txt"), "1")
             File.WriteAllText(Path.Combine(root, "b", "(kopie).txt"), "2")
-            x.Start("/multiplefiles" & root & "/")
-            Assert.True(x.Shown("^&Starten$"), x.Names())
-            Threading.Thread.Sleep(1000)
-            x.Click(703, 555)
-            Assert.True(x.Shown("^Mehrfach vorhandene Dateien auffinden$"), x.Names())
-            Threading.Thread.Sleep(2000)
-            x.Click(60, 287, 2)
+            FindAndOpenTheFirst(x, root)
             Assert.True(Scratch.WaitFor(Function() x.S.WindowsPrograms().Contains("(kopie).txt"), 10000), x.S.WindowsPrograms())
             Assert.Contains("a\(kopie).txt", x.S.WindowsPrograms())
         End Using
