@@ -96,12 +96,12 @@ Weiter: 'nochmal von vorne starten
                     If Form3.lang.Text = "1" Then MsgBox("The end of the document has been reached.", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "Replace") Else MsgBox("Das Dokumentenende ist erreicht.", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "Ersetzen")
                     Exit Sub 'Abbruchkriterium
                 Else
-                    Dim awntsttn
-                    If Form3.lang.Text = "1" Then awntsttn = MsgBox("The end of the document has been reached. Do you want to continue from the beginning of the document?", MsgBoxStyle.Question + vbYesNo, "Replace") Else awntsttn = MsgBox("Das Dokumentenende ist erreicht. Möchten Sie am Anfang des Dokuments fortfahren?", MsgBoxStyle.Question + vbYesNo, "Ersetzen")
+                    Dim antwort
+                    If Form3.lang.Text = "1" Then antwort = MsgBox("The end of the document has been reached. Do you want to continue from the beginning of the document?", MsgBoxStyle.Question + vbYesNo, "Replace") Else antwort = MsgBox("Das Dokumentenende ist erreicht. Möchten Sie am Anfang des Dokuments fortfahren?", MsgBoxStyle.Question + vbYesNo, "Ersetzen")
                     ' The wrap offer is made only once per click. The next time the end is
                     ' reached, the search just reports it and stops.
                     dokEndeUnerreicht = 1
-                    If awntsttn = MsgBoxResult.Yes Then
+                    If antwort = MsgBoxResult.Yes Then
                         RichTextBox1.SelectionStart = 0
                         RichTextBox1.SelectionLength = 0
                         If CheckBox1.Checked = True Then
@@ -302,10 +302,10 @@ WeiterS: 'nochmal von vorne starten
             Else
                 If isRichtext = 1 Then
                     Me.Cursor = Cursors.Arrow
-                    Dim awntsttn As Object
-                    If Form3.lang.Text = "1" Then awntsttn = MsgBox("Do you really want to save this document as a text file? All formatting and embedded objects, like images, will be lost.", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Save As") Else awntsttn = MsgBox("Möchten Sie dieses Dokument wirklich im Textformat speichern? Sämtliche Formatierungen und eingebettete Objekte, wie Bilder, gehen verloren.", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Speichern unter")
+                    Dim antwort As Object
+                    If Form3.lang.Text = "1" Then antwort = MsgBox("Do you really want to save this document as a text file? All formatting and embedded objects, like images, will be lost.", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Save As") Else antwort = MsgBox("Möchten Sie dieses Dokument wirklich im Textformat speichern? Sämtliche Formatierungen und eingebettete Objekte, wie Bilder, gehen verloren.", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Speichern unter")
                     ' Declining leaves the document and its format untouched and writes nothing.
-                    If awntsttn = MsgBoxResult.No Then Exit Sub
+                    If antwort = MsgBoxResult.No Then Exit Sub
                     Me.Cursor = Cursors.WaitCursor
                     convertToText()
                 End If
@@ -314,9 +314,9 @@ WeiterS: 'nochmal von vorne starten
                     isUTF8 = 1
                     ' False means no byte-order mark is written.
                     Dim utf8enc As UTF8Encoding = New UTF8Encoding(False)
-                    Dim hXth As StreamWriter = New StreamWriter(SaveFileDialog1.FileName, False, utf8enc)
-                    hXth.Write(RichTextBox1.Text)
-                    hXth.Close()
+                    Dim writer As StreamWriter = New StreamWriter(SaveFileDialog1.FileName, False, utf8enc)
+                    writer.Write(RichTextBox1.Text)
+                    writer.Close()
                 Else
                     My.Computer.FileSystem.WriteAllText(SaveFileDialog1.FileName, RichTextBox1.Text, False, Encoding.Default)
                 End If
