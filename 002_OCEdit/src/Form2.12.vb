@@ -361,12 +361,12 @@ weiterC:
             End If
         End If
 
-        Dim aaaa As String
-        aaaa = RichTextBox1.Text
+        Dim ohneLeerzeichen As String
+        ohneLeerzeichen = RichTextBox1.Text
         ' Only the space character is removed. Tabs and line breaks still count as characters.
-        aaaa = Replace(aaaa, " ", "")
+        ohneLeerzeichen = Replace(ohneLeerzeichen, " ", "")
         Form11.Label8.Text = Len(RichTextBox1.Text).ToString("n0")
-        Form11.Label9.Text = Len(aaaa).ToString("n0")
+        Form11.Label9.Text = Len(ohneLeerzeichen).ToString("n0")
         ' The line count is the line index of the last character plus one, so empty text reports
         ' 1.
         Form11.Label12.Text = (RichTextBox1.GetLineFromCharIndex(Len(RichTextBox1.Text)) + 1).ToString("n0")
