@@ -69,41 +69,41 @@ Partial Public Class Form1
         End If
 
         If t = "Abbild als Laufwerk öffnen" Or t = "Open Image as Drive" Then
-            Dim wschla As String
+            Dim pfad As String
             If Form2.Fenster.Text = "2" Then
-                wschla = Form2.Location_b.Text & Me.ListView2.SelectedItems.Item(0).Text
+                pfad = Form2.Location_b.Text & Me.ListView2.SelectedItems.Item(0).Text
             Else
-                wschla = Form2.Location.Text & Me.ListView1.SelectedItems.Item(0).Text
+                pfad = Form2.Location.Text & Me.ListView1.SelectedItems.Item(0).Text
             End If
-            Form13.initForm(wschla)
+            Form13.initForm(pfad)
             Form13.ShowDialog()
         End If
 
         If t = "Abbild auf Medium brennen" Or t = "Burn Image on Disc" Then
-            Dim wschla As String
+            Dim pfad As String
             If Form2.Fenster.Text = "2" Then
-                wschla = Form2.Location_b.Text & Me.ListView2.SelectedItems.Item(0).Text
+                pfad = Form2.Location_b.Text & Me.ListView2.SelectedItems.Item(0).Text
             Else
-                wschla = Form2.Location.Text & Me.ListView1.SelectedItems.Item(0).Text
+                pfad = Form2.Location.Text & Me.ListView1.SelectedItems.Item(0).Text
             End If
 
             ' The path is quoted so names with spaces reach isoburn as one argument. Wait is
             ' False, so this returns at once.
-            VB.Shell("isoburn """ & wschla & """", AppWinStyle.NormalFocus, False)
+            VB.Shell("isoburn """ & pfad & """", AppWinStyle.NormalFocus, False)
 
         End If
 
         If t = "Neuen Ordner erstellen" Or t = "Create New Folder" Then
             checkHideMenu()
-            Dim wschla As String
+            Dim pfad As String
             If Form2.Fenster.Text = "2" Then
-                wschla = Form2.Location_b.Text
+                pfad = Form2.Location_b.Text
             Else
-                wschla = Form2.Location.Text
+                pfad = Form2.Location.Text
             End If
             ' Left(…, 2) passes only the drive part, such as "D:". The result is read back from
             ' Form2.isOptical.
-            checkIfOptical(VB.Left(wschla, 2))
+            checkIfOptical(VB.Left(pfad, 2))
             If Form2.isOptical.Text = "1" Then
                 Me.Cursor = System.Windows.Forms.Cursors.Arrow
                 If Form2.lang.Text = "1" Then
@@ -300,15 +300,15 @@ Partial Public Class Form1
                     CompareMethod.Text) > 0 Or InStr(" " & My.Computer.Info.OSFullName, "Windows 7",
                     CompareMethod.Text) Or InStr(" " & My.Computer.Info.OSFullName, "Windows 8",
                     CompareMethod.Text) > 0 Then
-                Dim wickenWickowitsch As ImageCodecInfo
-                wickenWickowitsch = JPEGenc(Imaging.ImageFormat.Jpeg)
-                Dim Windhukoezuerhe As System.Drawing.Imaging.Encoder = System.Drawing.Imaging.Encoder.Quality
+                Dim jpegCodec As ImageCodecInfo
+                jpegCodec = JPEGenc(Imaging.ImageFormat.Jpeg)
+                Dim qualityEncoder As System.Drawing.Imaging.Encoder = System.Drawing.Imaging.Encoder.Quality
                 Dim params As EncoderParameters = New EncoderParameters(1)
                 ' Quality 100 is the highest JPEG quality. The value is passed as a Long (100L),
                 ' the type this parameter takes.
-                Dim bert As New EncoderParameter(Windhukoezuerhe, 100L)
-                params.Param(0) = bert
-                wallImage.Save(Form2.WorkDir.Text & "Operation Center Wallpaper.jpg", wickenWickowitsch, params)
+                Dim qualityParam As New EncoderParameter(qualityEncoder, 100L)
+                params.Param(0) = qualityParam
+                wallImage.Save(Form2.WorkDir.Text & "Operation Center Wallpaper.jpg", jpegCodec, params)
             Else
                 ' Written through a stream, as in the photo manager: the image's own Save takes a "\"
                 ' path literally under Mono.
