@@ -502,17 +502,17 @@ Partial Public Class Form1
             hideWin = 1
         End If
         If hideWin = 1 Then
-            Dim yee As Integer
-            Dim jee As Integer
-            ' jee and yee are the right and bottom edges of the work area, not its size. Example
+            Dim bottomEdge As Integer
+            Dim rightEdge As Integer
+            ' rightEdge and bottomEdge are the right and bottom edges of the work area, not its size. Example
             ' with a work area at 0,0 of 1920×1040: Left = 9.6 → 10, Width = 1900.8 → 1901, Top =
             ' 5.2 → 5, Height = 1029.6 → 1030. The Integer properties round the Double.
-            jee = My.Computer.Screen.WorkingArea.Left + My.Computer.Screen.WorkingArea.Width
-            yee = My.Computer.Screen.WorkingArea.Top + My.Computer.Screen.WorkingArea.Height
-            Me.Left = My.Computer.Screen.WorkingArea.Left + jee * 0.005
-            Me.Width = My.Computer.Screen.WorkingArea.Width - jee * 0.01
-            Me.Top = My.Computer.Screen.WorkingArea.Top + yee * 0.005
-            Me.Height = My.Computer.Screen.WorkingArea.Height - yee * 0.01
+            rightEdge = My.Computer.Screen.WorkingArea.Left + My.Computer.Screen.WorkingArea.Width
+            bottomEdge = My.Computer.Screen.WorkingArea.Top + My.Computer.Screen.WorkingArea.Height
+            Me.Left = My.Computer.Screen.WorkingArea.Left + rightEdge * 0.005
+            Me.Width = My.Computer.Screen.WorkingArea.Width - rightEdge * 0.01
+            Me.Top = My.Computer.Screen.WorkingArea.Top + bottomEdge * 0.005
+            Me.Height = My.Computer.Screen.WorkingArea.Height - bottomEdge * 0.01
             ' Gesture_Note is set to 1 the first time this branch runs. After that, this branch no
             ' longer starts Timer32.
             If CDbl(GetSetting("Operation Center x64 Platform", "Settings", "Gesture_Note", 0)) = 0 Then
