@@ -58,9 +58,9 @@ auswahl_geaendert:
         Dim pas2() As String
 
         Dim ausgabe As String
-        Dim unbekannt, asd As Integer
+        Dim unbekannt, ungedreht As Integer
 
-        Dim stknd As Integer
+        Dim selIndex As Integer
         Dim dateigröße_asString As String
 
         Dim Percent, Percent_before_preview_XMLDoc, Percent_before_preview_zip As Double
@@ -89,11 +89,11 @@ auswahl_geaendert:
                     ' a percentage. Only the difference to a later reading is used, here as a 5000
                     ' ms budget for summing file sizes.
                     Percent = (DateTime.UtcNow() - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds
-                    For stknd = 0 To ListView2.SelectedItems.Count - 1
+                    For selIndex = 0 To ListView2.SelectedItems.Count - 1
                         ' File.Exists is false for folders, so selected folders add nothing to the
                         ' total.
-                        If File.Exists(Form2.Location_b.Text & ListView2.SelectedItems.Item(stknd).Text) Then
-                            dateigröße = dateigröße + FileLen(Form2.Location_b.Text & ListView2.SelectedItems.Item(stknd).Text)
+                        If File.Exists(Form2.Location_b.Text & ListView2.SelectedItems.Item(selIndex).Text) Then
+                            dateigröße = dateigröße + FileLen(Form2.Location_b.Text & ListView2.SelectedItems.Item(selIndex).Text)
                         End If
                         ' When the budget runs out, the total is reset to 0, so the status line
                         ' shows only the item count rather than a partial size.
@@ -150,9 +150,9 @@ auswahl_geaendert:
                 If Status1.Visible = True Then
                     Me.Cursor = Cursors.AppStarting
                     Percent = (DateTime.UtcNow() - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds
-                    For stknd = 0 To ListView1.SelectedItems.Count - 1
-                        If File.Exists(Form2.Location.Text & ListView1.SelectedItems.Item(stknd).Text) Then
-                            dateigröße = dateigröße + FileLen(Form2.Location.Text & ListView1.SelectedItems.Item(stknd).Text)
+                    For selIndex = 0 To ListView1.SelectedItems.Count - 1
+                        If File.Exists(Form2.Location.Text & ListView1.SelectedItems.Item(selIndex).Text) Then
+                            dateigröße = dateigröße + FileLen(Form2.Location.Text & ListView1.SelectedItems.Item(selIndex).Text)
                         End If
                         If Percent + 5000 < (DateTime.UtcNow() - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds Then
                             dateigröße = 0
@@ -591,7 +591,7 @@ Redo1:
                 End If
 
 
-                asd = 1
+                ungedreht = 1
                 ' Orientation 3 turns the image half a turn: the upper-left corner goes to (W, H)
                 ' and the upper-right to (0, H).
                 If imageOrient = 3 Then
@@ -614,7 +614,7 @@ Redo1:
                         PictureBox1.Image = newbmp
                     End If
 
-                    asd = 0
+                    ungedreht = 0
                 End If
 
                 ' Orientation 6 turns the image a quarter turn clockwise: the upper-left corner
@@ -638,7 +638,7 @@ Redo1:
                         PictureBox1.Image = newbmp
                     End If
 
-                    asd = 0
+                    ungedreht = 0
 
                 End If
 
@@ -662,12 +662,12 @@ Redo1:
                         PictureBox1.Image = newbmp
                     End If
 
-                    asd = 0
+                    ungedreht = 0
                 End If
 
-                ' asd stays 1 when no orientation matched, so a copy of the decoded image is shown
+                ' ungedreht stays 1 when no orientation matched, so a copy of the decoded image is shown
                 ' unturned.
-                If asd = 1 Then
+                If ungedreht = 1 Then
                     If quickviewOn2ndScreen = 1 Then
                         Form23.PictureBox1.Image = Form2.TempField.Image.Clone
                     Else
