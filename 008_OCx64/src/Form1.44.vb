@@ -530,9 +530,9 @@ Partial Public Class Form1
 
         If e.Button = MouseButtons.Left Then
             oldX = e.X
-            Dim cna = Form2.Fenster.Text
+            Dim fenster = Form2.Fenster.Text
             Call hideMenus()
-            If cna = "2" Then
+            If fenster = "2" Then
                 ListView2.Focus()
             Else
                 ListView1.Focus()
