@@ -185,7 +185,7 @@ Partial Public Class Form25
     Private Sub LinkLabel2_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
         On Error Resume Next
 
-        Dim wfg$
+        Dim antwortZeile$
 
         ' A stored Longer_Timeout of 9 means internet access is switched off, so no download is
         ' tried.
@@ -209,14 +209,14 @@ Partial Public Class Form25
         'Testdatei öffnen
         FileOpen(1, FileIO.SpecialDirectories.MyDocuments & "\Operation Center x64 Platform\User\~chkconn", OpenMode.Input)
         'In Variable speichern
-        wfg = LineInput(1)
+        antwortZeile = LineInput(1)
         'Testdatei schließen
         FileClose(1)
 
         Me.Cursor = Cursors.Arrow
 
         'Prüfen, ob diese erfolgreich heruntergeladen wurde
-        If wfg = "#SELRINO#Check-Connection_success" Then
+        If antwortZeile = "#SELRINO#Check-Connection_success" Then
             If Form2.lang.Text = "1" Then
                 Label8.Text = "The Internet was successfully accessed."
             Else
