@@ -120,11 +120,11 @@ Partial Public Class Form1
         Dim mydrive As System.IO.DriveInfo ' Füllt die Laufwerke Array
         Dim drives() As System.IO.DriveInfo
         Dim Freespace As String
-        Dim FreeSpawn As Long
+        Dim freeBytes As Long
 
 
         Dim FLastWrite As String
-        Dim FreeSpawnMB As Double
+        Dim groesseKB As Double
         Dim FoundNum As String
         Dim getFileInfo As System.IO.FileInfo
 
@@ -379,23 +379,23 @@ Partial Public Class Form1
 
         Next
 
-        FreeSpawn = 0
+        freeBytes = 0
         drives = System.IO.DriveInfo.GetDrives()
         For Each mydrive In drives
             ' The drive is matched by its first two characters, e.g. "C:". If none matches, free
             ' space stays 0.
-            If LCase(Strings.Left(mydrive.ToString, 2)) = LCase(Strings.Left(searchtxt, 2)) Then FreeSpawn = mydrive.TotalFreeSpace
+            If LCase(Strings.Left(mydrive.ToString, 2)) = LCase(Strings.Left(searchtxt, 2)) Then freeBytes = mydrive.TotalFreeSpace
         Next
 
-        ' Despite its name, FreeSpawnMB holds kilobytes here. For example, 5,368,709,120 free
+        ' For example, 5,368,709,120 free
         ' bytes end as "5.0 GB".
-        FreeSpawnMB = Fix(FreeSpawn / 1024)
-        Freespace = FreeSpawnMB.ToString & " KB"
-        If FreeSpawn > 1024 * 1024 Then Freespace = Format(FreeSpawn / (1024 * 1024), "#.0").ToString & " MB"
-        If FreeSpawn > 1024 * 1024 * 1024 Then Freespace = Format(FreeSpawn / (1024 * 1024 * 1024), "#.0").ToString & " GB"
+        groesseKB = Fix(freeBytes / 1024)
+        Freespace = groesseKB.ToString & " KB"
+        If freeBytes > 1024 * 1024 Then Freespace = Format(freeBytes / (1024 * 1024), "#.0").ToString & " MB"
+        If freeBytes > 1024 * 1024 * 1024 Then Freespace = Format(freeBytes / (1024 * 1024 * 1024), "#.0").ToString & " GB"
 
-        FreeSpawnMB = Fix(zaehler0 / 1024)
-        FoundNum = FreeSpawnMB.ToString & " KB"
+        groesseKB = Fix(zaehler0 / 1024)
+        FoundNum = groesseKB.ToString & " KB"
         ' The total file size is scaled the same way, e.g. 1,572,864 bytes give "1.5 MB". The
         ' separator in "#.0" follows the current culture.
         If zaehler0 >= 1024 * 1024 Then FoundNum = Format(zaehler0 / (1024 * 1024), "#.0").ToString & " MB"
