@@ -213,15 +213,15 @@ Public Class Form3
 
 
                     'Standard-Version starten
-                    Dim procces As Integer = 0
+                    Dim ftpLaeuft As Integer = 0
                     For Each testX As Process In Process.GetProcesses
                         If LCase(testX.ProcessName) = "jalmetec" Then
-                            procces = 1
+                            ftpLaeuft = 1
                             Exit For
                         End If
                     Next
 
-                    If procces = 1 Then
+                    If ftpLaeuft = 1 Then
                         Me.Cursor = Cursors.Arrow
                         If Form1.lang.Text = "1" Then
                             MsgBox("The FTP client is already running. Connect to this server there.", vbInformation + vbOKOnly, "Bookmarks")
@@ -255,15 +255,15 @@ Public Class Form3
                             End If
 
                             'Ist das Programm bereits offen?
-                            Dim procces As Integer = 0
+                            Dim ftpLaeuft As Integer = 0
                             For Each testX As Process In Process.GetProcesses
                                 If LCase(testX.ProcessName) = "ocx64-x86" Then
-                                    procces = 1
+                                    ftpLaeuft = 1
                                     Exit For
                                 End If
                             Next
 
-                            If procces = 1 Then
+                            If ftpLaeuft = 1 Then
                                 Me.Cursor = Cursors.Arrow
                                 If Form1.lang.Text = "1" Then
                                     MsgBox("""Operation Center"" is already running. Open this folder via the ""Bookmarks"" menu there.", vbInformation + vbOKOnly, "Bookmarks")
