@@ -9,7 +9,7 @@ Partial Public Class Form36
     ''' request. If the stored index date equals today's DateString, only this window closes.
     ''' Otherwise the date and the index file are removed and the whole application exits.
     ''' </summary>
-    Private Sub Form34_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Form36_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         On Error Resume Next
         ' Under Mono, Application.Exit raises this event again; the second pass ends here.
         If quitNow = 1 Then Exit Sub
@@ -23,7 +23,7 @@ Partial Public Class Form36
         Application.Exit()
     End Sub
 
-    Private Sub Form34_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form36_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         On Error Resume Next
         Me.Icon = Form1.Icon
         selPath = FileIO.SpecialDirectories.MyDocuments
