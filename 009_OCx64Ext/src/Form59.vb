@@ -35,7 +35,7 @@ Partial Public Class Form59
         quitNow = 1
         Application.Exit()
     End Sub
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Form59_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         On Error Resume Next
         Me.Icon = Form1.Icon
         ' The stamp holds HH:mm and is rewritten every minute by a running calendar. A match with
@@ -95,7 +95,7 @@ Wieder:
             Label3.Visible = True
         End If
         ' Positions the controls once for the initial size before the timers start.
-        Form1_Resize(Me, e)
+        Form59_Resize(Me, e)
         Timer2.Enabled = True
 
         Timer3.Enabled = True
@@ -826,7 +826,7 @@ Wieder:
         If Zeit = Label2.Text Then Exit Sub
         Label2.Text = Zeit
     End Sub
-    Private Sub Form1_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
+    Private Sub Form59_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
         On Error Resume Next
         ' verticalMeasure is docked right across the full height above the status bar, so its
         ' Height is the usable height. statusBar is docked bottom, so its Width is the client
