@@ -132,7 +132,7 @@ Public Class Form5
         End If
     End Sub
 
-    Private Sub Form2_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub Form5_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         On Error Resume Next
         If e.KeyCode = Keys.Escape Then
             Timer2.Enabled = True
