@@ -43,7 +43,7 @@ Public Class Form53
 
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
         On Error Resume Next
-        Dim maeh As String
+        Dim einheitAnfang As String
         Dim zahl, ergbyte As Long
         Dim isFormat, pointer As Integer
         ' Saved on every recalculation, which also runs when the unit changes.
@@ -63,7 +63,7 @@ Public Class Form53
             If Strings.Right(Strings.Left(TextBox1.Text, pointer), 1) = "-" Then isFormat = 2
         Next
         ' First letter of the unit words: "B" gives "Bits", "b" gives "bits".
-        maeh = "B"
+        einheitAnfang = "B"
 
         If Form2.lang.Text = "1" Then
             If isFormat = 1 Then
@@ -76,7 +76,7 @@ Public Class Form53
                 Exit Sub
             End If
 
-            maeh = "b"
+            einheitAnfang = "b"
         Else
             If isFormat = 1 Then
 
@@ -148,34 +148,34 @@ Public Class Form53
             ' Singular "bit" only for exactly 1.
             If Format(zahl, "##,##") = 1 Then
                 If zahl = 0 Then
-                    TextBox2.Text = TextBox2.Text & "0 " & maeh & "it" & vbCrLf
+                    TextBox2.Text = TextBox2.Text & "0 " & einheitAnfang & "it" & vbCrLf
                 Else
-                    TextBox2.Text = TextBox2.Text & Format(zahl, "##,##") & " " & maeh & "it" & vbCrLf
+                    TextBox2.Text = TextBox2.Text & Format(zahl, "##,##") & " " & einheitAnfang & "it" & vbCrLf
                 End If
             Else
-                TextBox2.Text = TextBox2.Text & Format(zahl, "##,##") & " " & maeh & "its" & vbCrLf
+                TextBox2.Text = TextBox2.Text & Format(zahl, "##,##") & " " & einheitAnfang & "its" & vbCrLf
             End If
         Else
             ' "##,##" formats zero as empty text, so the zero case is written out.
             If zahl = 0 Then
-                TextBox2.Text = TextBox2.Text & "0 " & maeh & "its" & vbCrLf
+                TextBox2.Text = TextBox2.Text & "0 " & einheitAnfang & "its" & vbCrLf
             Else
-                TextBox2.Text = TextBox2.Text & Format(ergbyte * 8, "##,##") & " " & maeh & "its" & vbCrLf
+                TextBox2.Text = TextBox2.Text & Format(ergbyte * 8, "##,##") & " " & einheitAnfang & "its" & vbCrLf
             End If
         End If
 
 
         If Format(ergbyte, "##,##") = "1" Then
             If zahl = 0 Then
-                TextBox2.Text = TextBox2.Text & "0 " & maeh & "yte" & vbCrLf
+                TextBox2.Text = TextBox2.Text & "0 " & einheitAnfang & "yte" & vbCrLf
             Else
-                TextBox2.Text = TextBox2.Text & Format(ergbyte, "##,##") & " " & maeh & "yte" & vbCrLf
+                TextBox2.Text = TextBox2.Text & Format(ergbyte, "##,##") & " " & einheitAnfang & "yte" & vbCrLf
             End If
         Else
             If zahl = 0 Then
-                TextBox2.Text = TextBox2.Text & "0 " & maeh & "ytes" & vbCrLf
+                TextBox2.Text = TextBox2.Text & "0 " & einheitAnfang & "ytes" & vbCrLf
             Else
-                TextBox2.Text = TextBox2.Text & Format(ergbyte, "##,##") & " " & maeh & "ytes" & vbCrLf
+                TextBox2.Text = TextBox2.Text & Format(ergbyte, "##,##") & " " & einheitAnfang & "ytes" & vbCrLf
             End If
         End If
 
@@ -216,32 +216,32 @@ Public Class Form53
         If LCase(ComboBox1.Text) = "bit" Then
             If Format(zahl, "##,##") = 1 Then
                 If zahl = 0 Then
-                    TextBox2.Text = TextBox2.Text & "0 " & maeh & "it" & vbCrLf
+                    TextBox2.Text = TextBox2.Text & "0 " & einheitAnfang & "it" & vbCrLf
                 Else
-                    TextBox2.Text = TextBox2.Text & Format(zahl, "##,##") & " " & maeh & "it" & vbCrLf
+                    TextBox2.Text = TextBox2.Text & Format(zahl, "##,##") & " " & einheitAnfang & "it" & vbCrLf
                 End If
             Else
-                TextBox2.Text = TextBox2.Text & Format(zahl, "##,##") & " " & maeh & "its" & vbCrLf
+                TextBox2.Text = TextBox2.Text & Format(zahl, "##,##") & " " & einheitAnfang & "its" & vbCrLf
             End If
         Else
             If zahl = 0 Then
-                TextBox2.Text = TextBox2.Text & "0 " & maeh & "its" & vbCrLf
+                TextBox2.Text = TextBox2.Text & "0 " & einheitAnfang & "its" & vbCrLf
             Else
-                TextBox2.Text = TextBox2.Text & Format(ergbyte * 8, "##,##") & " " & maeh & "its" & vbCrLf
+                TextBox2.Text = TextBox2.Text & Format(ergbyte * 8, "##,##") & " " & einheitAnfang & "its" & vbCrLf
             End If
         End If
 
         If Format(ergbyte, "##,##") = "1" Then
             If zahl = 0 Then
-                TextBox2.Text = TextBox2.Text & "0 " & maeh & "yte" & vbCrLf
+                TextBox2.Text = TextBox2.Text & "0 " & einheitAnfang & "yte" & vbCrLf
             Else
-                TextBox2.Text = TextBox2.Text & Format(ergbyte, "##,##") & " " & maeh & "yte" & vbCrLf
+                TextBox2.Text = TextBox2.Text & Format(ergbyte, "##,##") & " " & einheitAnfang & "yte" & vbCrLf
             End If
         Else
             If zahl = 0 Then
-                TextBox2.Text = TextBox2.Text & "0 " & maeh & "ytes" & vbCrLf
+                TextBox2.Text = TextBox2.Text & "0 " & einheitAnfang & "ytes" & vbCrLf
             Else
-                TextBox2.Text = TextBox2.Text & Format(ergbyte, "##,##") & " " & maeh & "ytes" & vbCrLf
+                TextBox2.Text = TextBox2.Text & Format(ergbyte, "##,##") & " " & einheitAnfang & "ytes" & vbCrLf
             End If
         End If
 
