@@ -220,7 +220,7 @@ Partial Public Class Form36
         ListView1.Visible = True
 
         Dim zgpfad As String
-        Dim weißnicht As Double
+        Dim letzterTick As Double
         Dim zgpfad1 As String
         Dim digging As Object
         Dim chk As Integer = 0
@@ -269,7 +269,7 @@ Partial Public Class Form36
 
         ' Milliseconds since a fixed reference point. Only the difference matters, and it lets the
         ' loop yield to the UI at most once per 1000 ms.
-        weißnicht = (DateTime.UtcNow - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds
+        letzterTick = (DateTime.UtcNow - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds
         ' Cleared just before the scan. TextChanged and the option checkboxes set it to 1 during
         ' DoEvents, which ends this loop while their restarted Timer4 runs a fresh search.
         abbruchIndex = 0
@@ -282,9 +282,9 @@ Partial Public Class Form36
             chk = chk + 1
             ProgressBar1.Value = chk
 
-            If weißnicht + 1000 <= (DateTime.UtcNow - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds Then
+            If letzterTick + 1000 <= (DateTime.UtcNow - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds Then
                 My.Application.DoEvents()
-                weißnicht = (DateTime.UtcNow - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds
+                letzterTick = (DateTime.UtcNow - New DateTime(2016, 1, 1, 0, 0, 0)).TotalMilliseconds
             End If
 
             If abbruchIndex = 1 Then Exit Do
