@@ -25,13 +25,13 @@ Public Class PrintHandler
     ''' print rectangle, page rectangle, character range) must not change.
     ''' </summary>
     <StructLayout(LayoutKind.Sequential)>
-    Private Structure Collection
-        ' These are pointers to hDC And hDCRaenderziel, which are the Device-
+    Private Structure FORMATRANGE
+        ' These are pointers to hdc and hdcTarget, which are the Device-
         ' Contexts,  the Graphics is being rendered To. They are taken from the
         ' Graphics-Object provided in the PaintEventsArgs. I use a structure to
         ' Get the pointers, because I had problems retrieving them just via Api.
-        Public hDCa As IntPtr
-        Public hDCb As IntPtr
+        Public hdc As IntPtr
+        Public hdcTarget As IntPtr
 
 
         ' The Coordinates are given In twentieth of a Point. 1440 equals an 
@@ -78,7 +78,7 @@ Public Class PrintHandler
     Private Sub DocumentToPrint_PrintPage(sender As Object, e As PrintPageEventArgs) Handles DocumentToPrint.PrintPage
         On Error Resume Next
         Dim bisZeichen As Integer = SeiteZeichnen(e)
-        Dim myRange As New Collection
+        Dim myRange As New FORMATRANGE
         With myRange
             ' Fill in the physical limits
             .StartPos = LastPos
