@@ -228,8 +228,8 @@ Partial Public Class Form1
         Dim i As Integer
         ' Any key press marks pane 2 as the active pane.
         Form2.Fenster.Text = "2"
-        ' 8 is Backspace: go up one folder.
-        If e.KeyCode = 8 Then
+        ' Backspace: go up one folder.
+        If e.KeyCode = Keys.Back Then
             ' A length of 3 is a drive root such as "C:\", which has no parent.
             If Len(Form2.Location_b.Text) = 3 Then Exit Sub
             If HeaderTitle2.Text = "OneDrive\" Then Exit Sub
@@ -243,15 +243,15 @@ Partial Public Class Form1
             Exit Sub
         End If
 
-        ' Enter (13) opens the item only while no Shift or Ctrl is recorded.
+        ' Enter opens the item only while no Shift or Ctrl is recorded.
         If Taste = 0 Then
-            If e.KeyCode = 13 Then
+            If e.KeyCode = Keys.Enter Then
                 ListView2_DoubleClick(Me, e)
             End If
         End If
 
-        ' 18 is Alt, which shows the menu strip unless the form is in full-screen mode.
-        If e.KeyCode = 18 Then
+        ' Alt shows the menu strip unless the form is in full-screen mode.
+        If e.KeyCode = Keys.Menu Then
             If GetSetting("Operation Center x64 Platform", "Settings", "Show_Menu_always", 0) = 1 And MenuStrip1.Visible = True Then Exit Sub 'May already be displayed
             If GanzerBildschirmToolStripMenuItem.Checked = False Then
                 If MenuStrip1.Visible = True Then Exit Sub
@@ -271,8 +271,7 @@ Partial Public Class Form1
             End If
 
         End If
-        ' Keys 37 to 40 are the arrow keys.
-        If e.KeyCode = 37 Or e.KeyCode = 38 Or e.KeyCode = 39 Or e.KeyCode = 40 Then scrollViaKeys = 1
+        If e.KeyCode = Keys.Left Or e.KeyCode = Keys.Up Or e.KeyCode = Keys.Right Or e.KeyCode = Keys.Down Then scrollViaKeys = 1
         ' While the program is quitting no shortcut is handled.
         If insideQuitting = 1 Then Exit Sub
         hotkey(e.KeyCode)
