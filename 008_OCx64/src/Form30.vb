@@ -270,7 +270,7 @@ Public Class Form30
 
     Private Sub Form30_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
         On Error Resume Next
-        If e.KeyCode = 27 Then
+        If e.KeyCode = Keys.Escape Then
             quitOnStartup = 1
         End If
 
