@@ -251,14 +251,13 @@ Public Class Form51
 
     Private Sub ListView1_KeyDown(sender As Object, e As KeyEventArgs) Handles ListView1.KeyDown
         On Error Resume Next
-        ' 13 is Enter and 27 is Escape.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             If ListView1.SelectedItems.Item(0).SubItems(1).Text & ListView1.SelectedItems.Item(0).Text = "" Then Exit Sub
             Me.Cursor = Cursors.WaitCursor
             Shell("explorer " & Chr(34) & ListView1.SelectedItems.Item(0).SubItems(1).Text & ListView1.SelectedItems.Item(0).Text & Chr(34), AppWinStyle.NormalFocus)
             Me.Cursor = Cursors.Arrow
         End If
-        If e.KeyCode = 27 Then Me.Close()
+        If e.KeyCode = Keys.Escape Then Me.Close()
     End Sub
 
     Private Sub ListView1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListView1.SelectedIndexChanged
