@@ -209,13 +209,12 @@ Partial Public Class Form2
         On Error Resume Next
         Dim awnser As Object
         If (Form3.lang.Text = "1") Then
-            awnser = MsgBox("Do you want to visit """ & e.LinkText & """ now?", MsgBoxStyle.YesNo + 32, "Open Link")
+            awnser = MsgBox("Do you want to visit """ & e.LinkText & """ now?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Open Link")
         Else
-            awnser = MsgBox("Möchten Sie """ & e.LinkText & """ jetzt besuchen?", MsgBoxStyle.YesNo + 32, "Link öffnen")
+            awnser = MsgBox("Möchten Sie """ & e.LinkText & """ jetzt besuchen?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Link öffnen")
         End If
 
-        ' 6 is the Yes answer.
-        If (awnser = 6) Then
+        If (awnser = MsgBoxResult.Yes) Then
 
 
             Cursor = Cursors.WaitCursor
@@ -380,7 +379,7 @@ Partial Public Class Form2
             Else
                 awnser = MsgBox("Das Dokumentenende ist erreicht. Möchten Sie am Anfang des Dokuments fortfahren?", vbQuestion + vbYesNo, "Suchen")
             End If
-            If (awnser = 6) Then
+            If (awnser = MsgBoxResult.Yes) Then
 
                 DataGridView1.CurrentCell = DataGridView1.Item(0, 0)
                 c = -1
@@ -434,7 +433,7 @@ Partial Public Class Form2
                 awnser = MsgBox("Das Dokumentenende ist erreicht. Möchten Sie am Anfang des Dokuments fortfahren?", vbQuestion + vbYesNo, "Suchen")
             End If
 
-            If (awnser = 6) Then
+            If (awnser = MsgBoxResult.Yes) Then
                 RichTextBox1.SelectionStart = 0
                 RichTextBox1.SelectionLength = 0
                 If (CheckBox2.Checked = True) Then
