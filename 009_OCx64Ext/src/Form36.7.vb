@@ -34,11 +34,10 @@ Partial Public Class Form36
         If z > 0 Then
             If Form1.lang.Text = "1" Then
                 Dim sg = MsgBox("A bookmark using this name already exists. Do you want to replace the existing bookmark?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Add Bookmark")
-                ' 7 is MsgBoxResult.No.
-                If sg = 7 Then Exit Sub
+                If sg = MsgBoxResult.No Then Exit Sub
             Else
                 Dim sg = MsgBox("Es existiert bereits ein Lesezeichen mit diesem Namen. Soll das vorhandene durch das neue ersetzt werden?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Lesezeichen hinzufügen")
-                If sg = 7 Then Exit Sub
+                If sg = MsgBoxResult.No Then Exit Sub
             End If
         Else
             Dim special As Integer = 0
