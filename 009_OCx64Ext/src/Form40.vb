@@ -191,10 +191,10 @@ Public Class Form40
             If Len(locationis) > 0 Then
                 If Form1.lang.Text = "1" Then
                     Dim antw = MsgBox("The specified URL """ & TextBox1.Text & """ is redirected to """ & locationis & """." & vbNewLine & vbNewLine & "Do you want to continue?", 4 + 32, Me.Text)
-                    If antw = 7 Then Exit Sub
+                    If antw = MsgBoxResult.No Then Exit Sub
                 Else
                     Dim antw = MsgBox("Die eingegebene URL """ & TextBox1.Text & """ wird weitergeleitet auf """ & locationis & """." & vbNewLine & vbNewLine & "Möchten Sie fortfahren?", 4 + 32, Me.Text)
-                    If antw = 7 Then Exit Sub
+                    If antw = MsgBoxResult.No Then Exit Sub
                 End If
                 TextBox1.Text = locationis
                 ankerls = 0
@@ -1155,10 +1155,10 @@ Public Class Form40
         If anz = 1 Then
             If Form1.lang.Text = "1" Then
                 Dim antw = MsgBox("The selected folder already contains files. Existing files with the same name will be overwritten. Do you want to continue?", 4 + 32, Me.Text)
-                If antw = 7 Then Exit Sub
+                If antw = MsgBoxResult.No Then Exit Sub
             Else
                 Dim antw = MsgBox("Der ausgewählte Ziel-Ordner enthält bereits Dateien. Etwaige vorhandene Dateien mit gleichem Namen werden überschrieben. Möchten Sie fortfahren?", 4 + 32, Me.Text)
-                If antw = 7 Then Exit Sub
+                If antw = MsgBoxResult.No Then Exit Sub
             End If
         End If
         Cursor = Cursors.AppStarting
