@@ -44,12 +44,12 @@ Public Class Form42
                 For i = 0 To Form1.ListView2.SelectedItems.Count - 1
                     ' Both columns start with the current name. With LabelEdit on, only the first
                     ' column can be edited.
-                    Form29.ListView1.Items.Add(New ListViewItem(New String() {CType(Form1.ListView2.SelectedItems.Item(i).Text, String), CType(Form1.ListView2.SelectedItems.Item(i).Text, String)}))
+                    Form29.ListView1.Items.Add(New ListViewItem(New String() {Form1.ListView2.SelectedItems.Item(i).Text, Form1.ListView2.SelectedItems.Item(i).Text}))
                 Next
             Else
                 Dim i As Integer = 0
                 For i = 0 To Form1.ListView1.SelectedItems.Count - 1
-                    Form29.ListView1.Items.Add(New ListViewItem(New String() {CType(Form1.ListView1.SelectedItems.Item(i).Text, String), CType(Form1.ListView1.SelectedItems.Item(i).Text, String)}))
+                    Form29.ListView1.Items.Add(New ListViewItem(New String() {Form1.ListView1.SelectedItems.Item(i).Text, Form1.ListView1.SelectedItems.Item(i).Text}))
                 Next
             End If
             Form29.Text = ("Individuell umbenennen")
@@ -357,12 +357,12 @@ Public Class Form42
         If Form2.Fenster.Text = "2" Then
             Dim i As Integer = 0
             For i = 0 To Form1.ListView2.SelectedItems.Count - 1
-                Form29.ListView1.Items.Add(New ListViewItem(New String() {CType(Form1.ListView2.SelectedItems.Item(i).Text, String), CType(Form1.ListView2.SelectedItems.Item(i).Text, String)}))
+                Form29.ListView1.Items.Add(New ListViewItem(New String() {Form1.ListView2.SelectedItems.Item(i).Text, Form1.ListView2.SelectedItems.Item(i).Text}))
             Next
         Else
             Dim i As Integer = 0
             For i = 0 To Form1.ListView1.SelectedItems.Count - 1
-                Form29.ListView1.Items.Add(New ListViewItem(New String() {CType(Form1.ListView1.SelectedItems.Item(i).Text, String), CType(Form1.ListView1.SelectedItems.Item(i).Text, String)}))
+                Form29.ListView1.Items.Add(New ListViewItem(New String() {Form1.ListView1.SelectedItems.Item(i).Text, Form1.ListView1.SelectedItems.Item(i).Text}))
             Next
         End If
         ' Called only in this path, not before the individual rename dialog.
