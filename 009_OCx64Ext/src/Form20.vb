@@ -228,7 +228,7 @@ Public Class Form20
 
 ausgang:
         Dim altesBG As Image = BackgroundImage
-        BackgroundImage = CType(finalBG, Bitmap)
+        BackgroundImage = finalBG
         If altesBG IsNot Nothing Then altesBG.Dispose()
         Refresh()
     End Sub
