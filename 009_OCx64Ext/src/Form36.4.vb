@@ -207,7 +207,7 @@ ende:
             End If
             ' Any other orientation value, including 0, shows a clone of the picture as loaded.
             If drawr = 1 Then
-                Form2.PictureBox1.Image = CType(Form1.tempField.Image, Drawing.Image).Clone
+                Form2.PictureBox1.Image = Form1.tempField.Image.Clone
             End If
             Form2.initForm()
             ' "1" selects English, and only then are the viewer's menu items renamed.
