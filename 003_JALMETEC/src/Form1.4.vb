@@ -200,16 +200,16 @@ Partial Public Class Form1
             Dim stripHeight As Integer = ToolStrip8.Height
 
             Dim originalRatio As Object = ToolStripButton10.Image.Width / ToolStripButton10.Image.Height
-            ToolStripButton10.Image = New Bitmap(ToolStripButton10.Image, Fix(stripHeight * CDbl(0.53) * originalRatio), Fix(stripHeight * CDbl(0.53)))
+            ToolStripButton10.Image = New Bitmap(ToolStripButton10.Image, Fix(stripHeight * 0.53 * originalRatio), Fix(stripHeight * 0.53))
 
             originalRatio = ToolStripButton11.Image.Width / ToolStripButton11.Image.Height
-            ToolStripButton11.Image = New Bitmap(ToolStripButton11.Image, Fix(stripHeight * CDbl(0.53) * originalRatio), Fix(stripHeight * CDbl(0.53)))
+            ToolStripButton11.Image = New Bitmap(ToolStripButton11.Image, Fix(stripHeight * 0.53 * originalRatio), Fix(stripHeight * 0.53))
 
             originalRatio = ToolStripButton18.Image.Width / ToolStripButton18.Image.Height
-            ToolStripButton18.Image = New Bitmap(ToolStripButton18.Image, Fix(stripHeight * CDbl(0.53) * originalRatio), Fix(stripHeight * CDbl(0.53)))
+            ToolStripButton18.Image = New Bitmap(ToolStripButton18.Image, Fix(stripHeight * 0.53 * originalRatio), Fix(stripHeight * 0.53))
 
             originalRatio = ToolStripButton19.Image.Width / ToolStripButton19.Image.Height
-            ToolStripButton19.Image = New Bitmap(ToolStripButton19.Image, Fix(stripHeight * CDbl(0.53) * originalRatio), Fix(stripHeight * CDbl(0.53)))
+            ToolStripButton19.Image = New Bitmap(ToolStripButton19.Image, Fix(stripHeight * 0.53 * originalRatio), Fix(stripHeight * 0.53))
 
             ' This copies button 11's already resampled size, so it must stay after that resize.
             ToolStripDropDownButton1.Image = New Bitmap(ToolStripDropDownButton1.Image, ToolStripButton11.Image.Width, ToolStripButton11.Image.Height)
