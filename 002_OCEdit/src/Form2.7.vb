@@ -29,7 +29,7 @@ Partial Public Class Form2
             ' The source path is passed to the converter through this setting, and emptying it is
             ' the completion signal awaited below.
             SaveSetting("Operation Center x64 Platform", "Temporary", "xmldoc_preview", dn)
-            SaveSetting("Operation Center x64 Platform", "Temporary", "xmldoc_preview_mode", CInt(0))
+            SaveSetting("Operation Center x64 Platform", "Temporary", "xmldoc_preview_mode", 0)
             ' Above 105 the width limit is divided by dpiMeasure/100, e.g. 600 with a dpiMeasure
             ' width of 150 gives 600 / 1.5 = 400.
             If Form3.dpiMeasure.Width > 105 Then
@@ -102,7 +102,7 @@ Partial Public Class Form2
             convertToText()
             ' Only the UTF-8 branch skips the encoding check; the other branch loads plain text
             ' and then runs it.
-            If GetSetting("Operation Center x64 Platform", "Temporary", "is_UTF8", CInt(0)) = 1 Then
+            If GetSetting("Operation Center x64 Platform", "Temporary", "is_UTF8", 0) = 1 Then
                 isUTF8 = 1
                 Err.Clear()
                 RichTextBox1.Text = My.Computer.FileSystem.ReadAllText(dn, Encoding.UTF8)
