@@ -296,7 +296,7 @@ Partial Public Class Form1
     Private Sub Timer8_Tick(sender As Object, e As EventArgs) Handles Timer8.Tick
         On Error Resume Next
         'kommunikation zw_ oc's?
-        If GetSetting("Operation Center x64 Platform", "Temporary", "Quit_all", CStr(0)) = 1 Then
+        If GetSetting("Operation Center x64 Platform", "Temporary", "Quit_all", "0") = 1 Then
             Application.Exit()
             Exit Sub
         End If
@@ -325,7 +325,7 @@ Partial Public Class Form1
         End If
         ' OC_on_Top is deleted before the window is brought forward, so the request is acted on
         ' only once.
-        If GetSetting("Operation Center x64 Platform", "Temporary", "OC_on_Top", CStr(0)) = 1 Then
+        If GetSetting("Operation Center x64 Platform", "Temporary", "OC_on_Top", "0") = 1 Then
             DeleteSetting("Operation Center x64 Platform", "Temporary", "OC_on_Top")
             If Me.WindowState = FormWindowState.Minimized Then Me.WindowState = FormWindowState.Normal
             Me.Activate()

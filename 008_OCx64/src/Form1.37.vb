@@ -183,7 +183,7 @@ Partial Public Class Form1
         Else
             ' Without the override, the saved Use_PowerShell setting decides; it defaults to 0,
             ' which gives cmd.
-            If GetSetting("Operation Center x64 Platform", "Settings", "Use_PowerShell", CStr(0)) = 1 Then
+            If GetSetting("Operation Center x64 Platform", "Settings", "Use_PowerShell", "0") = 1 Then
                 PrintLine(1, "@powershell")
             Else
 
@@ -222,7 +222,7 @@ Partial Public Class Form1
         Form43.Top = ToolStrip1.Height * 2
         ' Font_Size defaults to 8. A stored value outside the TrackBar range raises an error that
         ' is skipped, so the previous value stays.
-        Form43.TrackBar1.Value = GetSetting("Operation Center x64 Platform", "Settings", "Font_Size", CStr(8))
+        Form43.TrackBar1.Value = GetSetting("Operation Center x64 Platform", "Settings", "Font_Size", "8")
         ' This runs after the TrackBar value is set, so the status reflects the stored size.
         Form43.UpdateStatus()
         Form43.initForm()

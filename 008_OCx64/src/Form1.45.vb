@@ -73,7 +73,7 @@ Partial Public Class Form1
             ListView2.Sorting = SortOrder.None
             ListView2.Sorting = SortOrder.Descending
             ListView2.Sorting = SortOrder.None
-            SaveSetting("Operation Center x64 Platform", "Settings", "Sort2", CStr(0))
+            SaveSetting("Operation Center x64 Platform", "Settings", "Sort2", "0")
             Call EinlesenLokal()
         Else
             LastColumn = 0
@@ -83,7 +83,7 @@ Partial Public Class Form1
             ListView1.Sorting = SortOrder.None
             ListView1.Sorting = SortOrder.Descending
             ListView1.Sorting = SortOrder.None
-            SaveSetting("Operation Center x64 Platform", "Settings", "Sort", CStr(0))
+            SaveSetting("Operation Center x64 Platform", "Settings", "Sort", "0")
             Call EinlesenLokal()
         End If
     End Sub
@@ -101,11 +101,11 @@ Partial Public Class Form1
         If Form2.Fenster.Text = "2" Then
             LastColumn2 = 1
             ListView2.ListViewItemSorter = New ListViewItemComparer(5)
-            SaveSetting("Operation Center x64 Platform", "Settings", "Sort2", CStr(1))
+            SaveSetting("Operation Center x64 Platform", "Settings", "Sort2", "1")
         Else
             LastColumn = 1
             ListView1.ListViewItemSorter = New ListViewItemComparer(5)
-            SaveSetting("Operation Center x64 Platform", "Settings", "Sort", CStr(1))
+            SaveSetting("Operation Center x64 Platform", "Settings", "Sort", "1")
         End If
     End Sub
 
@@ -117,11 +117,11 @@ Partial Public Class Form1
         If Form2.Fenster.Text = "2" Then
             LastColumn2 = 2
             ListView2.ListViewItemSorter = New ListViewItemComparer(2)
-            SaveSetting("Operation Center x64 Platform", "Settings", "Sort2", CStr(2))
+            SaveSetting("Operation Center x64 Platform", "Settings", "Sort2", "2")
         Else
             LastColumn = 2
             ListView1.ListViewItemSorter = New ListViewItemComparer(2)
-            SaveSetting("Operation Center x64 Platform", "Settings", "Sort", CStr(2))
+            SaveSetting("Operation Center x64 Platform", "Settings", "Sort", "2")
         End If
     End Sub
 
@@ -133,11 +133,11 @@ Partial Public Class Form1
         If Form2.Fenster.Text = "2" Then
             LastColumn2 = 3
             ListView2.ListViewItemSorter = New ListViewItemComparer(6)
-            SaveSetting("Operation Center x64 Platform", "Settings", "Sort2", CStr(3))
+            SaveSetting("Operation Center x64 Platform", "Settings", "Sort2", "3")
         Else
             LastColumn = 3
             ListView1.ListViewItemSorter = New ListViewItemComparer(6)
-            SaveSetting("Operation Center x64 Platform", "Settings", "Sort", CStr(3))
+            SaveSetting("Operation Center x64 Platform", "Settings", "Sort", "3")
         End If
     End Sub
 
@@ -367,12 +367,12 @@ Partial Public Class Form1
         Timer26.Enabled = False
         ' The reminder flag is reset before any check, so it is cleared even when no prompt
         ' follows.
-        SaveSetting("Operation Center x64 Platform", "Settings", "Feedback_Reminder", CStr(0))
+        SaveSetting("Operation Center x64 Platform", "Settings", "Feedback_Reminder", "0")
 
         ' Longer_Timeout 9 or Do_not_ask_for_Feedback 1 suppress the prompt completely. The stored
         ' strings are compared as numbers by VB conversion.
-        If GetSetting("Operation Center x64 Platform", "Settings", "Longer_Timeout", CStr(0)) = 9 Then Exit Sub
-        If GetSetting("Operation Center x64 Platform", "Settings", "Do_not_ask_for_Feedback", CStr(0)) = 1 Then Exit Sub
+        If GetSetting("Operation Center x64 Platform", "Settings", "Longer_Timeout", "0") = 9 Then Exit Sub
+        If GetSetting("Operation Center x64 Platform", "Settings", "Do_not_ask_for_Feedback", "0") = 1 Then Exit Sub
         ' If the is_ws file sits beside the program, a Store review prompt is shown instead of the
         ' helper's feedback window. Only OK opens the Store page.
         If IO.File.Exists(My.Application.Info.DirectoryPath & "\is_ws") Then

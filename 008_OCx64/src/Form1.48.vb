@@ -255,8 +255,8 @@ Partial Public Class Form1
         Cursor = Cursors.WaitCursor
         ' Hiding the year also turns the battery status setting off. Both are stored with
         ' SaveSetting under the same application and section name.
-        SaveSetting("Operation Center x64 Platform", "Settings", "Show_Year", CStr(0))
-        SaveSetting("Operation Center x64 Platform", "Settings", "Show_Batt_Status", CStr(0))
+        SaveSetting("Operation Center x64 Platform", "Settings", "Show_Year", "0")
+        SaveSetting("Operation Center x64 Platform", "Settings", "Show_Batt_Status", "0")
         Jahreszahl.Visible = False
         Cursor = Cursors.Arrow
     End Sub

@@ -22,7 +22,7 @@ Public Class Form19
 
         ' A stored size of 9 or more gives 9, anything lower gives 8; a missing setting reads as
         ' 8.
-        If CDbl(GetSetting("Operation Center x64 Platform", "Settings", "Font_Size", CStr(8))) >= 9 Then
+        If CDbl(GetSetting("Operation Center x64 Platform", "Settings", "Font_Size", "8")) >= 9 Then
             TextBox1.Font = New Font(TextBox1.Font.Name, 9)
         Else
             TextBox1.Font = New Font(TextBox1.Font.Name, 8)

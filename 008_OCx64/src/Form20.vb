@@ -74,7 +74,7 @@ Public Class Form20
 
         ' The setting comes back as a string and is converted for the numeric comparison. 9 and
         ' above gives 9 pt, anything lower gives 8 pt.
-        If GetSetting("Operation Center x64 Platform", "Settings", "Font_Size", CStr(8)) >= 9 Then
+        If GetSetting("Operation Center x64 Platform", "Settings", "Font_Size", "8") >= 9 Then
             TextBox2.Font = New Font(TextBox2.Font.Name, 9)
             ListBox1.Font = New Font(ListBox1.Font.Name, 9)
         Else
@@ -215,7 +215,7 @@ Public Class Form20
         If totalSize > freeSpace Then
             ' When Prevent_Space_Block is 1, the shortage only produces a warning and the copy
             ' continues. Otherwise the copy stops here.
-            If CDbl(GetSetting("Operation Center x64 Platform", "Settings", "Prevent_Space_Block", CStr(0))) = 1 Then
+            If CDbl(GetSetting("Operation Center x64 Platform", "Settings", "Prevent_Space_Block", "0")) = 1 Then
                 If Form2.lang.Text = "1" Then
                     MsgBox("The destination drive does not have enough space", vbExclamation, Me.Text)
                 Else

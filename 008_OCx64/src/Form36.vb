@@ -215,8 +215,8 @@ exstyle:
                     End If
                 End If
 
-                SaveSetting("Operation Center x64 Platform", "Temporary", "Quit_all", CStr(1))
-                SaveSetting("Operation Center x64 Platform", "Temporary", "Start_Uninst", CStr(1))
+                SaveSetting("Operation Center x64 Platform", "Temporary", "Quit_all", "1")
+                SaveSetting("Operation Center x64 Platform", "Temporary", "Start_Uninst", "1")
                 Call Form1.unsetOrder()
                 Call Form1.restartApp()
             Else
