@@ -101,11 +101,11 @@ Partial Public Class Form29
 
         ' GetSetting returns text, so the late-bound comparison converts it to a number; the saved
         ' size defaults to "8" when nothing is stored.
-        If GetSetting("Operation Center x64 Platform", "Settings", "Font_Size", CStr(8)) >= 9 And lastFontArt = 1 Then Exit Sub
-        If GetSetting("Operation Center x64 Platform", "Settings", "Font_Size", CStr(8)) = 8 And lastFontArt = 0 Then Exit Sub
+        If GetSetting("Operation Center x64 Platform", "Settings", "Font_Size", "8") >= 9 And lastFontArt = 1 Then Exit Sub
+        If GetSetting("Operation Center x64 Platform", "Settings", "Font_Size", "8") = 8 And lastFontArt = 0 Then Exit Sub
 
         ' Any size of 9 or more is shown as 9, and anything lower as 8.
-        If GetSetting("Operation Center x64 Platform", "Settings", "Font_Size", CStr(8)) >= 9 Then
+        If GetSetting("Operation Center x64 Platform", "Settings", "Font_Size", "8") >= 9 Then
             LinkLabel1.Font = New Font(LinkLabel1.Font.Name, 9)
 
             LinkLabel4.Font = New Font(LinkLabel4.Font.Name, 9)
