@@ -20,11 +20,11 @@ Public Class Form31
             If GetSetting("Operation Center x64 Platform", "Settings", "Design", "Dunkelgrau") = "Schwarz" Then
                 ' Only the "Schwarz" design picks an accent colour by No_Blue_Borders (0, 1 or 2).
                 ' "Dunkelgrau" uses white or ghost white, and every other design uses black.
-                If GetSetting("Operation Center x64 Platform", "Settings", "No_Blue_Borders", CStr(0)) = CDbl(2) Then TreeView1.ForeColor = Color.FromArgb(16, 201, 47)
-                If GetSetting("Operation Center x64 Platform", "Settings", "No_Blue_Borders", CStr(0)) = CDbl(1) Then TreeView1.ForeColor = Color.FromArgb(234, 148, 49)
-                If GetSetting("Operation Center x64 Platform", "Settings", "No_Blue_Borders", CStr(0)) = CDbl(0) Then TreeView1.ForeColor = Color.FromArgb(73, 134, 255)
+                If GetSetting("Operation Center x64 Platform", "Settings", "No_Blue_Borders", "0") = 2 Then TreeView1.ForeColor = Color.FromArgb(16, 201, 47)
+                If GetSetting("Operation Center x64 Platform", "Settings", "No_Blue_Borders", "0") = 1 Then TreeView1.ForeColor = Color.FromArgb(234, 148, 49)
+                If GetSetting("Operation Center x64 Platform", "Settings", "No_Blue_Borders", "0") = 0 Then TreeView1.ForeColor = Color.FromArgb(73, 134, 255)
             Else
-                If GetSetting("Operation Center x64 Platform", "Settings", "No_Blue_Borders", CStr(0)) = CDbl(1) Then TreeView1.ForeColor = Color.White Else TreeView1.ForeColor = Color.FromArgb(248, 248, 255)
+                If GetSetting("Operation Center x64 Platform", "Settings", "No_Blue_Borders", "0") = 1 Then TreeView1.ForeColor = Color.White Else TreeView1.ForeColor = Color.FromArgb(248, 248, 255)
             End If
         Else
             TreeView1.ForeColor = Color.Black
@@ -69,7 +69,7 @@ Public Class Form31
 
         Dim hidden = 0
         ' Any value other than 1 leaves hidden at 0, and hidden folders are then skipped.
-        If GetSetting("Operation Center x64 Platform", "Settings", "Show_Hidden", CStr(0)) = CDbl(1) Then hidden = 7
+        If GetSetting("Operation Center x64 Platform", "Settings", "Show_Hidden", "0") = 1 Then hidden = 7
 
 
         e.Node.Nodes.Clear()
@@ -161,7 +161,7 @@ Public Class Form31
         TreeView1.Font = New Font(TreeView1.Font.Name, CInt(Form4.fmaxCopy.Text) + 2)
 
         ImmerImVordergrundToolStripMenuItem.Checked = False
-        If GetSetting("Operation Center x64 Platform", "Settings", "Tree_always_on_top", CStr(0)) = CDbl(1) Then Me.TopMost = True : ImmerImVordergrundToolStripMenuItem.Checked = True
+        If GetSetting("Operation Center x64 Platform", "Settings", "Tree_always_on_top", "0") = 1 Then Me.TopMost = True : ImmerImVordergrundToolStripMenuItem.Checked = True
         If Form4.lang.Text = "1" Then ImmerImVordergrundToolStripMenuItem.Text = "&Always on Top"
 
         Timer3.Enabled = True
@@ -225,7 +225,7 @@ Public Class Form31
         If treeCurDir = "" Then Exit Sub
 
         ' Cursor-Reihenfolge warum auch immer aufgrund alter Aera: Einlesen, Aktivierung, Fokus.
-        If GetSetting("Operation Center x64 Platform", "Settings", "Tree_always_on_top", CStr(0)) = CDbl(0) Then Me.TopMost = True
+        If GetSetting("Operation Center x64 Platform", "Settings", "Tree_always_on_top", "0") = 0 Then Me.TopMost = True
 
         Form4.Location.Text = treeCurDir
 
@@ -234,7 +234,7 @@ Public Class Form31
         Me.Activate()
         TreeView1.Focus()
 
-        If GetSetting("Operation Center x64 Platform", "Settings", "Tree_always_on_top", CStr(0)) = CDbl(0) Then Me.TopMost = False
+        If GetSetting("Operation Center x64 Platform", "Settings", "Tree_always_on_top", "0") = 0 Then Me.TopMost = False
 
     End Sub
 
@@ -243,7 +243,7 @@ Public Class Form31
         On Error Resume Next
 
         ' Switching off deletes the key instead of saving 0. The default of 0 then applies.
-        If GetSetting("Operation Center x64 Platform", "Settings", "Tree_always_on_top", CStr(0)) = CDbl(1) Then Me.TopMost = False : ImmerImVordergrundToolStripMenuItem.Checked = False : DeleteSetting("Operation Center x64 Platform", "Settings", "Tree_always_on_top") Else Me.TopMost = True : ImmerImVordergrundToolStripMenuItem.Checked = True : SaveSetting("Operation Center x64 Platform", "Settings", "Tree_always_on_top", CStr(1))
+        If GetSetting("Operation Center x64 Platform", "Settings", "Tree_always_on_top", "0") = 1 Then Me.TopMost = False : ImmerImVordergrundToolStripMenuItem.Checked = False : DeleteSetting("Operation Center x64 Platform", "Settings", "Tree_always_on_top") Else Me.TopMost = True : ImmerImVordergrundToolStripMenuItem.Checked = True : SaveSetting("Operation Center x64 Platform", "Settings", "Tree_always_on_top", "1")
 
     End Sub
 
@@ -299,7 +299,7 @@ Public Class Form31
 
         On Error Resume Next
 
-        If GetSetting("Operation Center x64 Platform", "Settings", "Tree_always_on_top", CStr(0)) = CDbl(0) Then Me.TopMost = True
+        If GetSetting("Operation Center x64 Platform", "Settings", "Tree_always_on_top", "0") = 0 Then Me.TopMost = True
 
         ' Timer2 runs for 250 ms after a node is expanded or collapsed. A double-click also
         ' toggles the node, so within that window the folder is taken from nextDir, which that
@@ -316,7 +316,7 @@ Public Class Form31
         End If
 
         Form3.EinlesenLokal()
-        If GetSetting("Operation Center x64 Platform", "Settings", "Tree_always_on_top", CStr(0)) = CDbl(0) Then Me.TopMost = False
+        If GetSetting("Operation Center x64 Platform", "Settings", "Tree_always_on_top", "0") = 0 Then Me.TopMost = False
 
     End Sub
 
@@ -332,7 +332,7 @@ Public Class Form31
 
         On Error Resume Next
 
-        If GetSetting("Operation Center x64 Platform", "Settings", "Tree_always_on_top", CStr(0)) = CDbl(0) Then Me.TopMost = False
+        If GetSetting("Operation Center x64 Platform", "Settings", "Tree_always_on_top", "0") = 0 Then Me.TopMost = False
         Me.Activate()
 
     End Sub
