@@ -49,7 +49,7 @@ Public Class Form62
             wert1(6) = "Objektivmodell: "
             wert1(7) = "Blitz: "
         End If
-        ' Loaded from the file, as 008 does: libgdiplus gives a JPEG read from a stream no EXIF data,
+        ' Loaded from the file, as the file manager does: libgdiplus gives a JPEG read from a stream no EXIF data,
         ' and it takes "\" in a file name literally.
         Dim bild As Image = Image.FromFile(datei.Replace("\"c, IO.Path.DirectorySeparatorChar))
         Dim encoding As System.Text.Encoding = System.Text.Encoding.Default

@@ -219,7 +219,7 @@ Public Class Form2
             Form5.ListBox1.Items.Clear()
             Form5.ListBox2.Items.Clear()
             ' Waits up to 30000 ms and overwrites any earlier copy of the file. Settings\Data_File_URL
-            ' can point the download at another server, e.g. a local one for tests.
+            ' can point the download at another server.
             My.Computer.Network.DownloadFile(GetSetting("Operation Center x64 Platform", "Settings", "Data_File_URL", "http://www.feedsource.example/data/OC64_data_file"), WorkDir & "OC64_data_file", "", "", False, 30000, True)
             FileOpen(1, WorkDir & "OC64_data_file", OpenMode.Input, OpenAccess.Default)
             Dim varx As String = LineInput(1), data, country, province, city, favs As String

@@ -102,7 +102,7 @@ Partial Public Class Form1
             If nowRunning = 1 Then
                 If fingerprint = "2222000161514" Or fingerprint = "1b5a81dce4301989258ffd63df980098dd4af4afe8227c324fc6f4826f3879953a72e984241f638f976ce54963a6b0cdcb2ffae488f24397efe9d0ce00e4255c" Then
                     SaveSetting("Operation Center x64 Platform", "Boot", "$$$", "6400000008020400000000000103a_00000000ccccc813000000000007800")
-                    Environment.SetEnvironmentVariable("OCx64_PID", Process.GetCurrentProcess.Id) ' 009 waits for this process to end
+                    Environment.SetEnvironmentVariable("OCx64_PID", Process.GetCurrentProcess.Id) ' OCx64-x86-Ext.exe /restart waits for this process to end
                     Shell("""" + My.Application.Info.DirectoryPath + "\OCx64-x86-Ext.exe""" + " /restart", AppWinStyle.NormalFocus)
                     Application.Exit()
                     Exit Sub

@@ -18,7 +18,7 @@ Partial Public Class Form1
         Dim timeoutLimit As Integer = 5000
         If GetSetting("Operation Center x64 Platform", "Settings", "Longer_Timeout", 0) = 1 Then timeoutLimit = 10000
         If GetSetting("Operation Center x64 Platform", "Settings", "Longer_Timeout", 0) = 2 Then timeoutLimit = 20000
-        ' Settings\Data_File_URL can point the download at another server, e.g. a local one for tests;
+        ' Settings\Data_File_URL can point the download at another server;
         ' without it the vendor's address is used.
         My.Computer.Network.DownloadFile(GetSetting("Operation Center x64 Platform", "Settings", "Data_File_URL", "http://downloads.example/data/OC64_data_file"), FileIO.SpecialDirectories.MyDocuments & "\Operation Center x64 Platform\User\~OCx64-x86.data", "", "", False, timeoutLimit, True)
         FileOpen(1, FileIO.SpecialDirectories.MyDocuments & "\Operation Center x64 Platform\User\~OCx64-x86.data", OpenMode.Input)
@@ -86,7 +86,7 @@ Partial Public Class Form1
     Sub restartApp()
         On Error Resume Next
         isRestarting = 1
-        Environment.SetEnvironmentVariable("OCx64_PID", Process.GetCurrentProcess.Id) ' 009 waits for this process to end
+        Environment.SetEnvironmentVariable("OCx64_PID", Process.GetCurrentProcess.Id) ' OCx64-x86-Ext.exe /restart waits for this process to end
         Shell("""" + My.Application.Info.DirectoryPath + "\" + "OCx64-x86-Ext.exe"" /restart", AppWinStyle.NormalFocus)
         Application.Exit()
         End

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The slide show window (/slideshow): shows the pictures that 008 lists in WorkDir
+''' The slide show window (/slideshow): shows the pictures that the file manager lists in WorkDir
 ''' ~slideshow.tmp, one per line, full screen. Form62 shows the controls, Form63 asks before
 ''' the show ends.
 ''' </summary>
