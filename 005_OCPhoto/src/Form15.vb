@@ -98,7 +98,7 @@ Public Class Form15
                 Do While k >= 1
                     If Strings.Right(Strings.Left(zuN, k), 1) = "." Then
                         dateiname = Strings.Left(zuN, k - 1)
-                        If fehler_zuN = 1 AndAlso Strings.Right(dateiname, Len(" (" & Strings.Right(Str(n), Len(Str(n)) - 1) & ")")) = " (" & Strings.Right(Str(n), Len(Str(n)) - 1) & ")" Then
+                        If fehler_zuN = 1 AndAlso dateiname.EndsWith(" (" & Strings.Right(Str(n), Len(Str(n)) - 1) & ")", StringComparison.Ordinal) Then
                             ' Cuts the suffix found above off the end of the stem. For example,
                             ' "Urlaub (2)" loses Len(" (2)") = 4 characters and becomes "Urlaub".
                             dateiname = Strings.Left(dateiname, Len(dateiname) - Len(" (" & Strings.Right(Str(n), Len(Str(n)) - 1) & ")"))
@@ -110,7 +110,7 @@ Public Class Form15
                     End If
                     k = k - 1
                 Loop
-                If fehler_zuN = 1 AndAlso Strings.Right(dateiname, Len(" (" & Strings.Right(Str(n), Len(Str(n)) - 1) & ")")) = " (" & Strings.Right(Str(n), Len(Str(n)) - 1) & ")" Then
+                If fehler_zuN = 1 AndAlso dateiname.EndsWith(" (" & Strings.Right(Str(n), Len(Str(n)) - 1) & ")", StringComparison.Ordinal) Then
                     dateiname = Strings.Left(dateiname, Len(dateiname) - Len(" (" & Strings.Right(Str(n), Len(Str(n)) - 1) & ")"))
                 Else
                     n = 2

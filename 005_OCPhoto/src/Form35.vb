@@ -104,18 +104,9 @@ final:
                         FileClose(1)
                         FileClose(2)
                     End If
-                    ' The hidden attribute is cleared before the overwrite and set again
-                    ' afterwards.
-                    IO.File.SetAttributes(fNam & "Descriptions.oc", vbNormal)
-                    My.Computer.FileSystem.CopyFile(Form4.Thumbnails.Text & "\descrip.tmp", fNam & "Descriptions.oc", True)
-                    Dim la As Integer = 0, ln As Integer = 0
-                    ' Errors are suppressed, so a length mismatch between the temp file and the
-                    ' target is the only sign that the copy failed.
-                    la = FileLen(Form4.Thumbnails.Text & "\descrip.tmp")
-                    ln = FileLen(fNam & "Descriptions.oc")
-                    IO.File.SetAttributes(fNam & "Descriptions.oc", vbHidden)
+                    Dim geschrieben As Boolean = descriptionsZurueckschreiben(fNam)
                     My.Computer.FileSystem.DeleteFile(Form4.Thumbnails.Text & "\descrip.tmp")
-                    If la <> ln Then
+                    If Not geschrieben Then
                         If Form4.lang.Text = "1" Then
                             MsgBox("The description could not be edited because the folder is read-only.", vbCritical, Me.Text)
                         Else
@@ -192,13 +183,7 @@ schumm:
                     Loop
                     FileClose(1)
                     FileClose(2)
-                    IO.File.SetAttributes(fNam & "Descriptions.oc", vbNormal)
-                    My.Computer.FileSystem.CopyFile(Form4.Thumbnails.Text & "\descrip.tmp", fNam & "Descriptions.oc", True)
-                    Dim la As Integer = 0, ln As Integer = 0
-                    la = FileLen(Form4.Thumbnails.Text & "\descrip.tmp")
-                    ln = FileLen(fNam & "Descriptions.oc")
-                    IO.File.SetAttributes(fNam & "Descriptions.oc", vbHidden)
-                    If la <> ln Then
+                    If Not descriptionsZurueckschreiben(fNam) Then
                         If Form4.lang.Text = "1" Then
                             MsgBox("The description could not be removed because the folder is read-only.", vbCritical, Me.Text)
                         Else
@@ -214,6 +199,20 @@ schumm:
         Form3.updateStatus()
         Close()
     End Sub
+
+    ' Copies descrip.tmp over the folder's Descriptions.oc. The hidden attribute is cleared before
+    ' the overwrite and set again afterwards. Errors are suppressed, so a length mismatch between
+    ' the temp file and the target is the only sign that the copy failed.
+    Private Function descriptionsZurueckschreiben(fNam As String) As Boolean
+        On Error Resume Next
+        IO.File.SetAttributes(fNam & "Descriptions.oc", vbNormal)
+        My.Computer.FileSystem.CopyFile(Form4.Thumbnails.Text & "\descrip.tmp", fNam & "Descriptions.oc", True)
+        Dim la As Integer = 0, ln As Integer = 0
+        la = FileLen(Form4.Thumbnails.Text & "\descrip.tmp")
+        ln = FileLen(fNam & "Descriptions.oc")
+        IO.File.SetAttributes(fNam & "Descriptions.oc", vbHidden)
+        Return la = ln
+    End Function
 
     Private Sub TextBox1_GotFocus(sender As Object, e As EventArgs) Handles TextBox1.GotFocus
         On Error Resume Next

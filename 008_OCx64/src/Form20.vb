@@ -196,9 +196,7 @@ Public Class Form20
         dirInfo = My.Computer.FileSystem.GetDriveInfo(Strings.Left(ListBox1.Text, 2))
         dirInfoZiel = My.Computer.FileSystem.GetDriveInfo(Strings.Left(TextBox1.Text, 2))
 
-        Dim bereit As Boolean = False
-        bereit = dirInfo.IsReady And dirInfoZiel.IsReady
-        If Not bereit Then
+        If Not (dirInfo.IsReady And dirInfoZiel.IsReady) Then
             If Form2.lang.Text = "1" Then
                 MsgBox("The selected drive is not ready.", vbCritical, Me.Text)
             Else
