@@ -64,12 +64,7 @@ Public Class Part009MoreTests
         Directory.CreateDirectory(Path.Combine(x.S.Home, "Operation Center x64 Platform", "User"))
         File.WriteAllText(Path.Combine(root, "a", "gleich.txt"), inA)
         File.WriteAllText(Path.Combine(root, "b", "gleich.txt"), inB)
-        x.Start("/multiplefiles" & root & "/")
-        Assert.True(x.Shown("^&Starten$"), x.Names())
-        Threading.Thread.Sleep(1000)
-        x.Click(703, 555)
-        Assert.True(x.Shown("^Mehrfach vorhandene Dateien auffinden$"), x.Names())
-        Threading.Thread.Sleep(2000)
+        Part009WindowTests.SearchSameNames(x, root)
         Return root
     End Function
 

@@ -122,14 +122,19 @@ Public Class Part009WindowTests
         End Using
     End Sub
 
-    ' Searches the folder for files of the same name and opens the first one listed.
-    Private Shared Sub FindAndOpenTheFirst(x As Part009Ext, folder As String)
+    ' Searches the folder for files of the same name.
+    Friend Shared Sub SearchSameNames(x As Part009Ext, folder As String)
         x.Start("/multiplefiles" & folder & "/")
         Assert.True(x.Shown("^&Starten$"), x.Names())
         Threading.Thread.Sleep(1000)
         x.Click(703, 555)
         Assert.True(x.Shown("^Mehrfach vorhandene Dateien auffinden$"), x.Names())
         Threading.Thread.Sleep(2000)
+    End Sub
+
+    ' Searches the folder for files of the same name and opens the first one listed.
+    Private Shared Sub FindAndOpenTheFirst(x As Part009Ext, folder As String)
+        SearchSameNames(x, folder)
         x.Click(60, 287, 2)
     End Sub
 
