@@ -59,6 +59,24 @@ Public Class Part008FormsMoreTests
         End Using
     End Sub
 
+    ' 008.217 Remove description in a folder without descriptions while an older run's descrip.tmp is left in the
+    ' user folder: nothing is written there.
+    <Fact>
+    Public Sub Description_RemovedWhereNoneAreLeavesOldTempAside()
+        Using s As New Scratch(True), e As New Part008FormsTests.Ender(s)
+            Part008FormsTests.Links(s, "a.txt")
+            File.WriteAllText(Path.Combine(s.User, "descrip.tmp"), "x.txt" & vbCrLf & "Alt" & vbCrLf)
+            Part008FormsTests.StartOC(s)
+            Dim dialog As String = "search --onlyvisible --maxdepth 1 --name ""^Beschreibung bearbeiten$"""
+            Part008FormsTests.Click(s, 50, 219)
+            Part008FormsTests.Menu(s, 185, 79)
+            Assert.NotNull(s.WaitWindow("^Beschreibung bearbeiten$"))
+            Part008FormsTests.ClickIn(s, s.Xdo(dialog), 55, 135)
+            Assert.True(Scratch.WaitFor(Function() s.Xdo(dialog) = "", 10000))
+            Assert.False(File.Exists(Path.Combine(s.Home, "links", "Descriptions.oc")))
+        End Using
+    End Sub
+
     ' Starts with a.txt and b.txt, selects both, F2; returns the "Umbenennen" window.
     Private Shared Function OpenRename(s As Scratch) As String
         Part008FormsTests.Links(s, "a.txt", "b.txt")

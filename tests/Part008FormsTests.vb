@@ -605,6 +605,26 @@ Public Class Part008FormsTests
         End Using
     End Sub
 
+    ' 008.216 Description: a ".." pair after the others in Descriptions.oc keeps them; the new pair is added.
+    <Fact>
+    Public Sub Description_WrittenBesideParentPair()
+        Using l As FileStream = Lock008(), s As New Scratch(True), e As New Ender(s)
+            Links(s, "a.txt", "b.txt")
+            Dim d As String = Path.Combine(s.Home, "links", "Descriptions.oc")
+            File.WriteAllText(d, "b.txt" & vbCrLf & "Brief" & vbCrLf & ".." & vbCrLf & "Oben" & vbCrLf)
+            StartOC(s)
+            Click(s, 50, 219)
+            Menu(s, 185, 79)
+            Dim w As String = s.WaitWindow("^Beschreibung bearbeiten$")
+            Assert.NotNull(w)
+            ClickIn(s, w, 100, 30)
+            s.Xdo("type Rechnung")
+            Keys(s, "Return")
+            Assert.True(Scratch.WaitFor(Function() File.ReadAllText(d).Contains("Rechnung"), 10000))
+            Assert.Contains("Brief", File.ReadAllText(d))
+        End Using
+    End Sub
+
     ' 008.204 / 008.205 MD5 and SHA256 of the selected file.
     <Fact>
     Public Sub Hashes_Open()

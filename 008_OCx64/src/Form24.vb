@@ -81,6 +81,12 @@ Public Class Form24
                         s = 0
                     End If
                 ElseIf Form2.Fenster.Text = "2" Then
+                    ' A ".." entry, always an existing folder, is skipped: it neither sets s nor resets
+                    ' it when an earlier pair had set it.
+                    If excl = ".." Then
+                        Continue Do
+                    End If
+
                     If My.Computer.FileSystem.FileExists(Form2.Location_b.Text + excl) Then
                         s = 1
                     End If
@@ -88,22 +94,17 @@ Public Class Form24
                     If My.Computer.FileSystem.DirectoryExists(Form2.Location_b.Text + excl) Then
                         s = 1
                     End If
-
-                    ' A ".." entry resets s to 0, even when an earlier pair had set it.
-                    If excl = ".." Then
-                        s = 0
-                    End If
                 Else
+                    If excl = ".." Then
+                        Continue Do
+                    End If
+
                     If My.Computer.FileSystem.FileExists(Form2.Location.Text + excl) Then
                         s = 1
                     End If
 
                     If My.Computer.FileSystem.DirectoryExists(Form2.Location.Text + excl) Then
                         s = 1
-                    End If
-
-                    If excl = ".." Then
-                        s = 0
                     End If
                 End If
             Loop
@@ -354,6 +355,7 @@ gleich:
         ' Removal copies every pair except the matching one into the temp file, then copies that
         ' back over the list.
         For i = 0 To ende
+            Err.Clear()
             If Form2.Fenster.Text = "2" Then
                 If System.IO.File.Exists(Form2.Location_b.Text + "Descriptions.oc") = True Then
                     FileOpen(1, Form2.Location_b.Text + "Descriptions.oc", OpenMode.Input)
@@ -367,6 +369,8 @@ gleich:
                     GoTo gleich
                 End If
             End If
+            ' A list that cannot be opened is left as it is, like a missing one.
+            If Err.Number <> 0 Then GoTo gleich
 
             Dim bapp As Integer = 0
 
@@ -409,7 +413,6 @@ skip:
             FileClose(1)
             FileClose(2)
 
-gleich:
             ' As in Button1_Click, the list is made Normal before it is overwritten. It is deleted
             ' if empty and hidden again otherwise.
             If Form2.Fenster.Text = "2" Then
@@ -430,8 +433,9 @@ gleich:
                 End If
             End If
 
-            ' As in Button1_Click, the temp file does not outlive this pass: a later removal in a folder without
-            ' Descriptions.oc jumps to gleich and would otherwise copy this folder's list there.
+' A folder without a readable Descriptions.oc jumps here, past the copy, so no temp file is copied into it.
+gleich:
+            ' As in Button1_Click, the temp file does not outlive this pass.
             My.Computer.FileSystem.DeleteFile(Form2.WorkDir.Text + "descrip.tmp")
 
             Me.Close()
