@@ -303,4 +303,16 @@ Public Class Part009WindowTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Capture_SerialCancelReturnsToTheChoice()
+        Using x As New Part009Ext()
+            x.StartAndClick("/capture", "^&Serienaufnahme...$", "^Abbrechen$")
+            x.ClickOn("^Abbrechen$")
+            Assert.True(x.Shown("^&Serienaufnahme...$"), x.Names())
+            Threading.Thread.Sleep(1000)
+            x.ClickOn("^&Serienaufnahme...$")
+            Assert.True(x.Shown("^Ok$"), x.Names())
+        End Using
+    End Sub
+
 End Class

@@ -13,9 +13,10 @@ Public Class Form21
 
     Private Sub Form21_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         On Error Resume Next
-        ' Under Mono, Application.Exit raises this event again; the second pass ends here.
+        ' Under Mono, Application.Exit raises this event again; the second pass ends here, as does
+        ' Cancel, which returns to Form17.
         If quitNow = 1 Then Exit Sub
-        ' Closing this form by any route ends the whole application.
+        ' Closing this form by any other route ends the whole application.
         quitNow = 1
         Application.Exit()
     End Sub
@@ -68,6 +69,7 @@ Public Class Form21
 
         Form17.Show()
 
+        quitNow = 1
         Me.Close()
     End Sub
 
