@@ -27,6 +27,15 @@ Public Class Part002StartTests
     End Sub
 
     <Fact>
+    Public Sub J02_CsvQuotedField_IsOneCell_AndSavedBackQuoted()
+        Using e As New Part002Editor()
+            Dim f = e.Datei_("q.csv", """""""q"""",r"",s" & vbCrLf & "a,""b,c"",d" & vbCrLf)
+            e.Open(f, "^q.csv.* Bearbeiten$")
+            Assert.Equal("""""""q"""",r"";s;;" & vbLf & "a;b,c;d;" & vbLf, e.SaveAndRead(f))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J02_MissingFile_SaysSoAndEnds()
         Using e As New Part002Editor()
             e.P = e.S.Start("OCEdit.exe", Path.Combine(e.S.Home, "fehlt.txt"))
@@ -171,6 +180,24 @@ Public Class Part002StartTests
             e.Keys("Return")
             Assert.True(e.Sees("^neu.txt.* Bearbeiten$"))
             Assert.Equal("Grüße", File.ReadAllText(Path.Combine(e.S.Home, "neu.txt")).Trim())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J14_SaveAsOfAGrid_WhereNoFileCanBeMade_KeepsTheFileAndTheUnsavedMarker()
+        Using e As New Part002Editor()
+            e.Open(e.Datei_("a.csv", "x;y" & vbCrLf), "^a.csv.* Bearbeiten$")
+            e.Click(95, 105)
+            e.Keys("Delete")                             ' empties the cell
+            e.Menu(Part002Editor.Datei, 3)
+            Assert.True(e.Dialog("^Save As$"))
+            e.Type("/proc/neu.csv")
+            e.Keys("Return")
+            Assert.True(e.Dialog("^Speichern unter$"))   ' the error
+            e.Keys("Return")
+            Assert.True(e.Sees("^a.csv.* Bearbeiten$"))
+            e.Menu(Part002Editor.Datei, 6, 2)
+            Assert.True(e.S.Shown("seit dem letzten Speichern"))
         End Using
     End Sub
 

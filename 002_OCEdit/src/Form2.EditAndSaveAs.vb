@@ -366,10 +366,11 @@ WeiterS: 'nochmal von vorne starten
         End If
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             Me.Cursor = Cursors.WaitCursor
-            ' Writing the grid is left to saveCSV. Afterwards the changed flag is cleared with no
-            ' error check here.
+            ' Writing the grid is left to saveCSV, which reports a failed write itself and keeps
+            ' the changed flag set; the window then stays on its old file.
             saveCSV(SaveFileDialog1.FileName)
             Me.Cursor = Cursors.Arrow
+            If changed = 1 Then Exit Sub
             dateiName = SaveFileDialog1.FileName
             If Form3.lang.Text = "1" Then
                 If isViewOnly = 1 Then

@@ -33,8 +33,11 @@ Partial Public Class Form2
             Dim allEmpty As Object = 1
             For n As Integer = 0 To DataGridView1.Columns.Count - 1
                 ' Every cell is followed by a semicolon, including the last one, so cells "a",
-                ' "b", "c" are written as "a;b;c;".
-                line = line + DataGridView1.Rows.Item(i).Cells(n).Value + ";"
+                ' "b", "c" are written as "a;b;c;". A cell holding ";" or starting with a quote
+                ' is written in quotes, its quotes doubled, so that loadCSV reads it as one cell.
+                Dim zelle As String = DataGridView1.Rows.Item(i).Cells(n).Value + ""
+                If InStr(zelle, ";") > 0 Or Strings.Left(zelle, 1) = """" Then zelle = """" & Replace(zelle, """", """""") & """"
+                line = line + zelle + ";"
                 If Len(DataGridView1.Rows.Item(i).Cells(n).Value) > 0 Then allEmpty = 0
             Next
             ' Only the final row is skipped, and only when all its cells are empty; empty rows

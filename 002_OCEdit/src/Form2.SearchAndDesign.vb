@@ -29,6 +29,8 @@ Partial Public Class Form2
         Dim ausText$
         Dim ausgabe As String = ""
         Dim i As Integer, k As Integer
+        ' 1 inside a quoted field, whose delimiters are text.
+        Dim zitat As Integer = 0
         While Not EOF(1)
             spalten = 0
 
@@ -55,7 +57,21 @@ Partial Public Class Form2
             For i = 1 To Len(ausText)
                 Select Case Strings.Right(Strings.Left(ausText, i), 1)
                     Case trennen
-                        spalten = spalten + 1
+                        ' The line's last delimiter always ends the field, so an unclosed quote
+                        ' runs to the end of its line.
+                        If zitat = 0 Or i = Len(ausText) Then
+                            spalten = spalten + 1
+                            zitat = 0
+                        End If
+                    Case """"
+                        ' The same quote rules as in the pass below.
+                        If zitat = 1 And Strings.Mid(ausText, i + 1, 1) = """" Then
+                            i = i + 1
+                        ElseIf zitat = 1 Then
+                            zitat = 0
+                        ElseIf i = 1 OrElse Strings.Mid(ausText, i - 1, 1) = trennen Then
+                            zitat = 1
+                        End If
                 End Select
             Next
             ' The first pass only widens the grid, so the column count ends up equal to the
@@ -95,13 +111,31 @@ Partial Public Class Form2
                 For i = 1 To Len(ausText)
                     Select Case Strings.Right(Strings.Left(ausText, i), 1)
                         Case trennen
-                            ' Each delimiter writes the collected text into the current column.
-                            ' Because every line now ends in a delimiter, ausgabe is always empty
-                            ' again when the next line starts.
-                            DataGridView1.CurrentCell = DataGridView1.Item(spalten, zeileZ)
-                            DataGridView1.CurrentCell.Value = ausgabe
-                            ausgabe = ""
-                            spalten = spalten + 1
+                            If zitat = 1 And i < Len(ausText) Then
+                                ausgabe = ausgabe & trennen
+                            Else
+                                ' Each delimiter outside a quoted field writes the collected text
+                                ' into the current column. Because every line now ends in a
+                                ' delimiter, ausgabe is always empty again when the next line starts.
+                                DataGridView1.CurrentCell = DataGridView1.Item(spalten, zeileZ)
+                                DataGridView1.CurrentCell.Value = ausgabe
+                                ausgabe = ""
+                                spalten = spalten + 1
+                                zitat = 0
+                            End If
+                        Case """"
+                            ' A quote opens a quoted field only at the field's start. Inside it ""
+                            ' stands for one quote, and a single quote closes it.
+                            If zitat = 1 And Strings.Mid(ausText, i + 1, 1) = """" Then
+                                ausgabe = ausgabe & """"
+                                i = i + 1
+                            ElseIf zitat = 1 Then
+                                zitat = 0
+                            ElseIf i = 1 OrElse Strings.Mid(ausText, i - 1, 1) = trennen Then
+                                zitat = 1
+                            Else
+                                ausgabe = ausgabe & """"
+                            End If
                         Case Else
                             ausgabe = ausgabe & Strings.Right(Strings.Left(ausText, i), 1)
                     End Select
