@@ -104,6 +104,103 @@ Public Class Part005BrowseTests
         End Using
     End Sub
 
+    ' A folder of the scratch HOME with the pictures that ImageMagick makes from each pair's arguments, as BMP.
+    Shared Function Farben(f As Part005Photo, ParamArray bilder As String()) As String
+        Dim d As String = Path.Combine(f.S.Home, "farben")
+        Directory.CreateDirectory(d)
+        For i = 0 To bilder.Length - 1 Step 2
+            Using c As Process = Process.Start(New ProcessStartInfo("convert", bilder(i + 1) & " -type TrueColor ""BMP3:" & Path.Combine(d, bilder(i)) & """") With {.UseShellExecute = False})
+                c.WaitForExit()
+            End Using
+        Next
+        Return d
+    End Function
+
+    ' The newest unnamed top-level window: the viewer, while it is open.
+    Shared Function Viewer(f As Part005Photo) As String
+        Return f.S.Xdo("search --maxdepth 1 --onlyvisible --name ""^$""").Split({CChar(vbLf)}, StringSplitOptions.RemoveEmptyEntries).LastOrDefault()
+    End Function
+
+    ' The colour ("255,0,0") at a point of the viewer, given as parts of its width and height.
+    Shared Function Farbe(f As Part005Photo, Optional x As Double = 0.5, Optional y As Double = 0.5) As String
+        Dim v As String = Viewer(f)
+        Dim g = f.S.Xdo("getwindowgeometry --shell " & v).Split({CChar(vbLf)}).Select(Function(l) l.Split("="c)).Where(Function(a) a.Length = 2).ToDictionary(Function(a) a(0), Function(a) CInt(a(1)))
+        Dim psi As New ProcessStartInfo("import", "-display " & f.S.Display & " -window " & v & " -crop 1x1+" & CInt(g("WIDTH") * x) & "+" & CInt(g("HEIGHT") * y) & " -format ""%[fx:int(255*r+0.5)],%[fx:int(255*g+0.5)],%[fx:int(255*b+0.5)]"" info:")
+        psi.UseShellExecute = False
+        psi.RedirectStandardOutput = True
+        Using p As Process = Process.Start(psi)
+            Dim o As String = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return o.Trim()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub ViewBrowse_005_9()
+        Using f As New Part005Photo
+            Dim d As String = Farben(f, "1.bmp", "-size 400x400 xc:red", "3.bmp", "-size 400x400 xc:blue", "4.bmp", "-size 400x400 xc:lime")
+            File.WriteAllText(Path.Combine(d, "2.bmp"), "kein Bild")
+            f.Open(d)
+            f.Tile(0)
+            f.Keys("F3")
+            Assert.True(Scratch.WaitFor(Function() Farbe(f) = "255,0,0", 20000))
+            ' A file that cannot be read shows no picture, not the one before under its name.
+            f.Keys("Right")
+            Assert.True(Scratch.WaitFor(Function() Farbe(f) = "0,0,0", 10000), Farbe(f))
+            f.ClickIn(Viewer(f), 100, 100)
+            Threading.Thread.Sleep(3000)
+            f.S.Xdo("windowfocus " & f.W)
+            ' Several selected photos are browsed to the last of them, and no further.
+            f.Tile(0)
+            f.Tile(2, True)
+            f.Tile(3, True)
+            f.Keys("F3")
+            Assert.True(Scratch.WaitFor(Function() Farbe(f) = "255,0,0", 20000))
+            f.Keys("Right", "Right", "Right")
+            Assert.True(Scratch.WaitFor(Function() Farbe(f) = "0,255,0", 10000), Farbe(f))
+            f.Keys("Left")
+            Assert.True(Scratch.WaitFor(Function() Farbe(f) = "0,0,255", 10000), Farbe(f))
+            ' A photo deleted there leaves the selection: the next selected one follows.
+            f.Keys("Delete")
+            Assert.NotNull(f.S.WaitWindow("^(Yes|Ja)$"))
+            f.Keys("Return")
+            Assert.True(Scratch.WaitFor(Function() Not File.Exists(Path.Combine(d, "3.bmp")), 10000))
+            Assert.True(Scratch.WaitFor(Function() Farbe(f) = "0,255,0", 10000), Farbe(f))
+            f.ClickIn(Viewer(f), 100, 100)
+            Threading.Thread.Sleep(3000)
+            f.S.Xdo("windowfocus " & f.W)
+            ' With one selected photo left, the folder is browsed from that one on.
+            f.Tile(0)
+            f.Tile(2, True)
+            f.Keys("F3")
+            Assert.True(Scratch.WaitFor(Function() Farbe(f) = "255,0,0", 20000))
+            f.Keys("Right")
+            Assert.True(Scratch.WaitFor(Function() Farbe(f) = "0,255,0", 10000), Farbe(f))
+            f.Keys("Delete")
+            Assert.NotNull(f.S.WaitWindow("^(Yes|Ja)$"))
+            f.Keys("Return")
+            Assert.True(Scratch.WaitFor(Function() Not File.Exists(Path.Combine(d, "4.bmp")), 10000))
+            Assert.True(Scratch.WaitFor(Function() Farbe(f) = "255,0,0", 10000), Farbe(f))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ViewFit_005_9()
+        Using f As New Part005Photo
+            Dim d As String = Farben(f, "1.bmp", "-size 60x60 xc:red", "2.bmp", "-size 600x600 xc:red -fill lime -draw ""rectangle 100,100 499,499""")
+            f.S.SetSetting("Settings", "View_Viewmode", "0")
+            f.Open(d)
+            f.Tile(0)
+            f.Keys("F3")
+            ' Fitted, a small photo keeps its size and a large one is scaled down, its red frame in view.
+            Assert.True(Scratch.WaitFor(Function() Farbe(f) = "255,0,0", 20000))
+            Assert.Equal("0,0,0", Farbe(f, 0.5, 0.05))
+            f.Keys("Right")
+            Assert.True(Scratch.WaitFor(Function() Farbe(f) = "0,255,0", 10000), Farbe(f))
+            Assert.Equal("255,0,0", Farbe(f, 0.5, 0.05))
+        End Using
+    End Sub
+
     <Fact>
     Public Sub SlideShow_005_10()
         Using f As New Part005Photo
@@ -111,6 +208,19 @@ Public Class Part005BrowseTests
             f.Opt(Part005Photo.Dia)
             ' Every jpg/png shown asks for its orientation: the show has moved on to the third picture.
             Assert.True(Scratch.WaitFor(Function() f.Ausgabe().Split({"/chkorientation"}, StringSplitOptions.None).Length > 3, 40000))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SlideShowBack_005_10()
+        Using f As New Part005Photo
+            f.Open(Farben(f, "1.bmp", "-size 400x400 xc:red", "2.bmp", "-size 400x400 xc:blue"))
+            f.Opt(Part005Photo.Dia)
+            ' After the last photo the view is empty; going back shows the photos again.
+            Assert.True(Scratch.WaitFor(Function() Farbe(f) = "0,0,255", 20000))
+            Assert.True(Scratch.WaitFor(Function() Farbe(f) = "0,0,0", 20000))
+            f.Keys("Left")
+            Assert.True(Scratch.WaitFor(Function() Farbe(f) <> "0,0,0", 5000))
         End Using
     End Sub
 

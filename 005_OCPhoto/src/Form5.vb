@@ -95,7 +95,8 @@ Public Class Form5
             NextImage()
         End If
         If e.KeyCode = Keys.Right Then
-            If bildPos >= Form4.Dateien.Items.Count Then Exit Sub
+            ' Only as far as the list that NextImage shows.
+            If bildPos >= IIf(Form4.Sammelkorb_work.Items.Count > 1, Form4.Sammelkorb_work.Items.Count, Form4.Dateien.Items.Count) Then Exit Sub
             NextImage()
         End If
         If e.KeyCode = Keys.F4 Then
@@ -135,6 +136,7 @@ Public Class Form5
             infoDisplay.Visible = False
             Exit Sub
         End If
+        PictureBox1.Visible = True
         Dim file As String
         Dim dateicount As String
         If Form4.Sammelkorb_work.Items.Count > 1 Then
@@ -171,10 +173,20 @@ Public Class Form5
             rotiert = GetSetting("Operation Center x64 Platform", "Temporary", "Check_Orientation_res", 0)
         End If
 
+        ' The pictures shown before are released first, so a file that cannot be read leaves the
+        ' view empty instead of showing the last picture under this file's name.
+        Form4.tempField.Image.Dispose()
+        Form4.tempField.Image = Nothing
+        Dim altesBild As Image = PictureBox1.Image
+        PictureBox1.Image = Nothing
+        If altesBild IsNot Form4.Clear.Image Then altesBild.Dispose()
         ' The image is decoded from a stream that is closed right away, so no open handle is kept
-        ' on the file that Delete would later remove.
+        ' on the file that Delete would later remove. The decoder may still read from its stream,
+        ' so a copy made before closing it is kept.
         Dim sr As New System.IO.FileStream(file, IO.FileMode.Open, IO.FileAccess.Read)
-        Form4.tempField.Image = Image.FromStream(sr)
+        Dim bild As Image = Image.FromStream(sr)
+        Form4.tempField.Image = New Bitmap(bild)
+        bild.Dispose()
         sr.Close()
         ' perf stays 1 when no rotated copy was drawn, and the decoded image is then shown as a
         ' copy.
@@ -233,6 +245,8 @@ Public Class Form5
         If perf = 1 Then
             PictureBox1.Image = Form4.tempField.Image.Clone
         End If
+        ' Fit mode decides for each picture whether it is larger than the form, as sizeFit does.
+        If AnBildschirmAnpassenToolStripMenuItem.Checked Then PictureBox1.SizeMode = IIf(PictureBox1.Image.Width > Me.Width Or PictureBox1.Image.Height > Me.Height, PictureBoxSizeMode.Zoom, PictureBoxSizeMode.CenterImage)
         bildPos = bildPos + 1
     End Sub
     '***************************************************************************************************************
@@ -358,6 +372,12 @@ Public Class Form5
         ' The entry leaves the list only if the file is really gone.
         If System.IO.File.Exists(curFile) = False Then
             Form4.Dateien.Items.Remove(curFile)
+            ' Browsed from the work basket, the entry leaves it too. With one entry left, the file
+            ' list is shown from that entry on, as when viewing starts (bildPos is then one past it).
+            If Form4.Sammelkorb_work.Items.Count > 1 Then
+                Form4.Sammelkorb_work.Items.Remove(curFile)
+                If Form4.Sammelkorb_work.Items.Count = 1 Then bildPos = Form4.Dateien.Items.IndexOf(Form4.Sammelkorb_work.Items(0)) + 1
+            End If
         End If
         fileDeleted = 1
         ' The list has shrunk, so bildPos - 1 now names the following picture. If the last of 5
@@ -368,7 +388,7 @@ Public Class Form5
             closeMe()
             Exit Sub
         End If
-        If bildPos >= Form4.Dateien.Items.Count Then bildPos = bildPos - 1
+        If bildPos >= IIf(Form4.Sammelkorb_work.Items.Count > 1, Form4.Sammelkorb_work.Items.Count, Form4.Dateien.Items.Count) Then bildPos = bildPos - 1
         NextImage()
     End Sub
     Private Sub CloseToolStripMenuItem_Click(sender As Object, e As EventArgs)
@@ -384,7 +404,7 @@ Public Class Form5
     End Sub
     Public Sub geheVorwärts()
         On Error Resume Next
-        If bildPos >= Form4.Dateien.Items.Count Then Exit Sub
+        If bildPos >= IIf(Form4.Sammelkorb_work.Items.Count > 1, Form4.Sammelkorb_work.Items.Count, Form4.Dateien.Items.Count) Then Exit Sub
         NextImage()
     End Sub
     ''' <summary>
