@@ -586,19 +586,24 @@ Public Class Part008FormsTests
         End Using
     End Sub
 
+    ' Starts the file manager, selects the first entry of pane 1 and gives it the description "Rechnung".
+    Private Shared Sub WriteDescription(s As Scratch)
+        StartOC(s)
+        Click(s, 50, 219)
+        Menu(s, 185, 79)
+        Dim w As String = s.WaitWindow("^Beschreibung bearbeiten$")
+        Assert.NotNull(w)
+        ClickIn(s, w, 100, 30)
+        s.Xdo("type Rechnung")
+        Keys(s, "Return")
+    End Sub
+
     ' 008.216 Description: written into the folder's hidden Descriptions.oc.
     <Fact>
     Public Sub Description_Written()
         Using l As FileStream = Lock008(), s As New Scratch(True), e As New Ender(s)
             Links(s, "a.txt")
-            StartOC(s)
-            Click(s, 50, 219)
-            Menu(s, 185, 79)
-            Dim w As String = s.WaitWindow("^Beschreibung bearbeiten$")
-            Assert.NotNull(w)
-            ClickIn(s, w, 100, 30)
-            s.Xdo("type Rechnung")
-            Keys(s, "Return")
+            WriteDescription(s)
             Dim d As String = Path.Combine(s.Home, "links", "Descriptions.oc")
             Assert.True(Scratch.WaitFor(Function() File.Exists(d) AndAlso File.ReadAllText(d).Contains("Rechnung"), 10000))
             Assert.Contains("a.txt", File.ReadAllText(d))
@@ -612,14 +617,7 @@ Public Class Part008FormsTests
             Links(s, "a.txt", "b.txt")
             Dim d As String = Path.Combine(s.Home, "links", "Descriptions.oc")
             File.WriteAllText(d, "b.txt" & vbCrLf & "Brief" & vbCrLf & ".." & vbCrLf & "Oben" & vbCrLf)
-            StartOC(s)
-            Click(s, 50, 219)
-            Menu(s, 185, 79)
-            Dim w As String = s.WaitWindow("^Beschreibung bearbeiten$")
-            Assert.NotNull(w)
-            ClickIn(s, w, 100, 30)
-            s.Xdo("type Rechnung")
-            Keys(s, "Return")
+            WriteDescription(s)
             Assert.True(Scratch.WaitFor(Function() File.ReadAllText(d).Contains("Rechnung"), 10000))
             Assert.Contains("Brief", File.ReadAllText(d))
         End Using

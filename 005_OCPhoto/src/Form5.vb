@@ -95,8 +95,7 @@ Public Class Form5
             NextImage()
         End If
         If e.KeyCode = Keys.Right Then
-            ' Only as far as the list that NextImage shows.
-            If bildPos >= IIf(Form4.Sammelkorb_work.Items.Count > 1, Form4.Sammelkorb_work.Items.Count, Form4.Dateien.Items.Count) Then Exit Sub
+            If bildPos >= bildAnzahl() Then Exit Sub
             NextImage()
         End If
         If e.KeyCode = Keys.F4 Then
@@ -388,7 +387,7 @@ Public Class Form5
             closeMe()
             Exit Sub
         End If
-        If bildPos >= IIf(Form4.Sammelkorb_work.Items.Count > 1, Form4.Sammelkorb_work.Items.Count, Form4.Dateien.Items.Count) Then bildPos = bildPos - 1
+        If bildPos >= bildAnzahl() Then bildPos = bildPos - 1
         NextImage()
     End Sub
     Private Sub CloseToolStripMenuItem_Click(sender As Object, e As EventArgs)
@@ -402,9 +401,17 @@ Public Class Form5
         bildPos = bildPos - 2
         NextImage()
     End Sub
+    ''' <summary>
+    ''' The number of pictures that NextImage browses: the work basket's when it holds more than one
+    ''' entry, else the file list's.
+    ''' </summary>
+    Private Function bildAnzahl() As Integer
+        If Form4.Sammelkorb_work.Items.Count > 1 Then Return Form4.Sammelkorb_work.Items.Count
+        Return Form4.Dateien.Items.Count
+    End Function
     Public Sub geheVorwärts()
         On Error Resume Next
-        If bildPos >= IIf(Form4.Sammelkorb_work.Items.Count > 1, Form4.Sammelkorb_work.Items.Count, Form4.Dateien.Items.Count) Then Exit Sub
+        If bildPos >= bildAnzahl() Then Exit Sub
         NextImage()
     End Sub
     ''' <summary>
